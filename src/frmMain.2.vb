@@ -411,7 +411,7 @@ Partial Public Class frmMain
 
 
         For i As Integer = 0 To _TRCPlusEngine.MaterialCollection.Count - 1
-            If _TRCPlusEngine.ParameterEntry = mConstants.ePARAM_ENTRY.ALL_CURRENT_MATERIALS Then
+            If _TRCPlusEngine.ParameterEntry = mConstants.ePARAM_ENTRY.GLOBAL_ALL_MATERIALS Then
                 _TRCPlusEngine.MaterialCollection(i).W1 = CDbl(strW1)
                 _TRCPlusEngine.MaterialCollection(i).W2 = CDbl(strW2)
                 _TRCPlusEngine.MaterialCollection(i).T1 = CDbl(strT1)
@@ -515,7 +515,7 @@ Partial Public Class frmMain
 
 
         For i As Integer = 0 To _TRCPlusEngine.MaterialCollection.Count - 1
-            If _TRCPlusEngine.ParameterEntry = mConstants.ePARAM_ENTRY.ALL_CURRENT_MATERIALS Then
+            If _TRCPlusEngine.ParameterEntry = mConstants.ePARAM_ENTRY.GLOBAL_ALL_MATERIALS Then
                 _TRCPlusEngine.MaterialCollection(i).W1 = CDbl(strW1)
                 _TRCPlusEngine.MaterialCollection(i).W2 = CDbl(strW2)
                 _TRCPlusEngine.MaterialCollection(i).T1 = CDbl(strT1)
@@ -688,7 +688,7 @@ Partial Public Class frmMain
             ' With ALL_CURRENT_MATERIALS every material gets the same W1, W2, T1 and length. With
             ' INDIVIDUAL_CURRENT_MATERIAL only the first material whose name equals combo item 0
             ' is updated. If no name matches, no material is updated.
-            If _TRCPlusEngine.ParameterEntry = mConstants.ePARAM_ENTRY.ALL_CURRENT_MATERIALS Then
+            If _TRCPlusEngine.ParameterEntry = mConstants.ePARAM_ENTRY.GLOBAL_ALL_MATERIALS Then
                 _TRCPlusEngine.MaterialCollection(i).W1 = CDbl(strW1)
                 _TRCPlusEngine.MaterialCollection(i).W2 = CDbl(strW2)
                 _TRCPlusEngine.MaterialCollection(i).T1 = CDbl(strT1)

@@ -1003,6 +1003,44 @@ Partial Public Class frmMain
 #Region "Add Data Points"
 
   ''' <summary>
+  ''' Redraws the trace on both charts. Normal mode runs from the origin to (length, resistance); TDR
+  ''' mode stays at the impedance Z from the X minimum to 0, then rises to Z plus the resistance
+  ''' (doubled for a differential structure) at the length. Z is 0 while the impedance is -9999.
+  ''' </summary>
+  Private Sub Graph_Refresh()
+
+    Graph_ClearDataPoints()
+
+    If chkTDRMode.Checked Then
+      Graph_SetXYAxisRange_TDR_Mode()
+
+      Dim pdblZ As Double = _TRCPlusEngine.MaterialCollection(0).CalculatedImpedance_ZoZDiff
+      If pdblZ = -9999 Then pdblZ = 0
+      Dim pdblR As Double = _dblCurrentResistanceResult_SingleTrace
+      If StructureIsDifferential(_TRCPlusEngine.MaterialCollection(0).StructureType) = True Then
+        pdblR = pdblR * 2
+      End If
+      Dim pdblLength As Double = _TRCPlusEngine.MaterialCollection(ComboBox_Materials_Resistivity.SelectedIndex).Length
+
+      For Each surface As CChartGraphicsSurface In {_chartGraphicsSurface, _frmPUChart.ChartGraphicsSurface}
+        surface.AddDataPoint_Series1(New PointF(surface.XAxis_RangeMin_GraphUnits, pdblZ))
+        surface.AddDataPoint_Series1(New PointF(0, pdblZ))
+        surface.AddDataPoint_Series1(New PointF(pdblLength, pdblZ + pdblR))
+      Next
+    Else
+      Graph_SetXYAxisRange()
+
+      _chartGraphicsSurface.AddPointAtOrigin_Series1(0, 0)
+      _frmPUChart.ChartGraphicsSurface.AddPointAtOrigin_Series1(0, 0)
+      Graph_AddDataPoint_ResistanceAtLength()
+    End If
+
+    _chartGraphicsSurface.Invalidate()
+    _frmPUChart.ChartGraphicsSurface.Invalidate()
+
+  End Sub
+
+  ''' <summary>
   ''' Adds one point per call, at (length, resistance), to both surfaces.
   ''' </summary>
   Private Sub Graph_AddDataPoint_ResistanceAtLength()

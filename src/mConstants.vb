@@ -200,6 +200,14 @@ Public Module mConstants
     Public Const _strTRCPlusAppDataFolder As String = "\Contoso\TRCPlus\"
     Public Const _strTRCLegacyAppDataFolder As String = "\Contoso\TRC\"
 
+    ''' <summary>
+    ''' Index of the materials list entry to select; eDT_Weight is entry 0, the one that receives
+    ''' the handed-over values.
+    ''' </summary>
+    Public Enum eDT_TYPE
+        eDT_Weight = 0
+    End Enum
+
     'This is public to hide the ability to change the background and put it in the preference dialog
     Public Enum ePARAM_ENTRY
         GLOBAL_ALL_MATERIALS = 0
