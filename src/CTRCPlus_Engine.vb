@@ -86,15 +86,15 @@ Public Class CTRCPlus_Engine
 
         ' The configuration folder is created before ReadTRCData because SaveTRCData writes into
         ' it when no file exists yet.
-        If DirectoryExists(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\Fabrikam\TRCPlus\") = False Then
-            CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\Fabrikam\TRCPlus\")
+        If DirectoryExists(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & _strTRCPlusAppDataFolder) = False Then
+            CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & _strTRCPlusAppDataFolder)
         End If
 
-        ReadTRCData(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\Fabrikam\TRCPlus\" & "trcplussconfig.cfg")
+        ReadTRCData(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & _strTRCPlusAppDataFolder & _strDEFAULTPCONFIGFILE)
 
         ' This is only checked after the current configuration has been loaded or created, so
         ' imported materials are added to the loaded collection.
-        If IO.File.Exists(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\Fabrikam\TRC\trcconfig.cfg") = True Then
+        If IO.File.Exists(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & _strTRCLegacyAppDataFolder & _strDEFAULTPCONFIGFILE_LEGACY) = True Then
             If MsgBox(_locStringResource.GetString("_STR_PREVIOUS_TRC_FILE_FOUND1") & vbCrLf & vbCrLf & _locStringResource.GetString("_STR_PREVIOUS_TRC_FILE_FOUND2"), MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 ' Imported materials go into the in-memory collection only. Nothing in this path
                 ' writes them to the current configuration file.
@@ -105,7 +105,7 @@ Public Class CTRCPlus_Engine
             ' FileNotFoundException is caught here.
             Try
                 Dim dateTimeStr As String = CGenericMethods.GenerateDateTimeNowAsString
-                My.Computer.FileSystem.RenameFile(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\Fabrikam\TRC\trcconfig.cfg", "trcconfig.cfg_bak_" & dateTimeStr)
+                My.Computer.FileSystem.RenameFile(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & _strTRCLegacyAppDataFolder & _strDEFAULTPCONFIGFILE_LEGACY, "trcconfig.cfg_bak_" & dateTimeStr)
             Catch ex As IO.FileNotFoundException
                 MsgBox(ex.Message)
             End Try
@@ -585,7 +585,7 @@ Public Class CTRCPlus_Engine
                     thisXMLReader.Close()
                     MsgBox(_locStringResource.GetString("_STR_ERROR_READING_CONFIG_FILE")) 'If already opening data to read...
 
-                    Dim strAppDataPath As String = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\Fabrikam\TRCPlus\"
+                    Dim strAppDataPath As String = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & _strTRCPlusAppDataFolder
 
                     If IO.File.Exists(strAppDataPath & "trcplussconfig.cfg_bak") Then
                         IO.File.Delete(strAppDataPath & "trcplussconfig.cfg_bak")
@@ -602,7 +602,7 @@ Public Class CTRCPlus_Engine
     End Sub
 
     Private Sub ImportLegacyTRCConfigFile()
-        Dim strAppDataPath As String = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\Fabrikam\TRC\"
+        Dim strAppDataPath As String = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & _strTRCLegacyAppDataFolder
         Dim strConfigFileFullPath As String = strAppDataPath & "trcconfig.cfg"
 
         Dim thisXMLReader As New XmlTextReader(strConfigFileFullPath)

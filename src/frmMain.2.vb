@@ -266,14 +266,14 @@ Partial Public Class frmMain
     Private Sub frmMain_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         'If using Si9000 or Si8000, save settings in a file for Windows XP to Windows 7 or (in folder - Roaming) for Windows Vista and later
-        If _TRCPlusEngine.DirectoryExists(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\ExampleVendor\TRCPlus\") = False Then
+        If _TRCPlusEngine.DirectoryExists(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & _strTRCPlusAppDataFolder) = False Then
             ' The folder is created first so that SaveTRCData is given a path whose directory
             ' exists.
-            _TRCPlusEngine.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\ExampleVendor\TRCPlus\")
+            _TRCPlusEngine.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & _strTRCPlusAppDataFolder)
         End If
 
         ' Settings are written on every close, into the user's application data folder.
-        _TRCPlusEngine.SaveTRCData(System.Environment.GetFolderPath(System.Environment.SpecialFolder.ApplicationData) & "\ExampleVendor\TRCPlus\trcplussconfig.cfg")
+        _TRCPlusEngine.SaveTRCData(System.Environment.GetFolderPath(System.Environment.SpecialFolder.ApplicationData) & _strTRCPlusAppDataFolder & _strDEFAULTPCONFIGFILE)
 
     End Sub
 

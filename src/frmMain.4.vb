@@ -439,7 +439,7 @@ Partial Public Class frmMain
     Dim pstrMessage As String = String.Empty
 
     pstrMessage = pstrMessage & vbCrLf
-    pstrMessage = pstrMessage & "Application Data Path: " & Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) + "\ExampleVendor\TRCPlus\"
+    pstrMessage = pstrMessage & "Application Data Path: " & Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) + _strTRCPlusAppDataFolder
     pstrMessage = pstrMessage & vbCrLf
 
     pstrResponse = MsgBox(pstrMessage & "Open This folder?", vbYesNo)
@@ -449,9 +449,9 @@ Partial Public Class frmMain
 
       Dim procDir As New ProcessStartInfo("explorer")
       ' GetDirectoryName of a path ending in a separator returns that folder without the trailing
-      ' separator. For example, ...\ExampleVendor\TRCPlus\ becomes ...\ExampleVendor\TRCPlus, so
+      ' separator. For example, ...\Contoso\TRCPlus\ becomes ...\Contoso\TRCPlus, so
       ' Explorer opens TRCPlus itself.
-      Dim pstrPath As String = System.IO.Path.GetDirectoryName(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) + "\ExampleVendor\TRCPlus\")
+      Dim pstrPath As String = System.IO.Path.GetDirectoryName(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) + _strTRCPlusAppDataFolder)
       procDir.Arguments = pstrPath
 
       Process.Start(procDir)
@@ -706,8 +706,8 @@ Partial Public Class frmMain
 
     If (_blnDeleteSettingsFileOnAppExit = True) Then
       ' The Exists check avoids the exception DeleteFile raises for a missing file.
-      If System.IO.File.Exists(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) + "\ExampleVendor\TRCPlus\trcplussconfig.cfg") Then
-        My.Computer.FileSystem.DeleteFile(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) + "\ExampleVendor\TRCPlus\trcplussconfig.cfg")
+      If System.IO.File.Exists(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) + _strTRCPlusAppDataFolder & _strDEFAULTPCONFIGFILE) Then
+        My.Computer.FileSystem.DeleteFile(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) + _strTRCPlusAppDataFolder & _strDEFAULTPCONFIGFILE)
       End If
     End If
 
