@@ -257,6 +257,8 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub frmMain_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Shown
+        ' Mono still raises Shown after the Close in frmMain_Load; a cancelled start calculates nothing.
+        If _blnCancelStartUp = True Then Return
         ' The flag is set before the first calculation so that any code checking it treats the
         ' form as loaded from this point on.
         _blnFormLoaded = True
