@@ -431,7 +431,7 @@ Partial Public Class frmMain
             End If
         Next
 
-        ComboBox_Materials_Resistivity.SelectedIndex = 0
+        PopulateMaterialsComboBox(0)
 
         Call SetUnitsRadioButtons(NewUnits)
 
@@ -535,7 +535,7 @@ Partial Public Class frmMain
             End If
         Next
 
-        ComboBox_Materials_Resistivity.SelectedIndex = 0
+        PopulateMaterialsComboBox(0)
 
         Call SetUnitsRadioButtons(NewUnits)
 
@@ -712,7 +712,7 @@ Partial Public Class frmMain
 
         ' Index 0 is the entry the INDIVIDUAL_CURRENT_MATERIAL branch compared against, so the
         ' selection shown is the material that received the dimensions.
-        ComboBox_Materials_Resistivity.SelectedIndex = 0
+        PopulateMaterialsComboBox(0)
 
         'Sets the unit selector to match the units that were passed in from Si-9000
         Call SetUnitsRadioButtons(newUnits)

@@ -139,9 +139,9 @@ Partial Public Class frmMain
             End If
         Next
 
-        ' Selecting entry 0 triggers the redisplay and recalculation in SelectedIndexChanged when
-        ' the index changes.
-        ComboBox_Materials_Resistivity.SelectedIndex = 0
+        ' Refilling the list and selecting entry 0 raises SelectedIndexChanged, which shows the
+        ' values just set before the unit buttons store the text boxes back.
+        PopulateMaterialsComboBox(0)
 
         SetUnitsRadioButtons(enTempUnits)
 

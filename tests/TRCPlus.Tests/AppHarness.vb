@@ -61,7 +61,7 @@ Friend Module AppHarness
         Dim poll As New System.Windows.Forms.Timer With {.Interval = 100}
         AddHandler poll.Tick, Sub()
                                   For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                      If f.Visible AndAlso known.Add(f) Then
+                                      If f.Visible AndAlso Not TypeOf f Is frmMain AndAlso known.Add(f) Then
                                           seen.Add(String.Join(" ", AllTexts(f)))
                                           answer(f)
                                       End If
@@ -77,8 +77,11 @@ Friend Module AppHarness
         Return seen
     End Function
 
+    ''' <summary>A control's texts; Mono's message box keeps its message in a field.</summary>
     Friend Function AllTexts(ByVal c As Control) As IEnumerable(Of String)
-        Return {c.Text}.Concat(c.Controls.Cast(Of Control).SelectMany(Function(x) AllTexts(x)))
+        Dim message As FieldInfo = c.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Dim own As String = If(message Is Nothing, c.Text, c.Text & " " & CStr(message.GetValue(c)))
+        Return {own}.Concat(c.Controls.Cast(Of Control).SelectMany(Function(x) AllTexts(x)))
     End Function
 
     ''' <summary>Presses the button whose caption is given (a message box's Yes, No or OK).</summary>
