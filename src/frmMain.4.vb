@@ -1071,4 +1071,104 @@ Partial Public Class frmMain
   End Sub
 #End Region
 
+#Region "Chart Controls"
+  Private Sub chkTDRMode_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles chkTDRMode.CheckedChanged
+    For Each surface As CChartGraphicsSurface In {_chartGraphicsSurface, _frmPUChart.ChartGraphicsSurface}
+      surface.Alt_TDR_Mode = chkTDRMode.Checked
+      If chkTDRMode.Checked Then
+        surface.Set_YLabel_TDR_Mode()
+      Else
+        surface.Set_YLabel_Normal()
+      End If
+    Next
+    Graph_Refresh()
+  End Sub
+
+  Private Sub btnYScaleUp_Click(sender As System.Object, e As System.EventArgs) Handles btnYScaleUp.Click
+    Graph_ChangeYScale(0.1F)
+  End Sub
+
+  Private Sub btnYScaleDown_Click(sender As System.Object, e As System.EventArgs) Handles btnYScaleDown.Click
+    Graph_ChangeYScale(-0.1F)
+  End Sub
+
+  Private Sub Graph_ChangeYScale(ByVal psngStep As Single)
+    ' Below 1 the TDR maximum, impedance included, can fall under the minimum and leave no Y range.
+    _sngYScalingMultiplier = Math.Max(1.0F, _sngYScalingMultiplier + psngStep)
+    Graph_Refresh()
+  End Sub
+
+  Private Sub btnTDRViewHelp_Click(sender As System.Object, e As System.EventArgs) Handles btnTDRViewHelp.Click
+    Dim pfrmHelp As New frmTDRViewHelp
+    pfrmHelp.ShowDialog(Me)
+  End Sub
+
+  Private Sub chkTracking_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles chkTracking.CheckedChanged
+    For Each surface As CChartGraphicsSurface In {_chartGraphicsSurface, _frmPUChart.ChartGraphicsSurface}
+      surface.ShowTrackingDataPoint = chkTracking.Checked
+      surface.Invalidate()
+    Next
+  End Sub
+
+  Private Sub chkDarkMode_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles chkDarkMode.CheckedChanged
+    For Each surface As CChartGraphicsSurface In {_chartGraphicsSurface, _frmPUChart.ChartGraphicsSurface}
+      If chkDarkMode.Checked Then
+        surface.SetDarkModeColors()
+      Else
+        surface.SetLightModeColors()
+      End If
+      surface.Invalidate()
+    Next
+  End Sub
+
+  Private Sub lblBorderLeft_Click(sender As System.Object, e As System.EventArgs) Handles lblBorderLeft.Click
+    nudBorderLeft.Value = CDec(_sngDEFAULTBORDER_LEFT)
+  End Sub
+
+  Private Sub lblBorderBottom_Click(sender As System.Object, e As System.EventArgs) Handles lblBorderBottom.Click
+    nudBorderBottom.Value = CDec(_sngDEFAULTBORDER_BOTTOM)
+  End Sub
+
+  Private Sub frmMain_Resize(sender As Object, e As System.EventArgs) Handles Me.Resize
+    If _blnFormLoaded Then
+      _chartGraphicsSurface.RecalibrateDataPointCoordinates()
+    End If
+  End Sub
+#End Region
+
+#Region "Debug Menu"
+  Private Sub GraphShowTextRegionsToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles GraphShowTextRegionsToolStripMenuItem.Click
+    For Each surface As CChartGraphicsSurface In {_chartGraphicsSurface, _frmPUChart.ChartGraphicsSurface}
+      surface.ShowDebugTextRects = GraphShowTextRegionsToolStripMenuItem.Checked
+      surface.Invalidate()
+    Next
+  End Sub
+
+  Private Sub GraphShowDebugDataToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles GraphShowDebugDataToolStripMenuItem.Click
+    GraphShowDebugDataToolStripMenuItem.Checked = Not GraphShowDebugDataToolStripMenuItem.Checked
+    For Each surface As CChartGraphicsSurface In {_chartGraphicsSurface, _frmPUChart.ChartGraphicsSurface}
+      surface.DebugShowMouseAndGraphData = GraphShowDebugDataToolStripMenuItem.Checked
+      surface.Invalidate()
+    Next
+  End Sub
+
+  Private Sub GraphShowDatapointsToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles GraphShowDatapointsToolStripMenuItem.Click
+    Dim pstrPoints As String = String.Join(vbCrLf, _chartGraphicsSurface.DataPointsList_Series1)
+    Dim pfrmDebugPoints As New frmDebug(pstrPoints)
+    pfrmDebugPoints.ShowDialog()
+  End Sub
+
+  ''' <summary>
+  ''' The TDR trace starts at the impedance of entry 0; this sets that starting resistance by hand
+  ''' and redisplays entry 0.
+  ''' </summary>
+  Private Sub GraphSetStartingResistanceToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles GraphSetStartingResistanceToolStripMenuItem.Click
+    Dim pstrValue As String = InputBox("Starting resistance (Ω)", , CStr(_TRCPlusEngine.MaterialCollection(0).CalculatedImpedance_ZoZDiff))
+    If IsNumeric(pstrValue) Then
+      _TRCPlusEngine.MaterialCollection(0).CalculatedImpedance_ZoZDiff = CDbl(pstrValue)
+      PopulateMaterialsComboBox(0)
+    End If
+  End Sub
+#End Region
+
 End Class

@@ -94,6 +94,11 @@ Friend Module AppHarness
         Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(AllControls(x)))
     End Function
 
+    ''' <summary>Raises a control's protected event method, such as OnClick, as a user's action would.</summary>
+    Friend Sub Raise(ByVal c As Control, ByVal method As String, ByVal args As EventArgs)
+        c.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {args.GetType()}, Nothing).Invoke(c, {args})
+    End Sub
+
     Friend ReadOnly Property SettingsFile As String
         Get
             Return Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "/Contoso/TRCPlus/trcplussconfig.cfg"
