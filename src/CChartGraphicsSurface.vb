@@ -165,7 +165,7 @@ Public NotInheritable Class CChartGraphicsSurface
         Series2 = 2
     End Enum
 
-    Private _eToolMode As eToolMode = eToolMode.Cursor
+    Private _eToolMode As eToolMode = eToolMode.Move
     ''' <summary>
     ''' Assembly.Load throws if TRCPlus cannot be loaded, so construction fails here rather than
     ''' later at GetString.

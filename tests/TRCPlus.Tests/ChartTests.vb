@@ -133,4 +133,31 @@ Public Class ChartTests
                        End Sub)
     End Sub
 
+    <Fact>
+    Public Sub Grid_Large_Chart_And_Mouse_Zoom_Pan_Reset_Work()
+        RunOnGuiThread(Sub()
+                           Dim main As frmMain = StartMainWindow(DiffStart)
+                           main.chkShowGrid.Checked = False
+                           Assert.False(main._chartGraphicsSurface.ShowGridLines OrElse GetPopup(main).ShowGridLines)
+                           Dim popupShown As Boolean = False
+                           AnswerDialogs(Sub() main.btnLargeChart.PerformClick(),
+                                         Sub(f)
+                                             popupShown = TypeOf f Is frmPopupChart AndAlso Points(GetPopup(main)).EndsWith("6000.0000, 1.0176")
+                                             f.Close()
+                                         End Sub)
+                           Assert.True(popupShown)
+
+                           Dim chart As CChartGraphicsSurface = main._chartGraphicsSurface
+                           Dim pan As Reflection.FieldInfo = GetType(CChartGraphicsSurface).GetField("_pntPanAmount", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                           Raise(chart, "OnMouseWheel", New MouseEventArgs(MouseButtons.None, 0, 100, 100, 120))
+                           Assert.Equal(1.2F, chart.CurrentZoomValue, 3)
+                           Raise(chart, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 100, 100, 0))
+                           Raise(chart, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, 160, 130, 0))
+                           Assert.NotEqual(PointF.Empty, CType(pan.GetValue(chart), PointF))
+                           Raise(chart, "OnMouseDown", New MouseEventArgs(MouseButtons.Middle, 1, 100, 100, 0))
+                           Assert.Equal(1.0F, chart.CurrentZoomValue)
+                           Assert.Equal(PointF.Empty, CType(pan.GetValue(chart), PointF))
+                       End Sub)
+    End Sub
+
 End Class
