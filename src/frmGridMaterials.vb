@@ -80,6 +80,16 @@ Public Class frmGridMaterials
     End Sub
 
 
+    ''' <summary>
+    ''' Mono binds the grid again when its handle is created, which regenerates the columns, so the
+    ''' column setup and the selection made in New are applied again here.
+    ''' </summary>
+    Private Sub frmGridMaterials_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Init_Load_DataGridView()
+        DataGridView_Materials.Rows(_intSelectedMaterialIndex).Cells(1).Selected = True
+    End Sub
+
+
     Private Sub ConvertCollectionToDataTable()
 
         Dim strUID, strMaterialName, strMaterialImageFileName As String
@@ -281,6 +291,9 @@ Public Class frmGridMaterials
 
         DataGridView_Materials.Columns(_idxImageFileName).Visible = False
         '----------------------------------------------------------------------------------------------------------
+
+        ' Mono fills the columns only on layout, so the widths follow the hidden columns from here.
+        DataGridView_Materials.PerformLayout()
 
     End Sub
 
@@ -485,9 +498,10 @@ Public Class frmGridMaterials
         Dim strUID As String
         Dim intSelectedRow As Integer = -1
 
-        ' Rows here are never accepted. Removing a bound grid row therefore drops the DataRow from
-        ' _dataTable.Rows instead of leaving it marked Deleted, and UpdateCollectionFromDataTable
-        ' could not read a row marked Deleted. Calling AcceptChanges would change this.
+        ' Rows here are never accepted. Deleting the row's DataRowView therefore drops the DataRow
+        ' from _dataTable.Rows instead of leaving it marked Deleted, and UpdateCollectionFromDataTable
+        ' could not read a row marked Deleted. Calling AcceptChanges would change this. (Under Mono,
+        ' Rows.RemoveAt on the bound grid leaves the DataRow in the table.)
         If DataGridView_Materials.SelectedRows.Count > 0 Then
             For i = 0 To DataGridView_Materials.SelectedRows.Count - 1
                 intSelectedRow = DataGridView_Materials.SelectedRows(i).Index
@@ -511,7 +525,7 @@ Public Class frmGridMaterials
                 '-- get the UID of the element
                 strUID = CStr(DataGridView_Materials.Rows(intSelectedRow).Cells(0).Value)
                 '-- delete the selected material from the grid
-                DataGridView_Materials.Rows.RemoveAt(intSelectedRow)
+                CType(DataGridView_Materials.Rows(intSelectedRow).DataBoundItem, DataRowView).Delete()
                 '-- delete selected material from the collection
                 _trcPlusEngineRef.DeleteExistingMaterial(strUID)
 

@@ -421,9 +421,9 @@ Partial Public Class frmMain
     pfrmGridMaterials.ShowDialog()
 
     ' The combo index is read after the dialog closes and before the combo box is rebuilt from the
-    ' collection.
+    ' collection; when the last entries were deleted it falls back to the new last entry.
     pintMaterialIndex = ComboBox_Materials_Resistivity.SelectedIndex
-    PopulateMaterialsComboBox(pintMaterialIndex)
+    PopulateMaterialsComboBox(Math.Min(pintMaterialIndex, _TRCPlusEngine.MaterialCollection.Count - 1))
 
 
   End Sub

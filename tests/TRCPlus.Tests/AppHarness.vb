@@ -99,6 +99,21 @@ Friend Module AppHarness
         c.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {args.GetType()}, Nothing).Invoke(c, {args})
     End Sub
 
+    ''' <summary>
+    ''' Runs body with the settings folder (Mono's ApplicationData, read from XDG_CONFIG_HOME) moved to
+    ''' a new empty folder, which body receives; the previous folder is restored afterwards.
+    ''' </summary>
+    Friend Sub WithNewSettingsFolder(ByVal body As Action(Of String))
+        Dim before As String = Environment.GetEnvironmentVariable("XDG_CONFIG_HOME")
+        Dim folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", folder)
+        Try
+            body(folder)
+        Finally
+            Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", before)
+        End Try
+    End Sub
+
     Friend ReadOnly Property SettingsFile As String
         Get
             Return Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "/Contoso/TRCPlus/trcplussconfig.cfg"
