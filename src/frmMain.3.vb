@@ -374,6 +374,25 @@ Partial Public Class frmMain
         CalculateResistance()
     End Sub
 
+    ''' <summary>
+    ''' True while DisplayMaterialImage_And_Parameters writes a material into the text boxes.
+    ''' </summary>
+    Private _blnFillingParameterTextBoxes As Boolean = False
+
+    ''' <summary>
+    ''' Any change of the length or the operating temperature, a paste included, recalculates as
+    ''' their KeyUp handlers do. Changes made while DisplayMaterialImage_And_Parameters fills the
+    ''' boxes are skipped: the other boxes still hold the previous material's values then, and
+    ''' CalculateResistance would store them into the material just selected.
+    ''' </summary>
+    Private Sub ParamTextField_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtLength.TextChanged, txtOperatingTempVal.TextChanged
+        If _blnFillingParameterTextBoxes = True Then
+            Exit Sub
+        End If
+        ValidateParameterValues()
+        CalculateResistance()
+    End Sub
+
     Private Sub DisplayMaterialImage_And_Parameters()
         'Material Image
 
@@ -383,6 +402,7 @@ Partial Public Class frmMain
 
         Dim strSelMaterial As String = ComboBox_Materials_Resistivity.SelectedItem.ToString
 
+        _blnFillingParameterTextBoxes = True
         For intC As Integer = 0 To _TRCPlusEngine.MaterialCollection.Count - 1
             If strSelMaterial = _TRCPlusEngine.MaterialCollection(intC).MaterialName.ToString Then
                 'Display Material Parameters in textboxes
@@ -490,6 +510,7 @@ Partial Public Class frmMain
             End If
 
         Next
+        _blnFillingParameterTextBoxes = False
 
     End Sub
 

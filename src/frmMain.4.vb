@@ -1011,6 +1011,13 @@ Partial Public Class frmMain
 
     Graph_ClearDataPoints()
 
+    ' A zero length, or a resistance that is zero or infinite (T1 or both widths 0), leaves no
+    ' range to scale, so the charts stay empty until the values are valid again.
+    Dim pdblLength As Double = _TRCPlusEngine.MaterialCollection(ComboBox_Materials_Resistivity.SelectedIndex).Length
+    If Not (pdblLength > 0 AndAlso _dblCurrentResistanceResult_SingleTrace > 0 AndAlso Not Double.IsInfinity(_dblCurrentResistanceResult_SingleTrace)) Then
+      Return
+    End If
+
     If chkTDRMode.Checked Then
       Graph_SetXYAxisRange_TDR_Mode()
 
@@ -1020,7 +1027,6 @@ Partial Public Class frmMain
       If StructureIsDifferential(_TRCPlusEngine.MaterialCollection(0).StructureType) = True Then
         pdblR = pdblR * 2
       End If
-      Dim pdblLength As Double = _TRCPlusEngine.MaterialCollection(ComboBox_Materials_Resistivity.SelectedIndex).Length
 
       For Each surface As CChartGraphicsSurface In {_chartGraphicsSurface, _frmPUChart.ChartGraphicsSurface}
         surface.AddDataPoint_Series1(New PointF(surface.XAxis_RangeMin_GraphUnits, pdblZ))

@@ -5,6 +5,7 @@ set -uo pipefail
 cd "$(dirname "$0")/.."
 dotnet build tests/TRCPlus.Tests/TRCPlus.Tests.vbproj -c Release -nologo -v q || exit 1
 export MONO_IOMAP=all
+export PATH="$PWD/stubs:$PATH"
 XDG_CONFIG_HOME=$(mktemp -d)
 export XDG_CONFIG_HOME
 runner="${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"

@@ -160,4 +160,21 @@ Public Class ChartTests
                        End Sub)
     End Sub
 
+    <Fact>
+    Public Sub Zero_Length_Or_Thickness_Leaves_The_Chart_Empty_Until_Valid()
+        RunOnGuiThread(Sub()
+                           Dim main As frmMain = StartMainWindow(DiffStart)
+                           main.txtLength.Text = ""
+                           Assert.Equal("0", main.txtLength.Text)
+                           Assert.Empty(main._chartGraphicsSurface.DataPointsList_Series1)
+                           main.txtLength.Text = "6000"
+                           main.txtT1.Text = "0"
+                           Raise(main.txtT1, "OnKeyUp", New KeyEventArgs(Keys.D0))
+                           Assert.Empty(GetPopup(main).DataPointsList_Series1)
+                           main.txtT1.Text = "1.2"
+                           Raise(main.txtT1, "OnKeyUp", New KeyEventArgs(Keys.D2))
+                           Assert.Equal("0.0000, 0.0000 | 6000.0000, 1.0176", Points(main._chartGraphicsSurface))
+                       End Sub)
+    End Sub
+
 End Class
