@@ -687,7 +687,7 @@ Partial Public Class frmMain
 
         'Puts the current Data from the File (now passed in by the external application) into the Traces
         For i As Integer = 0 To _TRCPlusEngine.MaterialCollection.Count - 1
-            ' With ALL_CURRENT_MATERIALS every material gets the same W1, W2, T1 and length. With
+            ' With GLOBAL_ALL_MATERIALS every material gets the same W1, W2, T1 and length. With
             ' INDIVIDUAL_CURRENT_MATERIAL only the first material whose name equals combo item 0
             ' is updated. If no name matches, no material is updated.
             If _TRCPlusEngine.ParameterEntry = mConstants.ePARAM_ENTRY.GLOBAL_ALL_MATERIALS Then
