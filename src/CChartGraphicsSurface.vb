@@ -709,9 +709,11 @@ Public NotInheritable Class CChartGraphicsSurface
         ' Grows the left border by 1 mm and repaints whenever the last Y tick label's left edge
         ' comes within one rotated-title thickness of the control's left edge. Each paint repeats
         ' the test, so the border keeps growing until the labels clear the title. Only
-        ' ResetLeftBorder or the BorderLeft property bring it back down.
+        ' ResetLeftBorder or the BorderLeft property bring it back down. The points follow the
+        ' wider border, as they do after a resize.
         If yticklabelx <= 0.0F - _sngBorder_Left_mm + Labelsize.Height Then
             _sngBorder_Left_mm += 1
+            RecalibrateDataPointCoordinates()
             Me.Invalidate()
         End If
         mxFinalTransformation = New Matrix(_dblZoom, 0, 0, _dblZoom, 0, Me.GetDrawSurfaceSize_mm.Height)

@@ -593,6 +593,9 @@ Public Class CTRCPlus_Engine
                     Dim dateTimeStr As String = CGenericMethods.GenerateDateTimeNowAsString
                     My.Computer.FileSystem.RenameFile(strAppDataPath & "trcplussconfig.cfg", "trcplussconfig.cfg_bak" & dateTimeStr)
 
+                    ' Rebuilt as for a missing file: only the defaults, in mils.
+                    _MaterialCollection.Clear()
+                    _eUnits = eUNITS.Thou_Mils
                     Initialise_Default_Materials()
                     SaveTRCData(pstrFileName)
                 End If
@@ -777,6 +780,10 @@ Public Class CTRCPlus_Engine
                                     _eNumberAccuracy = eACCURACY.FIVE_DEC_PLACES
                                 Case eACCURACY.SIX_DEC_PLACES.ToString
                                     _eNumberAccuracy = eACCURACY.SIX_DEC_PLACES
+                                Case eACCURACY.SEVEN_DEC_PLACES.ToString
+                                    _eNumberAccuracy = eACCURACY.SEVEN_DEC_PLACES
+                                Case eACCURACY.EIGHT_DEC_PLACES.ToString
+                                    _eNumberAccuracy = eACCURACY.EIGHT_DEC_PLACES
                             End Select
 
                         Case "BGCOLOR"

@@ -63,6 +63,9 @@ Partial Public Class frmMain
         Me.txtResistanceResult_SingleTrack.BackColor = _clrResultsFieldBGColor
         Me.txtVoltageDrop.BackColor = _clrResultsFieldBGColor
 
+        ' Single-ended regions by default; a differential start replaces them with its image below.
+        Call CreateClickableLabelRegions_SingleEnded()
+
         'Is this application being called from Si8000 or Si9000?
         If My.Application.CommandLineArgs.Count = 0 Then
             ' With no arguments the startup is cancelled, and frmMain_Load then closes the form,
@@ -105,8 +108,6 @@ Partial Public Class frmMain
                 Call DisplaySplashScreen()
             End If
         End If
-
-        Call CreateClickableLabelRegions_SingleEnded()
 
         ' Setting these check states may raise their CheckedChanged handlers during construction.
         chkShowGrid.Checked = True

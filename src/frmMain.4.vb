@@ -1041,6 +1041,9 @@ Partial Public Class frmMain
       Graph_AddDataPoint_ResistanceAtLength()
     End If
 
+    ' New points start in light colours; with dark mode on they take the dark ones.
+    If chkDarkMode.Checked Then chkDarkMode_CheckedChanged(chkDarkMode, EventArgs.Empty)
+
     _chartGraphicsSurface.Invalidate()
     _frmPUChart.ChartGraphicsSurface.Invalidate()
 

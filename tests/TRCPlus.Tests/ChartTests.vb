@@ -11,6 +11,17 @@ Public Class ChartTests
         Return String.Join(" | ", s.DataPointsList_Series1)
     End Function
 
+    ''' <summary>Paints until the left border stops growing; True when every point sits at its X on the chart's own scale.</summary>
+    Private Shared Function PointsOnGrid(ByVal chart As CChartGraphicsSurface) As Boolean
+        Dim border As Single
+        Do
+            border = chart.BorderLeft
+            chart.Refresh()
+        Loop Until chart.BorderLeft = border
+        Dim toPage As Reflection.MethodInfo = GetType(CChartGraphicsSurface).GetMethod("ConvertGraphUnitToPageUnit_X", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Return chart.DataPointsList_Series1.All(Function(p) Math.Abs(CDbl(toPage.Invoke(chart, {p.Coordinate_GraphUnit.X})) - p.Coordinate_PageUnit.X) < 0.001)
+    End Function
+
     <Fact>
     Public Sub Normal_Trace_Runs_From_Origin_To_Resistance_On_Both_Charts()
         RunOnGuiThread(Sub()
@@ -83,8 +94,12 @@ Public Class ChartTests
                            Dim main As frmMain = StartMainWindow(DiffStart)
                            main.chkTracking.Checked = True
                            main.chkDarkMode.Checked = True
+                           main.txtLength.Text = "5000"
+                           Dim colour As Reflection.FieldInfo = GetType(CChartDataPoint).GetField("_clrDataPoint_Normal", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                            For Each chart As CChartGraphicsSurface In {main._chartGraphicsSurface, GetPopup(main)}
                                Assert.True(chart.ShowTrackingDataPoint)
+                               Assert.Equal("5000.0000", chart.DataPointsList_Series1.Last().ToString().Split(","c)(0))
+                               Assert.All(chart.DataPointsList_Series1, Sub(p) Assert.Equal(Color.Orange, colour.GetValue(p)))
                            Next
                            main.nudBorderLeft.Value = 40
                            main.nudBorderBottom.Value = 30
@@ -105,6 +120,30 @@ Public Class ChartTests
                            main.Width += 200
                            Pump()
                            Assert.True(last.Coordinate_PageUnit.X > before)
+                       End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Points_Stay_On_The_Grid_When_The_Left_Border_Grows()
+        RunOnGuiThread(Sub()
+                           Dim main As frmMain = StartMainWindow(DiffStart)
+                           Dim chart As CChartGraphicsSurface = main._chartGraphicsSurface
+                           Assert.True(PointsOnGrid(chart))
+                           Dim popupOnGrid As Boolean = False
+                           AnswerDialogs(Sub() main.btnLargeChart.PerformClick(),
+                                         Sub(f)
+                                             popupOnGrid = PointsOnGrid(GetPopup(main))
+                                             f.Close()
+                                         End Sub)
+                           Assert.True(popupOnGrid)
+                           main.nudBorderLeft.Value = 40
+                           Assert.True(PointsOnGrid(chart))
+                           Raise(main.lblBorderLeft, "OnClick", EventArgs.Empty)
+                           Assert.True(PointsOnGrid(chart))
+                           Raise(chart, "OnMouseWheel", New MouseEventArgs(MouseButtons.None, 0, 100, 100, 120))
+                           Assert.True(PointsOnGrid(chart))
+                           main.chkTDRMode.Checked = True
+                           Assert.True(PointsOnGrid(chart))
                        End Sub)
     End Sub
 

@@ -14,7 +14,7 @@ Public Class SettingsTests
     Private Shared Function ChangeEverythingAndClose() As Integer
         Dim main As frmMain = StartMainWindow(CopperArgs)
         main.RadioButton_Unit_Micron.PerformClick()
-        main.MenuItem_6_DP.PerformClick()
+        main.MenuItem_7_DP.PerformClick()
         main.MenuItem_ParameterEntry_Individual.PerformClick()
         AnswerDialogs(Sub() main.MenuItem_BackgroundColourCustom.PerformClick(),
                       Sub(f)
@@ -35,11 +35,11 @@ Public Class SettingsTests
                                   RunOnGuiThread(Sub() colour = ChangeEverythingAndClose())
                                   RunOnGuiThread(Sub()
                                                      Dim main As frmMain = StartMainWindow(CopperArgs)
-                                                     Assert.True(main.MenuItem_6_DP.Checked)
+                                                     Assert.True(main.MenuItem_7_DP.Checked)
                                                      Assert.True(main.MenuItem_ParameterEntry_Individual.Checked)
                                                      Assert.Equal(colour, main.PictureBox1.BackColor.ToArgb())
                                                      Assert.Equal("2.5", main.txtCurrent.Text)
-                                                     Assert.Equal("0.508782", main.txtResistanceResult_SingleTrack.Text)
+                                                     Assert.Equal("0.5087815", main.txtResistanceResult_SingleTrack.Text)
                                                      Assert.Equal("1.271954", main.txtVoltageDrop.Text)
                                                      Assert.Equal("Brass", main.ComboBox_Materials_Resistivity.Items(9))
                                                      ' Gold was saved in microns (177.8); the start in mils brings it back to 7.
@@ -50,16 +50,25 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
-    Public Sub Unreadable_File_Gives_The_Message_Is_Kept_As_Backup_And_Defaults_Are_Rebuilt()
+    Public Sub Unreadable_File_Gives_The_Message_Is_Kept_As_Backup_And_Only_Defaults_Are_Rebuilt()
         InNewFolder(Sub(folder)
-                        Directory.CreateDirectory(Path.GetDirectoryName(SettingsFile))
-                        File.WriteAllText(SettingsFile, "not a settings file")
+                        ' A first start writes the defaults; that file, in millimetres, is cut off inside its fifth material.
+                        Dim firstStart As New CTRCPlus_Engine()
+                        Dim text As String = File.ReadAllText(SettingsFile).Replace("Thou_Mils", "Millimetre")
+                        Dim fifth As Integer = -1
+                        For i As Integer = 1 To 5
+                            fifth = text.IndexOf("<MATERIAL>", fifth + 1)
+                        Next
+                        text = text.Substring(0, fifth + 40)
+                        File.WriteAllText(SettingsFile, text)
                         Dim main As frmMain = Nothing
                         Dim seen As List(Of String) = AnswerDialogs(Sub() main = StartMainWindow(CopperArgs), Sub(m) Press(m, "OK"))
                         Assert.Contains(TRCStrings._STR_ERROR_READING_CONFIG_FILE, seen.Single())
                         Dim backup As String = Directory.GetFiles(Path.GetDirectoryName(SettingsFile), "trcplussconfig.cfg_bak*").Single()
-                        Assert.Equal("not a settings file", File.ReadAllText(backup))
-                        Assert.Contains("<MATERIALS_SECTION>", File.ReadAllText(SettingsFile))
+                        Assert.Equal(text, File.ReadAllText(backup))
+                        Dim rebuilt As String = File.ReadAllText(SettingsFile)
+                        Assert.Equal(9, rebuilt.Split({"<MATERIAL>"}, StringSplitOptions.None).Length - 1)
+                        Assert.Contains("<UNITS>Thou_Mils</UNITS>", rebuilt)
                         Assert.Equal(9, main.ComboBox_Materials_Resistivity.Items.Count)
                         Assert.Equal("0.5088", main.txtResistanceResult_SingleTrack.Text)
                     End Sub)

@@ -23,6 +23,9 @@ Public Class StartTests
                            Assert.Equal("_si_material_diff.png", main.TRCPlusEngineRef.MaterialCollection(0).MaterialImageFileName)
                            Assert.Equal("0.5088", main.txtResistanceResult_SingleTrack.Text)
                            Assert.Equal("1.0176", main.txtResistanceResult_TwoTrack.Text)
+                           ' W1 on the differential picture (outside every single-ended region).
+                           Raise(main.PictureBox1, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 320, 240, 0))
+                           Assert.Same(main.txtW1, main.ActiveControl)
                        End Sub)
     End Sub
 
