@@ -34,8 +34,8 @@ Public Class CChartDataPoint
     End Property
 
     ''' <summary>
-    ''' This region is replaced each time the coordinates are updated, so a reference held by a
-    ''' caller will not follow later moves.
+    ''' This region is replaced, and the old one disposed, each time the coordinates are updated,
+    ''' so a caller must not hold a reference across later moves.
     ''' </summary>
     Public ReadOnly Property DataPointRegion() As Region
         Get
@@ -117,6 +117,8 @@ Public Class CChartDataPoint
              Me._pntCoordinate_PageUnit.Y - (Me._szeDataPointSize.Height / 2), _
              Me._szeDataPointSize.Width, _
              Me._szeDataPointSize.Height)
+        Me._pthDataPointRegionPath.Dispose()
+        If Me._rgnDataPointRegion IsNot Nothing Then Me._rgnDataPointRegion.Dispose()
         Me._pthDataPointRegionPath = New System.Drawing.Drawing2D.GraphicsPath
         ' The halo is a 6-unit circle centred on the page coordinate. The 3 and 6 here must
         ' stay in step with _sngDataPointRegionDiameter, which this code does not read.
@@ -155,6 +157,9 @@ Public Class CChartDataPoint
         gfx.FillRegion(brushRegionPainting, Me._rgnDataPointRegion)
         gfx.DrawEllipse(pen, Me._rectDataPointBoundingRect)
         gfx.FillEllipse(brushPointPainting, Me._rectDataPointBoundingRect)
+        pen.Dispose()
+        brushPointPainting.Dispose()
+        brushRegionPainting.Dispose()
 
     End Sub
     ''' <summary>
@@ -174,6 +179,9 @@ Public Class CChartDataPoint
         gfx.FillRegion(brushRegionPainting, Me._rgnDataPointRegion)
         gfx.DrawEllipse(pen, Me._rectDataPointBoundingRect)
         gfx.FillEllipse(brushPointPainting, Me._rectDataPointBoundingRect)
+        pen.Dispose()
+        brushPointPainting.Dispose()
+        brushRegionPainting.Dispose()
 
     End Sub
 

@@ -1076,6 +1076,7 @@ Public NotInheritable Class CChartGraphicsSurface
         ' line up with the Y axis; 22 mm at 96 DPI is about 83 px.
         Dim sngDrawString_X As Single = _sngBorder_Left_mm / Me.GetPageUnitScalingFactor.X
         Dim sngDrawString_Y As Single = 0.0!
+        _brshDebugText.Color = _clrDebugText
 
         'Non-Transformed World Coords
         gfx.DrawString(strMouseWorldCoordsOverlay, _fntDebugText, _brshDebugText, sngDrawString_X, sngDrawString_Y)
@@ -1276,15 +1277,15 @@ Public NotInheritable Class CChartGraphicsSurface
         Me._pntMousePageCoords_GraphUnits = _
             _pntMousePageCoordsGraphUnits
 
-        ' Walks the points in order, clearing IsHighlighted until it reaches the first point whose
-        ' region contains the mouse, then stops; points after that one are not visited on this
-        ' move. The region and the mouse are both in page units, so the test holds at any zoom or
-        ' pan.
+        ' Walks every point in order: the first point whose region contains the mouse is
+        ' highlighted and all others are cleared. The region and the mouse are both in page units,
+        ' so the test holds at any zoom or pan.
+        Dim blnHighlightFound As Boolean = False
         For Each dp As CChartDataPoint In _dataPointsList_Series1
 
-            If dp.DataPointRegion.IsVisible(_pntMousePageCoords) Then
+            If Not blnHighlightFound AndAlso dp.DataPointRegion.IsVisible(_pntMousePageCoords) Then
                 dp.IsHighlighted = True
-                Exit For
+                blnHighlightFound = True
             Else
                 dp.IsHighlighted = False
             End If
@@ -1346,6 +1347,8 @@ Public NotInheritable Class CChartGraphicsSurface
             SetCursor_OpenHand()
 
         End If
+
+        MyBase.OnMouseUp(e)
 
     End Sub
 
@@ -1483,6 +1486,8 @@ Public NotInheritable Class CChartGraphicsSurface
     Protected Overrides Sub OnMouseLeave(ByVal e As System.EventArgs)
 
         Me.Cursor = Me.DefaultCursor
+
+        MyBase.OnMouseLeave(e)
 
     End Sub
 
@@ -2126,6 +2131,7 @@ Public NotInheritable Class CChartGraphicsSurface
         Dim gfx As Graphics = Me.CreateGraphics
         gfx.PageUnit = _Graphics_PageUnit
         Dim Labelsize As SizeF = gfx.MeasureString(strLargestStringXAxis, _fntAxisTickValueText)
+        gfx.Dispose()
 
         Dim blnCollisionDetected As Boolean = False
 
@@ -2182,11 +2188,12 @@ Public NotInheritable Class CChartGraphicsSurface
         'First : Get The Largest String On Y Axis
         Dim strLargestStringYAxis As String = Format(_dblYAxis_RangeMax_GraphUnits, "###0.00")
         'Next : Get The Page Unit Tick Spacing Between Each Pair Of Consecutive Ticks On Y Axis
-        Dim PageUnitTickSpacing_Y_Axis As Double = Me.ConvertGraphUnitToPageUnit_Y(Me._sngTickSpacingY_GraphUnits)
+        Dim PageUnitTickSpacing_Y_Axis As Double = Me.ConvertGraphUnitToPageUnit_Y(CSng(_dblYAxis_RangeMin_GraphUnits + Me._sngTickSpacingY_GraphUnits))
         'Next : Measure The String To See If The Height Is Less Than The Tick Spacing
         Dim gfx As Graphics = Me.CreateGraphics
         gfx.PageUnit = _Graphics_PageUnit
         Dim Labelsize As SizeF = gfx.MeasureString(strLargestStringYAxis, _fntAxisTickValueText)
+        gfx.Dispose()
         Dim blnCollisionDetected As Boolean = False
         If Labelsize.Height <= PageUnitTickSpacing_Y_Axis Then
             'IF HEIGHT IS LESS THEN TICK SPACING, NO COLLISION DETECTED USING LABEL
@@ -2218,6 +2225,7 @@ Public NotInheritable Class CChartGraphicsSurface
             Case GraphicsUnit.Inch
                 PageUnitRatio = New PointF(1.0F / myGraphics.DpiX, 1.0F / myGraphics.DpiY)
         End Select
+        myGraphics.Dispose()
 
         Return PageUnitRatio
 

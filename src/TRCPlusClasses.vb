@@ -69,7 +69,7 @@ Public Class CNiceScale
       If (fraction < 1.5) Then
         niceFraction = 1
       ElseIf (fraction < 2) Then
-        niceFraction = 1
+        niceFraction = 2
       ElseIf (fraction < 2.5) Then
         niceFraction = 2
       ElseIf (fraction < 3) Then

@@ -51,6 +51,24 @@ Public Class ChartTests
     End Sub
 
     <Fact>
+    Public Sub Axis_Scale_Depends_On_The_Span_Not_On_Where_The_Axis_Starts()
+        Dim scale As New CNiceScale(0, 100, 7)
+        Assert.Equal("20 5", scale.getTickSpacing() & " " & scale.getTickCount())
+        RunOnGuiThread(Sub()
+                           Dim chart As CChartGraphicsSurface = StartMainWindow(DiffStart)._chartGraphicsSurface
+                           Dim collides As Func(Of Double, Boolean) = Function(min)
+                                                                          chart.YAxis_RangeMin_GraphUnits = min
+                                                                          chart.YAxis_RangeMax_GraphUnits = min + 2
+                                                                          chart.TickSpacingY_GraphUnits = 0.5
+                                                                          chart.TickCountY = 4
+                                                                          Return chart.CheckLabelCollision_YAxis()
+                                                                      End Function
+                           Assert.False(collides(0))
+                           Assert.False(collides(90))
+                       End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Y_Scale_Buttons_Change_TDR_Range_Down_To_The_Base_Scale()
         RunOnGuiThread(Sub()
                            Dim main As frmMain = StartMainWindow(DiffStart)
