@@ -17,7 +17,10 @@ Public NotInheritable Class CGenericMethods
 
         Static vRandom As New Random
         ' Max is exclusive: (10000, 50000) gives five digits, 10000-49999.
-        GenerateRandom = vRandom.Next(Min, Max)
+        ' Random is not safe for several threads at once, so the calls take turns.
+        SyncLock vRandom
+            GenerateRandom = vRandom.Next(Min, Max)
+        End SyncLock
 
     End Function
 

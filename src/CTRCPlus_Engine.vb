@@ -495,7 +495,7 @@ Public Class CTRCPlus_Engine
             .WriteFullEndElement()
 
             .WriteStartElement("CURRENT")
-            .WriteValue(_sngCurrent.ToString())
+            .WriteValue(_sngCurrent.ToString(Globalization.CultureInfo.InvariantCulture))
             .WriteFullEndElement()
 
             .WriteStartElement("MATERIALS_SECTION")

@@ -40,9 +40,9 @@ Public Class frmCoefficientCalculator
         ' in one message.
         If ValidateAllFieldValues() = True Then
 
-            ' The stored result is unsigned, so a resistance drop and a rise of the same size give
-            ' the same value. The copy button reads this field.
-            _dblTCRResult = Math.Abs(CalculateTCR())
+            ' The stored result keeps its sign: a resistance that falls as the temperature rises
+            ' gives a negative coefficient. The copy button reads this field.
+            _dblTCRResult = CalculateTCR()
 
             ' For 0.002 the three boxes show "0.00200", "0.200" and "2000.0".
             txtCoefficientResult.Text = Format(_dblTCRResult, "###0.00000")
@@ -99,8 +99,8 @@ Public Class frmCoefficientCalculator
         dblP2 = txtP2.Text 'CONVERT AND READ THE VALUE BEING INPUT
 
         ' Worked example: P1 = 100, P2 = 110, T1 = 20, T2 = 70 gives 10 / (100 * 50) = 0.002.
-        ' These are Doubles, so a P1 of zero or equal temperatures gives Infinity or NaN rather
-        ' than an exception.
+        ' These are Doubles, so a P1 of zero or equal temperatures would give Infinity or NaN
+        ' rather than an exception; ValidateP1Field and ValidateT2Field refuse both.
         Return (dblP2 - dblP1) / (dblP1 * (dblT2 - dblT1))
 
     End Function
@@ -162,7 +162,7 @@ Public Class frmCoefficientCalculator
 
     Public Function ValidateP1Field() As Boolean
 
-        If IsNumeric(txtP1.Text) = False Then
+        If IsNumeric(txtP1.Text) = False OrElse CDbl(txtP1.Text) = 0 Then
             txtP1.BackColor = Color.FromArgb(255, 150, 150)
             Return False
         Else
@@ -174,7 +174,7 @@ Public Class frmCoefficientCalculator
 
     Public Function ValidateT2Field() As Boolean
 
-        If IsNumeric(txtT2.Text) = False Then
+        If IsNumeric(txtT2.Text) = False OrElse (IsNumeric(txtT1.Text) AndAlso CDbl(txtT2.Text) = CDbl(txtT1.Text)) Then
             txtT2.BackColor = Color.FromArgb(255, 150, 150)
             Return False
         Else

@@ -156,6 +156,7 @@ Public Class frmEditMaterial2
         Dim a_bitmp_Image As Bitmap
 
         a_bitmp_Image = CType(_materialImages.GetImage_From_ImageName(_strImageFileName, True).Clone, Bitmap)
+        If PictureBox_MaterialImages.Image IsNot Nothing Then PictureBox_MaterialImages.Image.Dispose()
         PictureBox_MaterialImages.Image = a_bitmp_Image
     End Sub
 
@@ -505,7 +506,11 @@ Public Class frmEditMaterial2
     End Sub
 
     Private Sub txtRefTemp_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtRefTemp.TextChanged, txtOperatingTemp.TextChanged
-        ValidateRefTemperatureField()
+        If sender Is txtOperatingTemp Then
+            ValidateOpTemperatureField()
+        Else
+            ValidateRefTemperatureField()
+        End If
     End Sub
 
     Private Sub txtTempCoefficient_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTempCoefficient.TextChanged

@@ -479,9 +479,8 @@ Public Class frmGridMaterials
 
             UpdateCollectionFromDataTable()
 
-            frm.Dispose()
-
         End If
+        frm.Dispose()
         ' Appended rows come last in the grid, so this selects the new material. It also runs when
         ' the dialog is cancelled, and then it selects the last row.
         Dim intSelectedRowIdx As Integer = DataGridView_Materials.RowCount - 1

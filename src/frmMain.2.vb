@@ -244,6 +244,7 @@ Partial Public Class frmMain
         ' ShowDialog blocks the constructor until the splash form is closed. The short sleep then
         ' delays the main form a little further.
         pageFramesForm.ShowDialog()
+        pageFramesForm.Dispose()
         System.Threading.Thread.Sleep(250)
     End Sub
 

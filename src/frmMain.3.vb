@@ -111,6 +111,7 @@ Partial Public Class frmMain
         frmSi8000Resistivity_1.ShowDialog()
         Dim dblResistivity As Double = CDbl(frmSi8000Resistivity_1.txtResistivity.Text)
         frmSi8000Resistivity_1.Close()
+        frmSi8000Resistivity_1.Dispose()
 
         _TRCPlusEngine.MaterialCollection(0).Resistivity = dblResistivity
         _TRCPlusEngine.MaterialCollection(0).CalculatedImpedance_ZoZDiff = CDbl(strZo_ZDiff)
@@ -396,6 +397,7 @@ Partial Public Class frmMain
     Private Sub DisplayMaterialImage_And_Parameters()
         'Material Image
 
+        If PictureBox1.Image IsNot Nothing Then PictureBox1.Image.Dispose()
         PictureBox1.Image = Nothing
         PictureBox1.BackColor = _TRCPlusEngine.MaterialImages.BgColor
         PictureBox1.Invalidate()
@@ -481,8 +483,8 @@ Partial Public Class frmMain
                     Dim SiF1 As SizeF = G.MeasureString(_TRCPlusEngine.MaterialCollection(intC).FromSiApplication.ToString, F1)
                     Dim ff1X As Single = PictureBox1.Width - SiF1.Width
                     Dim ff1Y As Single = 240
-                    G.FillRectangle(New SolidBrush(_TRCPlusEngine.MaterialImages.BgColor), ff1X, 0, SiF1.Width, SiF1.Height)
-                    G.DrawString(_TRCPlusEngine.MaterialCollection(intC).FromSiApplication.ToString, F1, New SolidBrush(Color.Black), ff1X, 0)
+                    G.FillRectangle(New SolidBrush(_TRCPlusEngine.MaterialImages.BgColor), ff1X, ff1Y, SiF1.Width, SiF1.Height)
+                    G.DrawString(_TRCPlusEngine.MaterialCollection(intC).FromSiApplication.ToString, F1, New SolidBrush(Color.Black), ff1X, ff1Y)
 
 
                     Dim F2 As New Font("Arial", 11, FontStyle.Regular)
@@ -500,8 +502,12 @@ Partial Public Class frmMain
                     Dim ff3Y As Single = ff2Y + SiF3.Height
                     G.FillRectangle(New SolidBrush(_TRCPlusEngine.MaterialImages.BgColor), ff3X, ff3Y, SiF3.Width, SiF3.Height)
                     G.DrawString(_TRCPlusEngine.MaterialCollection(intC).StructureName.ToString, F3, New SolidBrush(Color.Black), ff3X, ff3Y)
+                    F1.Dispose()
+                    F2.Dispose()
+                    F3.Dispose()
 
                 End If
+                G.Dispose()
 
                 PictureBox1.Image = bm2
                 PictureBox1.Invalidate()
@@ -606,6 +612,9 @@ Partial Public Class frmMain
                 txtResistanceResult_TwoTrack.Enabled = False
             End If
         Else
+            ' The fields were just reset, so the last result no longer belongs to them.
+            _dblCurrentResistanceResult_SingleTrace = 0
+            ClearResistanceTextBox()
             MsgBox(_locStringResource.GetString("_STR_PARAMETER_INVALID"), MsgBoxStyle.Information)
         End If
 

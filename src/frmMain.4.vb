@@ -384,6 +384,7 @@ Partial Public Class frmMain
   Private Sub MenuItem_About_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem_About.Click
     Dim frmHelpAbout As New frmAbout() With {.StartPosition = FormStartPosition.CenterScreen, .ShowInTaskbar = False}
     frmHelpAbout.ShowDialog()
+    frmHelpAbout.Dispose()
   End Sub
 
   Private Sub MenuItem_ApplicationNote_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem_ApplicationNote.Click
@@ -401,15 +402,17 @@ Partial Public Class frmMain
 
     ' At most one flag is set, because each HighlightRegion method clears all four first. The fill
     ' is red at alpha 50 of 255, so the image shows through.
+    Dim brshHighlight As New SolidBrush(Color.FromArgb(50, 255, 0, 0))
     If _blnHighlightRegionW2 = True Then
-      e.Graphics.FillPolygon(New SolidBrush(Color.FromArgb(50, 255, 0, 0)), _polyW2)
+      e.Graphics.FillPolygon(brshHighlight, _polyW2)
     ElseIf _blnHighlightRegionW1 = True Then
-      e.Graphics.FillPolygon(New SolidBrush(Color.FromArgb(50, 255, 0, 0)), _polyW1)
+      e.Graphics.FillPolygon(brshHighlight, _polyW1)
     ElseIf _blnHighlightRegionT1 = True Then
-      e.Graphics.FillPolygon(New SolidBrush(Color.FromArgb(50, 255, 0, 0)), _polyT1)
+      e.Graphics.FillPolygon(brshHighlight, _polyT1)
     ElseIf _blnHighlightRegionLL = True Then
-      e.Graphics.FillPolygon(New SolidBrush(Color.FromArgb(50, 255, 0, 0)), _polyLL)
+      e.Graphics.FillPolygon(brshHighlight, _polyLL)
     End If
+    brshHighlight.Dispose()
 
   End Sub
 
@@ -419,6 +422,7 @@ Partial Public Class frmMain
     Dim pfrmGridMaterials As New frmGridMaterials(_intSelectedMaterialIndex) With {.StartPosition = FormStartPosition.CenterParent}
 
     pfrmGridMaterials.ShowDialog()
+    pfrmGridMaterials.Dispose()
 
     ' The combo index is read after the dialog closes and before the combo box is rebuilt from the
     ' collection; when the last entries were deleted it falls back to the new last entry.
@@ -675,6 +679,7 @@ Partial Public Class frmMain
 
     Dim pfrmDebugDocumentCollectionView As New frmDebug(pstrColl)
     pfrmDebugDocumentCollectionView.ShowDialog()
+    pfrmDebugDocumentCollectionView.Dispose()
 
   End Sub
 
@@ -1110,6 +1115,7 @@ Partial Public Class frmMain
   Private Sub btnTDRViewHelp_Click(sender As System.Object, e As System.EventArgs) Handles btnTDRViewHelp.Click
     Dim pfrmHelp As New frmTDRViewHelp
     pfrmHelp.ShowDialog(Me)
+    pfrmHelp.Dispose()
   End Sub
 
   Private Sub chkTracking_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles chkTracking.CheckedChanged
@@ -1165,6 +1171,7 @@ Partial Public Class frmMain
     Dim pstrPoints As String = String.Join(vbCrLf, _chartGraphicsSurface.DataPointsList_Series1)
     Dim pfrmDebugPoints As New frmDebug(pstrPoints)
     pfrmDebugPoints.ShowDialog()
+    pfrmDebugPoints.Dispose()
   End Sub
 
   ''' <summary>

@@ -241,6 +241,7 @@ Namespace My
                 ' result is not checked, so whatever text is there, empty included, is passed on.
                 sResistivity = .txtResistivity.Text
                 .Close()
+                .Dispose()
             End With
 
             ' The seventh position gets the literal "-9999" and the entered resistivity goes in
@@ -444,6 +445,7 @@ Namespace My
                 .ShowDialog()
                 sResistivity = .txtResistivity.Text
                 .Close()
+                .Dispose()
             End With
 
             ' The resistivity entered in the dialog goes in the ninth position, matching the

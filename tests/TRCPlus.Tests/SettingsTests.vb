@@ -25,6 +25,8 @@ Public Class SettingsTests
         Raise(main.txtCurrent, "OnKeyUp", New KeyEventArgs(Keys.D5))
         MaterialsTests.InEditor(Sub() main.MenuItem_EditMaterials.PerformClick(), Sub(g) MaterialsTests.AddMaterial(g, "Brass"))
         ChangeEverythingAndClose = main.PictureBox1.BackColor.ToArgb()
+        ' A locale whose decimal separator is a comma must not change what the file holds.
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
         main.btnClose.PerformClick()
     End Function
 
@@ -33,6 +35,7 @@ Public Class SettingsTests
         Dim colour As Integer
         WithNewSettingsFolder(Sub(folder)
                                   RunOnGuiThread(Sub() colour = ChangeEverythingAndClose())
+                                  Assert.Contains("<CURRENT>2.5</CURRENT>", File.ReadAllText(SettingsFile))
                                   RunOnGuiThread(Sub()
                                                      Dim main As frmMain = StartMainWindow(CopperArgs)
                                                      Assert.True(main.MenuItem_7_DP.Checked)

@@ -37,7 +37,7 @@ Public Class ToolsTests
     <Fact>
     Public Sub TCR_Calculator_Computes_Copies_And_Clears()
         MainWindowTests.Run(Sub(main)
-                                Dim results As String = "", copied As String = "", cleared As String = "", fade As Boolean
+                                Dim results As String = "", copied As String = "", cleared As String = "", falling As String = "", fade As Boolean
                                 UseCalculator(main, Sub(c)
                                                         c.txtT1.Text = "20" : c.txtP1.Text = "100" : c.txtT2.Text = "70" : c.txtP2.Text = "110"
                                                         c.btnCalculateTCR.PerformClick()
@@ -45,12 +45,16 @@ Public Class ToolsTests
                                                         c.btnCopyRawValue.PerformClick()
                                                         copied = Clipboard.GetText()
                                                         fade = Application.OpenForms.OfType(Of frmFadeMsgBox).Any(Function(x) x.lblMessage.Text <> "")
+                                                        c.txtP2.Text = "90"
+                                                        c.btnCalculateTCR.PerformClick()
+                                                        falling = c.txtCoefficientResult.Text
                                                         c.btnClear.PerformClick()
                                                         cleared = c.txtT1.Text & c.txtP1.Text & c.txtT2.Text & c.txtP2.Text & "|" & c.txtCoefficientResult.Text & c.txtCoefficientResult_PartsPerMillion.Text
                                                     End Sub)
                                 Assert.Equal("0.00200 0.200 2000.0", results)
                                 Assert.Equal("0.002", copied)
                                 Assert.True(fade)
+                                Assert.Equal("-0.00200", falling)
                                 Assert.Equal("0000|", cleared)
                             End Sub)
     End Sub
