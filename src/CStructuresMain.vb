@@ -356,307 +356,307 @@ Public Class CStructuresMain
     ''' above the single line (51 to 151, 22 to 122, 32 to 132).
     ''' </summary>
     Private Sub SetStructureNumbers()
-        _BroadsideStripline2S.Structure_Number = 1132
-        _BroadsideStripline3S.Structure_Number = 1133
-        _CoatedCoplanarStrips1B.Structure_Number = 851
-        _CoatedCoplanarStrips2B.Structure_Number = 852
-        _CoatedCoplanarStripsWithGround1B.Structure_Number = 451
-        _CoatedCoplanarStripsWithGround2B.Structure_Number = 452
-        _CoatedCoplanarWaveguide1B.Structure_Number = 651
-        _CoatedCoplanarWaveguide2B.Structure_Number = 652
-        _CoatedCoplanarWaveguideWithGround1B.Structure_Number = 251
-        _CoatedCoplanarWaveguideWithGround2B.Structure_Number = 252
-        _CoatedMicrostrip1B.Structure_Number = 51
-        _CoatedMicrostrip2B.Structure_Number = 52
-        _DiffCoatedCoplanarStrips1B.Structure_Number = 951
-        _DiffCoatedCoplanarStrips2B.Structure_Number = 952
-        _DiffCoatedCoplanarStripsWithGround1B.Structure_Number = 551
-        _DiffCoatedCoplanarStripsWithGround2B.Structure_Number = 552
-        _DiffCoatedCoplanarWaveguide1B.Structure_Number = 751
-        _DiffCoatedCoplanarWaveguide2B.Structure_Number = 752
-        _DiffCoatedCoplanarWaveguideWithGround1B.Structure_Number = 351
-        _DiffCoatedCoplanarWaveguideWithGround2B.Structure_Number = 352
-        _DiffEmbeddedCoplanarStrips1B1A.Structure_Number = 922
-        _DiffEmbeddedCoplanarStrips2B1A.Structure_Number = 923
-        _DiffEmbeddedCoplanarStripsWithGround1B1A.Structure_Number = 522
-        _DiffEmbeddedCoplanarStripsWithGround2B1A.Structure_Number = 523
-        _DiffEmbeddedCoplanarWaveguide1B1A.Structure_Number = 722
-        _DiffEmbeddedCoplanarWaveguide2B1A.Structure_Number = 723
-        _DiffEmbeddedCoplanarWaveguideWithGround1B1A.Structure_Number = 322
-        _DiffEmbeddedCoplanarWaveguideWithGround2B1A.Structure_Number = 323
-        _DiffOffsetCoplanarStrips1B1A.Structure_Number = 532
-        _DiffOffsetCoplanarStrips2B1A.Structure_Number = 533
-        _DiffOffsetCoplanarStrips1B2A.Structure_Number = 534
-        _DiffOffsetCoplanarStrips2B2A.Structure_Number = 535
-        _DiffOffsetCoplanarWaveguide1B1A.Structure_Number = 332
-        _DiffOffsetCoplanarWaveguide2B1A.Structure_Number = 333
-        _DiffOffsetCoplanarWaveguide1B2A.Structure_Number = 334
-        _DiffOffsetCoplanarWaveguide2B2A.Structure_Number = 335
-        _DiffSurfaceCoplanarStrips1B.Structure_Number = 911
-        _DiffSurfaceCoplanarStrips2B.Structure_Number = 912
-        _DiffSurfaceCoplanarStripsWithGround1B.Structure_Number = 511
-        _DiffSurfaceCoplanarStripsWithGround2B.Structure_Number = 512
-        _DiffSurfaceCoplanarWaveguide1B.Structure_Number = 711
-        _DiffSurfaceCoplanarWaveguide2B.Structure_Number = 712
-        _DiffSurfaceCoplanarWaveguideWithGround1B.Structure_Number = 311
-        _DiffSurfaceCoplanarWaveguideWithGround2B.Structure_Number = 312
-        _EdgeCoupledCoatedMicrostrip1B.Structure_Number = 151
-        _EdgeCoupledCoatedMicrostrip2B.Structure_Number = 152
-        _EdgeCoupledEmbeddedMicrostrip1B1A.Structure_Number = 122
+        _BroadsideStripline2S.Structure_Number = kintBROADSIDESTRIPLINE2S
+        _BroadsideStripline3S.Structure_Number = kintBROADSIDESTRIPLINE3S
+        _CoatedCoplanarStrips1B.Structure_Number = kintCOATEDCOPLANARSTRIPS1B
+        _CoatedCoplanarStrips2B.Structure_Number = kintCOATEDCOPLANARSTRIPS2B
+        _CoatedCoplanarStripsWithGround1B.Structure_Number = kintCOATEDCOPLANARSTRIPSWITHLOWERGND1B
+        _CoatedCoplanarStripsWithGround2B.Structure_Number = kintCOATEDCOPLANARSTRIPSWITHLOWERGND2B
+        _CoatedCoplanarWaveguide1B.Structure_Number = kintCOATEDCOPLANARWAVEGUIDE1B
+        _CoatedCoplanarWaveguide2B.Structure_Number = kintCOATEDCOPLANARWAVEGUIDE2B
+        _CoatedCoplanarWaveguideWithGround1B.Structure_Number = kintCOATEDCOPLANARWAVEGUIDEWITHLOWERGND1B
+        _CoatedCoplanarWaveguideWithGround2B.Structure_Number = kintCOATEDCOPLANARWAVEGUIDEWITHLOWERGND2B
+        _CoatedMicrostrip1B.Structure_Number = kintCOATEDMICROSTRIP1B
+        _CoatedMicrostrip2B.Structure_Number = kintCOATEDMICROSTRIP2B
+        _DiffCoatedCoplanarStrips1B.Structure_Number = kintDIFFCOATEDCOPLANARSTRIPS1B
+        _DiffCoatedCoplanarStrips2B.Structure_Number = kintDIFFCOATEDCOPLANARSTRIPS2B
+        _DiffCoatedCoplanarStripsWithGround1B.Structure_Number = kintDIFFCOATEDCOPLANARSTRIPSWITHLOWERGND1B
+        _DiffCoatedCoplanarStripsWithGround2B.Structure_Number = kintDIFFCOATEDCOPLANARSTRIPSWITHLOWERGND2B
+        _DiffCoatedCoplanarWaveguide1B.Structure_Number = kintDIFFCOATEDCOPLANARWAVEGUIDE1B
+        _DiffCoatedCoplanarWaveguide2B.Structure_Number = kintDIFFCOATEDCOPLANARWAVEGUIDE2B
+        _DiffCoatedCoplanarWaveguideWithGround1B.Structure_Number = kintDIFFCOATEDCOPLANARWAVEGUIDEWITHLOWERGND1B
+        _DiffCoatedCoplanarWaveguideWithGround2B.Structure_Number = kintDIFFCOATEDCOPLANARWAVEGUIDEWITHLOWERGND2B
+        _DiffEmbeddedCoplanarStrips1B1A.Structure_Number = kintDIFFEMBEDDEDCOPLANARSTRIPS1B1A
+        _DiffEmbeddedCoplanarStrips2B1A.Structure_Number = kintDIFFEMBEDDEDCOPLANARSTRIPS2B1A
+        _DiffEmbeddedCoplanarStripsWithGround1B1A.Structure_Number = kintDIFFEMBEDDEDCOPLANARSTRIPSWITHLOWERGND1B1A
+        _DiffEmbeddedCoplanarStripsWithGround2B1A.Structure_Number = kintDIFFEMBEDDEDCOPLANARSTRIPSWITHLOWERGND2B1A
+        _DiffEmbeddedCoplanarWaveguide1B1A.Structure_Number = kintDIFFEMBEDDEDCOPLANARWAVEGUIDE1B1A
+        _DiffEmbeddedCoplanarWaveguide2B1A.Structure_Number = kintDIFFEMBEDDEDCOPLANARWAVEGUIDE2B1A
+        _DiffEmbeddedCoplanarWaveguideWithGround1B1A.Structure_Number = kintDIFFEMBEDDEDCOPLANARWAVEGUIDEWITHLOWERGND1B1A
+        _DiffEmbeddedCoplanarWaveguideWithGround2B1A.Structure_Number = kintDIFFEMBEDDEDCOPLANARWAVEGUIDEWITHLOWERGND2B1A
+        _DiffOffsetCoplanarStrips1B1A.Structure_Number = kintDIFFOFFSETCOPLANARSTRIPS1B1A
+        _DiffOffsetCoplanarStrips2B1A.Structure_Number = kintDIFFOFFSETCOPLANARSTRIPS2B1A
+        _DiffOffsetCoplanarStrips1B2A.Structure_Number = kintDIFFOFFSETCOPLANARSTRIPS1B2A
+        _DiffOffsetCoplanarStrips2B2A.Structure_Number = kintDIFFOFFSETCOPLANARSTRIPS2B2A
+        _DiffOffsetCoplanarWaveguide1B1A.Structure_Number = kintDIFFOFFSETCOPLANARWAVEGUIDE1B1A
+        _DiffOffsetCoplanarWaveguide2B1A.Structure_Number = kintDIFFOFFSETCOPLANARWAVEGUIDE2B1A
+        _DiffOffsetCoplanarWaveguide1B2A.Structure_Number = kintDIFFOFFSETCOPLANARWAVEGUIDE1B2A
+        _DiffOffsetCoplanarWaveguide2B2A.Structure_Number = kintDIFFOFFSETCOPLANARWAVEGUIDE2B2A
+        _DiffSurfaceCoplanarStrips1B.Structure_Number = kintDIFFSURFACECOPLANARSTRIPS1B
+        _DiffSurfaceCoplanarStrips2B.Structure_Number = kintDIFFSURFACECOPLANARSTRIPS2B
+        _DiffSurfaceCoplanarStripsWithGround1B.Structure_Number = kintDIFFSURFACECOPLANARSTRIPSWITHLOWERGND1B
+        _DiffSurfaceCoplanarStripsWithGround2B.Structure_Number = kintDIFFSURFACECOPLANARSTRIPSWITHLOWERGND2B
+        _DiffSurfaceCoplanarWaveguide1B.Structure_Number = kintDIFFSURFACECOPLANARWAVEGUIDE1B
+        _DiffSurfaceCoplanarWaveguide2B.Structure_Number = kintDIFFSURFACECOPLANARWAVEGUIDE2B
+        _DiffSurfaceCoplanarWaveguideWithGround1B.Structure_Number = kintDIFFSURFACECOPLANARWAVEGUIDEWITHLOWERGND1B
+        _DiffSurfaceCoplanarWaveguideWithGround2B.Structure_Number = kintDIFFSURFACECOPLANARWAVEGUIDEWITHLOWERGND2B
+        _EdgeCoupledCoatedMicrostrip1B.Structure_Number = kintEDGECOUPLEDCOATEDMICROSTRIP1B
+        _EdgeCoupledCoatedMicrostrip2B.Structure_Number = kintEDGECOUPLEDCOATEDMICROSTRIP2B
+        _EdgeCoupledEmbeddedMicrostrip1B1A.Structure_Number = kintEDGECOUPLEDEMBEDDEDMICROSTRIP1B1A
         ' The 1R variants do not follow the +100 step: 1B1A1R is 128 while 1B1A is 122. Look codes
         ' up in this table rather than working them out from names.
-        _EdgeCoupledEmbeddedMicrostrip1B1A1R.Structure_Number = 128
-        _EdgeCoupledEmbeddedMicrostrip1B2A.Structure_Number = 125
-        _EdgeCoupledEmbeddedMicrostrip1E1B2A.Structure_Number = 165
-        _EdgeCoupledEmbeddedMicrostrip2B1A.Structure_Number = 123
-        _EdgeCoupledEmbeddedMicrostrip2B1A1R.Structure_Number = 129
-        _EdgeCoupledEmbeddedMicrostrip2B2A.Structure_Number = 124
+        _EdgeCoupledEmbeddedMicrostrip1B1A1R.Structure_Number = kintEDGECOUPLEDEMBEDDEDMICROSTRIP1B1A1R
+        _EdgeCoupledEmbeddedMicrostrip1B2A.Structure_Number = kintEDGECOUPLEDEMBEDDEDMICROSTRIP1B2A
+        _EdgeCoupledEmbeddedMicrostrip1E1B2A.Structure_Number = kintEDGECOUPLEDEMBEDDEDMICROSTRIP1E1B2A
+        _EdgeCoupledEmbeddedMicrostrip2B1A.Structure_Number = kintEDGECOUPLEDEMBEDDEDMICROSTRIP2B1A
+        _EdgeCoupledEmbeddedMicrostrip2B1A1R.Structure_Number = kintEDGECOUPLEDEMBEDDEDMICROSTRIP2B1A1R
+        _EdgeCoupledEmbeddedMicrostrip2B2A.Structure_Number = kintEDGECOUPLEDEMBEDDEDMICROSTRIP2B2A
         ' 2B2A1R takes 194, away from the 12x run of the other edge-coupled embedded entries.
-        _EdgeCoupledEmbeddedMicrostrip2B2A1R.Structure_Number = 194
-        _EdgeCoupledOffsetStripline1B1A.Structure_Number = 132
-        _EdgeCoupledOffsetStripline1B1A1R.Structure_Number = 137
-        _EdgeCoupledOffsetStripline1B2A.Structure_Number = 135
-        _EdgeCoupledOffsetStripline1B2A1R.Structure_Number = 139
-        _EdgeCoupledOffsetStripline2B1A.Structure_Number = 133
-        _EdgeCoupledOffsetStripline2B1A1R.Structure_Number = 138
-        _EdgeCoupledOffsetStripline2B2A.Structure_Number = 134
-        _EdgeCoupledOffsetStripline2B2A1R.Structure_Number = 140
-        _EdgeCoupledSurfaceMicrostrip1B.Structure_Number = 111
-        _EdgeCoupledSurfaceMicrostrip2B.Structure_Number = 112
-        _EdgeCoupledEmbeddedMicrostrip1B2A1R.Structure_Number = 127
-        _EdgeCoupledEmbeddedMicrostrip1E1B1A.Structure_Number = 164
-        _EmbeddedCoplanarStrips1B1A.Structure_Number = 822
-        _EmbeddedCoplanarStrips2B1A.Structure_Number = 823
-        _EmbeddedCoplanarStripsWithGround1B1A.Structure_Number = 422
-        _EmbeddedCoplanarStripsWithGround2B1A.Structure_Number = 423
-        _EmbeddedCoplanarWaveguide1B1A.Structure_Number = 622
-        _EmbeddedCoplanarWaveguide2B1A.Structure_Number = 623
-        _EmbeddedCoplanarWaveguideWithGround1B1A.Structure_Number = 222
-        _EmbeddedCoplanarWaveguideWithGround2B1A.Structure_Number = 223
-        _EmbeddedMicrostrip1B1A.Structure_Number = 22
-        _EmbeddedMicrostrip1B2A.Structure_Number = 25
-        _EmbeddedMicrostrip1E1B1A.Structure_Number = 64
-        _EmbeddedMicrostrip1E1B2A.Structure_Number = 65
-        _EmbeddedMicrostrip2B1A.Structure_Number = 23
-        _EmbeddedMicrostrip2B2A.Structure_Number = 24
-        _OffsetCoplanarStrips1B1A.Structure_Number = 432
-        _OffsetCoplanarStrips2B1A.Structure_Number = 433
-        _OffsetCoplanarStrips1B2A.Structure_Number = 434
-        _OffsetCoplanarStrips2B2A.Structure_Number = 435
-        _OffsetCoplanarWaveguide1B1A.Structure_Number = 232
-        _OffsetCoplanarWaveguide2B1A.Structure_Number = 233
-        _OffsetCoplanarWaveguide1B2A.Structure_Number = 234
-        _OffsetCoplanarWaveguide2B2A.Structure_Number = 235
-        _OffsetStripline1B1A.Structure_Number = 32
-        _OffsetStripline1B2A.Structure_Number = 35
-        _OffsetStripline2B1A.Structure_Number = 33
-        _OffsetStripline2B2A.Structure_Number = 34
-        _SurfaceCoplanarStrips1B.Structure_Number = 811
-        _SurfaceCoplanarStrips2B.Structure_Number = 812
-        _SurfaceCoplanarStripsWithGround1B.Structure_Number = 411
-        _SurfaceCoplanarStripsWithGround2B.Structure_Number = 412
-        _SurfaceCoplanarWaveguide1B.Structure_Number = 611
-        _SurfaceCoplanarWaveguide2B.Structure_Number = 612
-        _SurfaceCoplanarWaveguideWithGround1B.Structure_Number = 211
-        _SurfaceCoplanarWaveguideWithGround2B.Structure_Number = 212
-        _SurfaceMicrostrip1B.Structure_Number = 11
-        _SurfaceMicrostrip2B.Structure_Number = 12
-        _DualCoatedMicrostrip1B.Structure_Number = 55
-        _DualCoatedMicrostrip2B.Structure_Number = 56
-        _EdgeCoupledDualCoatedMicrostrip1B.Structure_Number = 155
-        _EdgeCoupledDualCoatedMicrostrip2B.Structure_Number = 156
-        _DualCoatedCoplanarWaveguideWithLowerGnd1B.Structure_Number = 255
-        _DualCoatedCoplanarWaveguideWithLowerGnd2B.Structure_Number = 256
-        _DiffDualCoatedCoplanarWaveguideWithLowerGnd1B.Structure_Number = 355
-        _DiffDualCoatedCoplanarWaveguideWithLowerGnd2B.Structure_Number = 356
-        _DualCoatedCoplanarStripsWithLowerGnd1B.Structure_Number = 455
-        _DualCoatedCoplanarStripsWithLowerGnd2B.Structure_Number = 456
-        _DiffDualCoatedCoplanarStripsWithLowerGnd1B.Structure_Number = 555
-        _DiffDualCoatedCoplanarStripsWithLowerGnd2B.Structure_Number = 556
+        _EdgeCoupledEmbeddedMicrostrip2B2A1R.Structure_Number = kintEDGECOUPLEDEMBEDDEDMICROSTRIP2B2A1R
+        _EdgeCoupledOffsetStripline1B1A.Structure_Number = kintEDGECOUPLEDOFFSETSTRIPLINE1B1A
+        _EdgeCoupledOffsetStripline1B1A1R.Structure_Number = kintEDGECOUPLEDOFFSETSTRIPLINE1B1A1R
+        _EdgeCoupledOffsetStripline1B2A.Structure_Number = kintEDGECOUPLEDOFFSETSTRIPLINE1B2A
+        _EdgeCoupledOffsetStripline1B2A1R.Structure_Number = kintEDGECOUPLEDOFFSETSTRIPLINE1B2A1R
+        _EdgeCoupledOffsetStripline2B1A.Structure_Number = kintEDGECOUPLEDOFFSETSTRIPLINE2B1A
+        _EdgeCoupledOffsetStripline2B1A1R.Structure_Number = kintEDGECOUPLEDOFFSETSTRIPLINE2B1A1R
+        _EdgeCoupledOffsetStripline2B2A.Structure_Number = kintEDGECOUPLEDOFFSETSTRIPLINE2B2A
+        _EdgeCoupledOffsetStripline2B2A1R.Structure_Number = kintEDGECOUPLEDOFFSETSTRIPLINE2B2A1R
+        _EdgeCoupledSurfaceMicrostrip1B.Structure_Number = kintEDGECOUPLEDSURFACEMICROSTRIP1B
+        _EdgeCoupledSurfaceMicrostrip2B.Structure_Number = kintEDGECOUPLEDSURFACEMICROSTRIP2B
+        _EdgeCoupledEmbeddedMicrostrip1B2A1R.Structure_Number = kintEDGECOUPLEDEMBEDDEDMICROSTRIP1B2A1R
+        _EdgeCoupledEmbeddedMicrostrip1E1B1A.Structure_Number = kintEDGECOUPLEDEMBEDDEDMICROSTRIP1E1B1A
+        _EmbeddedCoplanarStrips1B1A.Structure_Number = kintEMBEDDEDCOPLANARSTRIPS1B1A
+        _EmbeddedCoplanarStrips2B1A.Structure_Number = kintEMBEDDEDCOPLANARSTRIPS2B1A
+        _EmbeddedCoplanarStripsWithGround1B1A.Structure_Number = kintEMBEDDEDCOPLANARSTRIPSWITHLOWERGND1B1A
+        _EmbeddedCoplanarStripsWithGround2B1A.Structure_Number = kintEMBEDDEDCOPLANARSTRIPSWITHLOWERGND2B1A
+        _EmbeddedCoplanarWaveguide1B1A.Structure_Number = kintEMBEDDEDCOPLANARWAVEGUIDE1B1A
+        _EmbeddedCoplanarWaveguide2B1A.Structure_Number = kintEMBEDDEDCOPLANARWAVEGUIDE2B1A
+        _EmbeddedCoplanarWaveguideWithGround1B1A.Structure_Number = kintEMBEDDEDCOPLANARWAVEGUIDEWITHLOWERGND1B1A
+        _EmbeddedCoplanarWaveguideWithGround2B1A.Structure_Number = kintEMBEDDEDCOPLANARWAVEGUIDEWITHLOWERGND2B1A
+        _EmbeddedMicrostrip1B1A.Structure_Number = kintEMBEDDEDMICROSTRIP1B1A
+        _EmbeddedMicrostrip1B2A.Structure_Number = kintEMBEDDEDMICROSTRIP1B2A
+        _EmbeddedMicrostrip1E1B1A.Structure_Number = kintEMBEDDEDMICROSTRIP1E1B1A
+        _EmbeddedMicrostrip1E1B2A.Structure_Number = kintEMBEDDEDMICROSTRIP1E1B2A
+        _EmbeddedMicrostrip2B1A.Structure_Number = kintEMBEDDEDMICROSTRIP2B1A
+        _EmbeddedMicrostrip2B2A.Structure_Number = kintEMBEDDEDMICROSTRIP2B2A
+        _OffsetCoplanarStrips1B1A.Structure_Number = kintOFFSETCOPLANARSTRIPS1B1A
+        _OffsetCoplanarStrips2B1A.Structure_Number = kintOFFSETCOPLANARSTRIPS2B1A
+        _OffsetCoplanarStrips1B2A.Structure_Number = kintOFFSETCOPLANARSTRIPS1B2A
+        _OffsetCoplanarStrips2B2A.Structure_Number = kintOFFSETCOPLANARSTRIPS2B2A
+        _OffsetCoplanarWaveguide1B1A.Structure_Number = kintOFFSETCOPLANARWAVEGUIDE1B1A
+        _OffsetCoplanarWaveguide2B1A.Structure_Number = kintOFFSETCOPLANARWAVEGUIDE2B1A
+        _OffsetCoplanarWaveguide1B2A.Structure_Number = kintOFFSETCOPLANARWAVEGUIDE1B2A
+        _OffsetCoplanarWaveguide2B2A.Structure_Number = kintOFFSETCOPLANARWAVEGUIDE2B2A
+        _OffsetStripline1B1A.Structure_Number = kintOFFSETSTRIPLINE1B1A
+        _OffsetStripline1B2A.Structure_Number = kintOFFSETSTRIPLINE1B2A
+        _OffsetStripline2B1A.Structure_Number = kintOFFSETSTRIPLINE2B1A
+        _OffsetStripline2B2A.Structure_Number = kintOFFSETSTRIPLINE2B2A
+        _SurfaceCoplanarStrips1B.Structure_Number = kintSURFACECOPLANARSTRIPS1B
+        _SurfaceCoplanarStrips2B.Structure_Number = kintSURFACECOPLANARSTRIPS2B
+        _SurfaceCoplanarStripsWithGround1B.Structure_Number = kintSURFACECOPLANARSTRIPSWITHLOWERGND1B
+        _SurfaceCoplanarStripsWithGround2B.Structure_Number = kintSURFACECOPLANARSTRIPSWITHLOWERGND2B
+        _SurfaceCoplanarWaveguide1B.Structure_Number = kintSURFACECOPLANARWAVEGUIDE1B
+        _SurfaceCoplanarWaveguide2B.Structure_Number = kintSURFACECOPLANARWAVEGUIDE2B
+        _SurfaceCoplanarWaveguideWithGround1B.Structure_Number = kintSURFACECOPLANARWAVEGUIDEWITHLOWERGND1B
+        _SurfaceCoplanarWaveguideWithGround2B.Structure_Number = kintSURFACECOPLANARWAVEGUIDEWITHLOWERGND2B
+        _SurfaceMicrostrip1B.Structure_Number = kintSURFACEMICROSTRIP1B
+        _SurfaceMicrostrip2B.Structure_Number = kintSURFACEMICROSTRIP2B
+        _DualCoatedMicrostrip1B.Structure_Number = kintDUALCOATEDMICROSTRIP1B
+        _DualCoatedMicrostrip2B.Structure_Number = kintDUALCOATEDMICROSTRIP2B
+        _EdgeCoupledDualCoatedMicrostrip1B.Structure_Number = kintEDGECOUPLEDDUALCOATEDMICROSTRIP1B
+        _EdgeCoupledDualCoatedMicrostrip2B.Structure_Number = kintEDGECOUPLEDDUALCOATEDMICROSTRIP2B
+        _DualCoatedCoplanarWaveguideWithLowerGnd1B.Structure_Number = kintDUALCOATEDCOPLANARWAVEGUIDEWITHLOWERGND1B
+        _DualCoatedCoplanarWaveguideWithLowerGnd2B.Structure_Number = kintDUALCOATEDCOPLANARWAVEGUIDEWITHLOWERGND2B
+        _DiffDualCoatedCoplanarWaveguideWithLowerGnd1B.Structure_Number = kintDIFFDUALCOATEDCOPLANARWAVEGUIDEWITHLOWERGND1B
+        _DiffDualCoatedCoplanarWaveguideWithLowerGnd2B.Structure_Number = kintDIFFDUALCOATEDCOPLANARWAVEGUIDEWITHLOWERGND2B
+        _DualCoatedCoplanarStripsWithLowerGnd1B.Structure_Number = kintDUALCOATEDCOPLANARSTRIPSWITHLOWERGND1B
+        _DualCoatedCoplanarStripsWithLowerGnd2B.Structure_Number = kintDUALCOATEDCOPLANARSTRIPSWITHLOWERGND2B
+        _DiffDualCoatedCoplanarStripsWithLowerGnd1B.Structure_Number = kintDIFFDUALCOATEDCOPLANARSTRIPSWITHLOWERGND1B
+        _DiffDualCoatedCoplanarStripsWithLowerGnd2B.Structure_Number = kintDIFFDUALCOATEDCOPLANARSTRIPSWITHLOWERGND2B
         ' Each Without Gnd edge-coupled code is the grounded edge-coupled code plus 1000: 111
         ' becomes 1111, 122 becomes 1122, 151 becomes 1151.
-        _EdgeCoupledSurfaceMicrostripWithoutGnd1B.Structure_Number = 1111
-        _EdgeCoupledSurfaceMicrostripWithoutGnd2B.Structure_Number = 1112
-        _EdgeCoupledEmbeddedMicrostripWithoutGnd1B1A.Structure_Number = 1122
-        _EdgeCoupledEmbeddedMicrostripWithoutGnd2B1A.Structure_Number = 1123
-        _EdgeCoupledEmbeddedMicrostripWithoutGnd1B2A.Structure_Number = 1125
+        _EdgeCoupledSurfaceMicrostripWithoutGnd1B.Structure_Number = kintEDGECOUPLEDSURFACEMICROSTRIPWITHOUTGND1B
+        _EdgeCoupledSurfaceMicrostripWithoutGnd2B.Structure_Number = kintEDGECOUPLEDSURFACEMICROSTRIPWITHOUTGND2B
+        _EdgeCoupledEmbeddedMicrostripWithoutGnd1B1A.Structure_Number = kintEDGECOUPLEDEMBEDDEDMICROSTRIPWITHOUTGND1B1A
+        _EdgeCoupledEmbeddedMicrostripWithoutGnd2B1A.Structure_Number = kintEDGECOUPLEDEMBEDDEDMICROSTRIPWITHOUTGND2B1A
+        _EdgeCoupledEmbeddedMicrostripWithoutGnd1B2A.Structure_Number = kintEDGECOUPLEDEMBEDDEDMICROSTRIPWITHOUTGND1B2A
         ' The further broadside variants continue the 113x run after 1132 and 1133, and the
         ' Without Gnd broadside entry takes the next code, 1136.
-        _BroadsideStripline1E2S.Structure_Number = 1134
-        _BroadsideStripline1E3S.Structure_Number = 1135
-        _BroadsideStriplineWithoutGnd2S.Structure_Number = 1136
-        _EdgeCoupledCoatedMicrostripWithoutGnd1B.Structure_Number = 1151
-        _EdgeCoupledCoatedMicrostripWithoutGnd2B.Structure_Number = 1152
+        _BroadsideStripline1E2S.Structure_Number = kintBROADSIDESTRIPLINE1E2S
+        _BroadsideStripline1E3S.Structure_Number = kintBROADSIDESTRIPLINE1E3S
+        _BroadsideStriplineWithoutGnd2S.Structure_Number = kintBROADSIDESTRIPLINEWITHOUTGND2S
+        _EdgeCoupledCoatedMicrostripWithoutGnd1B.Structure_Number = kintEDGECOUPLEDCOATEDMICROSTRIPWITHOUTGND1B
+        _EdgeCoupledCoatedMicrostripWithoutGnd2B.Structure_Number = kintEDGECOUPLEDCOATEDMICROSTRIPWITHOUTGND2B
         ' The microcoax pair differs by 10 (1512, 1522), not by the 100 that separates single and
         ' edge-coupled forms elsewhere.
-        _Microcoax1B1A.Structure_Number = 1512
-        _EdgeCoupledMicrocoax1B1A.Structure_Number = 1522
-        _EmbeddedCoplanarWithCutoutGround1B2A.Structure_Number = 8223
-        _OffsetCoplanarWithCutoutGround2B1A.Structure_Number = 8233
-        _OffsetCoplanarWithCutoutGround1B2A.Structure_Number = 8234
-        _OffsetCoplanarWithCutoutGround2B2A.Structure_Number = 8235
-        _CoatedCoplanarWithCutoutGround2B.Structure_Number = 8252
-        _CoatedCoplanarWithCutoutGround3B.Structure_Number = 8253
-        _DiffEmbeddedCoplanarWithCutoutGround1B2A.Structure_Number = 8323
-        _DiffOffsetCoplanarWithCutoutGround2B1A.Structure_Number = 8333
-        _DiffOffsetCoplanarWithCutoutGround1B2A.Structure_Number = 8334
-        _DiffOffsetCoplanarWithCutoutGround2B2A.Structure_Number = 8335
-        _DiffCoatedCoplanarWithCutoutGround2B.Structure_Number = 8352
-        _DiffCoatedCoplanarWithCutoutGround3B.Structure_Number = 8353
+        _Microcoax1B1A.Structure_Number = kintMICROCOAXA1B1A
+        _EdgeCoupledMicrocoax1B1A.Structure_Number = kintEDGECOUPLEDMICROCOAXA1B1A
+        _EmbeddedCoplanarWithCutoutGround1B2A.Structure_Number = kintEMBEDDEDCOPLANARWITHCUTOUTGROUND1B2A
+        _OffsetCoplanarWithCutoutGround2B1A.Structure_Number = kintOFFSETCOPLANARWITHCUTOUTGROUND2B1A
+        _OffsetCoplanarWithCutoutGround1B2A.Structure_Number = kintOFFSETCOPLANARWITHCUTOUTGROUND1B2A
+        _OffsetCoplanarWithCutoutGround2B2A.Structure_Number = kintOFFSETCOPLANARWITHCUTOUTGROUND2B2A
+        _CoatedCoplanarWithCutoutGround2B.Structure_Number = kintCOATEDCOPLANARWITHCUTOUTGROUND2B
+        _CoatedCoplanarWithCutoutGround3B.Structure_Number = kintCOATEDCOPLANARWITHCUTOUTGROUND3B
+        _DiffEmbeddedCoplanarWithCutoutGround1B2A.Structure_Number = kintDIFFEMBEDDEDCOPLANARWITHCUTOUTGROUND1B2A
+        _DiffOffsetCoplanarWithCutoutGround2B1A.Structure_Number = kintDIFFOFFSETCOPLANARWITHCUTOUTGROUND2B1A
+        _DiffOffsetCoplanarWithCutoutGround1B2A.Structure_Number = kintDIFFOFFSETCOPLANARWITHCUTOUTGROUND1B2A
+        _DiffOffsetCoplanarWithCutoutGround2B2A.Structure_Number = kintDIFFOFFSETCOPLANARWITHCUTOUTGROUND2B2A
+        _DiffCoatedCoplanarWithCutoutGround2B.Structure_Number = kintDIFFCOATEDCOPLANARWITHCUTOUTGROUND2B
+        _DiffCoatedCoplanarWithCutoutGround3B.Structure_Number = kintDIFFCOATEDCOPLANARWITHCUTOUTGROUND3B
     End Sub
     ''' <summary>
     ''' Display text for each structure. Each name ends with the same suffix as its field name.
     ''' </summary>
     Private Sub SetStructureNames()
-        _BroadsideStripline2S.Structure_Name = "Broadside Stripline 2S"
-        _BroadsideStripline3S.Structure_Name = "Broadside Stripline 3S"
-        _CoatedCoplanarStrips1B.Structure_Name = "Coated Coplanar Strips 1B"
-        _CoatedCoplanarStrips2B.Structure_Name = "Coated Coplanar Strips 2B"
+        _BroadsideStripline2S.Structure_Name = kstrBROADSIDESTRIPLINE2S
+        _BroadsideStripline3S.Structure_Name = kstrBROADSIDESTRIPLINE3S
+        _CoatedCoplanarStrips1B.Structure_Name = kstrCOATEDCOPLANARSTRIPS1B
+        _CoatedCoplanarStrips2B.Structure_Name = kstrCOATEDCOPLANARSTRIPS2B
         ' Fields named WithGround display as "With Lower GND", not "With Ground".
-        _CoatedCoplanarStripsWithGround1B.Structure_Name = "Coated Coplanar Strips With Lower GND 1B"
-        _CoatedCoplanarStripsWithGround2B.Structure_Name = "Coated Coplanar Strips With Lower GND 2B"
-        _CoatedCoplanarWaveguide1B.Structure_Name = "Coated Coplanar Waveguide 1B"
-        _CoatedCoplanarWaveguide2B.Structure_Name = "Coated Coplanar Waveguide 2B"
-        _CoatedCoplanarWaveguideWithGround1B.Structure_Name = "Coated Coplanar Waveguide With Lower GND 1B"
-        _CoatedCoplanarWaveguideWithGround2B.Structure_Name = "Coated Coplanar Waveguide With Lower GND 2B"
-        _CoatedMicrostrip1B.Structure_Name = "Coated Microstrip 1B"
-        _CoatedMicrostrip2B.Structure_Name = "Coated Microstrip 2B"
-        _DiffCoatedCoplanarStrips1B.Structure_Name = "Diff Coated Coplanar Strips 1B"
-        _DiffCoatedCoplanarStrips2B.Structure_Name = "Diff Coated Coplanar Strips 2B"
-        _DiffCoatedCoplanarStripsWithGround1B.Structure_Name = "Diff Coated Coplanar Strips With Lower GND 1B"
-        _DiffCoatedCoplanarStripsWithGround2B.Structure_Name = "Diff Coated Coplanar Strips With Lower GND 2B"
-        _DiffCoatedCoplanarWaveguide1B.Structure_Name = "Diff Coated Coplanar Waveguide 1B"
-        _DiffCoatedCoplanarWaveguide2B.Structure_Name = "Diff Coated Coplanar Waveguide 2B"
-        _DiffCoatedCoplanarWaveguideWithGround1B.Structure_Name = "Diff Coated Coplanar Waveguide With Lower GND 1B"
-        _DiffCoatedCoplanarWaveguideWithGround2B.Structure_Name = "Diff Coated Coplanar Waveguide With Lower GND 2B"
-        _DiffEmbeddedCoplanarStrips1B1A.Structure_Name = "Diff Embedded Coplanar Strips 1B1A"
-        _DiffEmbeddedCoplanarStrips2B1A.Structure_Name = "Diff Embedded Coplanar Strips 2B1A"
-        _DiffEmbeddedCoplanarStripsWithGround1B1A.Structure_Name = "Diff Embedded Coplanar Strips With Lower GND 1B1A"
-        _DiffEmbeddedCoplanarStripsWithGround2B1A.Structure_Name = "Diff Embedded Coplanar Strips With Lower GND 2B1A"
-        _DiffEmbeddedCoplanarWaveguide1B1A.Structure_Name = "Diff Embedded Coplanar Waveguide 1B1A"
-        _DiffEmbeddedCoplanarWaveguide2B1A.Structure_Name = "Diff Embedded Coplanar Waveguide 2B1A"
-        _DiffEmbeddedCoplanarWaveguideWithGround1B1A.Structure_Name = "Diff Embedded Coplanar Waveguide With Lower GND 1B1A"
-        _DiffEmbeddedCoplanarWaveguideWithGround2B1A.Structure_Name = "Diff Embedded Coplanar Waveguide With Lower GND 2B1A"
-        _DiffOffsetCoplanarStrips1B1A.Structure_Name = "Diff Offset Coplanar Strips 1B1A"
-        _DiffOffsetCoplanarStrips2B1A.Structure_Name = "Diff Offset Coplanar Strips 2B1A"
-        _DiffOffsetCoplanarStrips1B2A.Structure_Name = "Diff Offset Coplanar Strips 1B2A"
-        _DiffOffsetCoplanarStrips2B2A.Structure_Name = "Diff Offset Coplanar Strips 2B2A"
-        _DiffOffsetCoplanarWaveguide1B1A.Structure_Name = "Diff Offset Coplanar Waveguide 1B1A"
-        _DiffOffsetCoplanarWaveguide2B1A.Structure_Name = "Diff Offset Coplanar Waveguide 2B1A"
-        _DiffOffsetCoplanarWaveguide1B2A.Structure_Name = "Diff Offset Coplanar Waveguide 1B2A"
-        _DiffOffsetCoplanarWaveguide2B2A.Structure_Name = "Diff Offset Coplanar Waveguide 2B2A"
-        _DiffSurfaceCoplanarStrips1B.Structure_Name = "Diff Surface Coplanar Strips 1B"
-        _DiffSurfaceCoplanarStrips2B.Structure_Name = "Diff Surface Coplanar Strips 2B"
-        _DiffSurfaceCoplanarStripsWithGround1B.Structure_Name = "Diff Surface Coplanar Strips With Lower GND 1B"
-        _DiffSurfaceCoplanarStripsWithGround2B.Structure_Name = "Diff Surface Coplanar Strips With Lower GND 2B"
-        _DiffSurfaceCoplanarWaveguide1B.Structure_Name = "Diff Surface Coplanar Waveguide 1B"
-        _DiffSurfaceCoplanarWaveguide2B.Structure_Name = "Diff Surface Coplanar Waveguide 2B"
-        _DiffSurfaceCoplanarWaveguideWithGround1B.Structure_Name = "Diff Surface Coplanar Waveguide With Lower GND 1B"
-        _DiffSurfaceCoplanarWaveguideWithGround2B.Structure_Name = "Diff Surface Coplanar Waveguide With Lower GND 2B"
-        _EdgeCoupledCoatedMicrostrip1B.Structure_Name = "Edge Coupled Coated Microstrip 1B"
-        _EdgeCoupledCoatedMicrostrip2B.Structure_Name = "Edge Coupled Coated Microstrip 2B"
-        _EdgeCoupledEmbeddedMicrostrip1B1A.Structure_Name = "Edge Coupled Embedded Microstrip 1B1A"
-        _EdgeCoupledEmbeddedMicrostrip1B1A1R.Structure_Name = "Edge Coupled Embedded Microstrip 1B1A1R"
-        _EdgeCoupledEmbeddedMicrostrip1B2A.Structure_Name = "Edge Coupled Embedded Microstrip 1B2A"
-        _EdgeCoupledEmbeddedMicrostrip1E1B2A.Structure_Name = "Edge Coupled Embedded Microstrip 1E1B2A"
+        _CoatedCoplanarStripsWithGround1B.Structure_Name = kstrCOATEDCOPLANARSTRIPSWITHLOWERGND1B
+        _CoatedCoplanarStripsWithGround2B.Structure_Name = kstrCOATEDCOPLANARSTRIPSWITHLOWERGND2B
+        _CoatedCoplanarWaveguide1B.Structure_Name = kstrCOATEDCOPLANARWAVEGUIDE1B
+        _CoatedCoplanarWaveguide2B.Structure_Name = kstrCOATEDCOPLANARWAVEGUIDE2B
+        _CoatedCoplanarWaveguideWithGround1B.Structure_Name = kstrCOATEDCOPLANARWAVEGUIDEWITHLOWERGND1B
+        _CoatedCoplanarWaveguideWithGround2B.Structure_Name = kstrCOATEDCOPLANARWAVEGUIDEWITHLOWERGND2B
+        _CoatedMicrostrip1B.Structure_Name = kstrCOATEDMICROSTRIP1B
+        _CoatedMicrostrip2B.Structure_Name = kstrCOATEDMICROSTRIP2B
+        _DiffCoatedCoplanarStrips1B.Structure_Name = kstrDIFFCOATEDCOPLANARSTRIPS1B
+        _DiffCoatedCoplanarStrips2B.Structure_Name = kstrDIFFCOATEDCOPLANARSTRIPS2B
+        _DiffCoatedCoplanarStripsWithGround1B.Structure_Name = kstrDIFFCOATEDCOPLANARSTRIPSWITHLOWERGND1B
+        _DiffCoatedCoplanarStripsWithGround2B.Structure_Name = kstrDIFFCOATEDCOPLANARSTRIPSWITHLOWERGND2B
+        _DiffCoatedCoplanarWaveguide1B.Structure_Name = kstrDIFFCOATEDCOPLANARWAVEGUIDE1B
+        _DiffCoatedCoplanarWaveguide2B.Structure_Name = kstrDIFFCOATEDCOPLANARWAVEGUIDE2B
+        _DiffCoatedCoplanarWaveguideWithGround1B.Structure_Name = kstrDIFFCOATEDCOPLANARWAVEGUIDEWITHLOWERGND1B
+        _DiffCoatedCoplanarWaveguideWithGround2B.Structure_Name = kstrDIFFCOATEDCOPLANARWAVEGUIDEWITHLOWERGND2B
+        _DiffEmbeddedCoplanarStrips1B1A.Structure_Name = kstrDIFFEMBEDDEDCOPLANARSTRIPS1B1A
+        _DiffEmbeddedCoplanarStrips2B1A.Structure_Name = kstrDIFFEMBEDDEDCOPLANARSTRIPS2B1A
+        _DiffEmbeddedCoplanarStripsWithGround1B1A.Structure_Name = kstrDIFFEMBEDDEDCOPLANARSTRIPSWITHLOWERGND1B1A
+        _DiffEmbeddedCoplanarStripsWithGround2B1A.Structure_Name = kstrDIFFEMBEDDEDCOPLANARSTRIPSWITHLOWERGND2B1A
+        _DiffEmbeddedCoplanarWaveguide1B1A.Structure_Name = kstrDIFFEMBEDDEDCOPLANARWAVEGUIDE1B1A
+        _DiffEmbeddedCoplanarWaveguide2B1A.Structure_Name = kstrDIFFEMBEDDEDCOPLANARWAVEGUIDE2B1A
+        _DiffEmbeddedCoplanarWaveguideWithGround1B1A.Structure_Name = kstrDIFFEMBEDDEDCOPLANARWAVEGUIDEWITHLOWERGND1B1A
+        _DiffEmbeddedCoplanarWaveguideWithGround2B1A.Structure_Name = kstrDIFFEMBEDDEDCOPLANARWAVEGUIDEWITHLOWERGND2B1A
+        _DiffOffsetCoplanarStrips1B1A.Structure_Name = kstrDIFFOFFSETCOPLANARSTRIPS1B1A
+        _DiffOffsetCoplanarStrips2B1A.Structure_Name = kstrDIFFOFFSETCOPLANARSTRIPS2B1A
+        _DiffOffsetCoplanarStrips1B2A.Structure_Name = kstrDIFFOFFSETCOPLANARSTRIPS1B2A
+        _DiffOffsetCoplanarStrips2B2A.Structure_Name = kstrDIFFOFFSETCOPLANARSTRIPS2B2A
+        _DiffOffsetCoplanarWaveguide1B1A.Structure_Name = kstrDIFFOFFSETCOPLANARWAVEGUIDE1B1A
+        _DiffOffsetCoplanarWaveguide2B1A.Structure_Name = kstrDIFFOFFSETCOPLANARWAVEGUIDE2B1A
+        _DiffOffsetCoplanarWaveguide1B2A.Structure_Name = kstrDIFFOFFSETCOPLANARWAVEGUIDE1B2A
+        _DiffOffsetCoplanarWaveguide2B2A.Structure_Name = kstrDIFFOFFSETCOPLANARWAVEGUIDE2B2A
+        _DiffSurfaceCoplanarStrips1B.Structure_Name = kstrDIFFSURFACECOPLANARSTRIPS1B
+        _DiffSurfaceCoplanarStrips2B.Structure_Name = kstrDIFFSURFACECOPLANARSTRIPS2B
+        _DiffSurfaceCoplanarStripsWithGround1B.Structure_Name = kstrDIFFSURFACECOPLANARSTRIPSWITHLOWERGND1B
+        _DiffSurfaceCoplanarStripsWithGround2B.Structure_Name = kstrDIFFSURFACECOPLANARSTRIPSWITHLOWERGND2B
+        _DiffSurfaceCoplanarWaveguide1B.Structure_Name = kstrDIFFSURFACECOPLANARWAVEGUIDE1B
+        _DiffSurfaceCoplanarWaveguide2B.Structure_Name = kstrDIFFSURFACECOPLANARWAVEGUIDE2B
+        _DiffSurfaceCoplanarWaveguideWithGround1B.Structure_Name = kstrDIFFSURFACECOPLANARWAVEGUIDEWITHLOWERGND1B
+        _DiffSurfaceCoplanarWaveguideWithGround2B.Structure_Name = kstrDIFFSURFACECOPLANARWAVEGUIDEWITHLOWERGND2B
+        _EdgeCoupledCoatedMicrostrip1B.Structure_Name = kstrEDGECOUPLEDCOATEDMICROSTRIP1B
+        _EdgeCoupledCoatedMicrostrip2B.Structure_Name = kstrEDGECOUPLEDCOATEDMICROSTRIP2B
+        _EdgeCoupledEmbeddedMicrostrip1B1A.Structure_Name = kstrEDGECOUPLEDEMBEDDEDMICROSTRIP1B1A
+        _EdgeCoupledEmbeddedMicrostrip1B1A1R.Structure_Name = kstrEDGECOUPLEDEMBEDDEDMICROSTRIP1B1A1R
+        _EdgeCoupledEmbeddedMicrostrip1B2A.Structure_Name = kstrEDGECOUPLEDEMBEDDEDMICROSTRIP1B2A
+        _EdgeCoupledEmbeddedMicrostrip1E1B2A.Structure_Name = kstrEDGECOUPLEDEMBEDDEDMICROSTRIP1E1B2A
 
-        _EdgeCoupledEmbeddedMicrostrip2B1A.Structure_Name = "Edge Coupled Embedded Microstrip 2B1A"
-        _EdgeCoupledEmbeddedMicrostrip2B1A1R.Structure_Name = "Edge Coupled Embedded Microstrip 2B1A1R"
-        _EdgeCoupledEmbeddedMicrostrip2B2A.Structure_Name = "Edge Coupled Embedded Microstrip 2B2A"
-        _EdgeCoupledEmbeddedMicrostrip2B2A1R.Structure_Name = "Edge Coupled Embedded Microstrip 2B2A1R"
-        _EdgeCoupledOffsetStripline1B1A.Structure_Name = "Edge Coupled Offset Stripline 1B1A"
-        _EdgeCoupledOffsetStripline1B1A1R.Structure_Name = "Edge Coupled Offset Stripline 1B1A1R"
-        _EdgeCoupledOffsetStripline1B2A.Structure_Name = "Edge Coupled Offset Stripline 1B2A"
-        _EdgeCoupledOffsetStripline1B2A1R.Structure_Name = "Edge Coupled Offset Stripline 1B2A1R"
-        _EdgeCoupledOffsetStripline2B1A.Structure_Name = "Edge Coupled Offset Stripline 2B1A"
-        _EdgeCoupledOffsetStripline2B1A1R.Structure_Name = "Edge Coupled Offset Stripline 2B1A1R"
-        _EdgeCoupledOffsetStripline2B2A.Structure_Name = "Edge Coupled Offset Stripline 2B2A"
-        _EdgeCoupledOffsetStripline2B2A1R.Structure_Name = "Edge Coupled Offset Stripline 2B2A1R"
-        _EdgeCoupledSurfaceMicrostrip1B.Structure_Name = "Edge Coupled Surface Microstrip 1B"
-        _EdgeCoupledSurfaceMicrostrip2B.Structure_Name = "Edge Coupled Surface Microstrip 2B"
-        _EdgeCoupledEmbeddedMicrostrip1B2A1R.Structure_Name = "Edge Coupled Embedded Microstrip 1B2A1R"
-        _EdgeCoupledEmbeddedMicrostrip1E1B1A.Structure_Name = "Edge Coupled Embedded Microstrip 1E1B1A"
-        _EmbeddedCoplanarStrips1B1A.Structure_Name = "Embedded Coplanar Strips 1B1A"
-        _EmbeddedCoplanarStrips2B1A.Structure_Name = "Embedded Coplanar Strips 2B1A"
-        _EmbeddedCoplanarStripsWithGround1B1A.Structure_Name = "Embedded Coplanar Strips With Lower GND 1B1A"
-        _EmbeddedCoplanarStripsWithGround2B1A.Structure_Name = "Embedded Coplanar Strips With Lower GND 2B1A"
-        _EmbeddedCoplanarWaveguide1B1A.Structure_Name = "Embedded Coplanar Waveguide 1B1A"
-        _EmbeddedCoplanarWaveguide2B1A.Structure_Name = "Embedded Coplanar Waveguide 2B1A"
-        _EmbeddedCoplanarWaveguideWithGround1B1A.Structure_Name = "Embedded Coplanar Waveguide With Lower GND 1B1A"
-        _EmbeddedCoplanarWaveguideWithGround2B1A.Structure_Name = "Embedded Coplanar Waveguide With Lower GND 2B1A"
-        _EmbeddedMicrostrip1B1A.Structure_Name = "Embedded Microstrip 1B1A"
-        _EmbeddedMicrostrip1B2A.Structure_Name = "Embedded Microstrip 1B2A"
-        _EmbeddedMicrostrip1E1B1A.Structure_Name = "Embedded Microstrip 1E1B1A"
-        _EmbeddedMicrostrip1E1B2A.Structure_Name = "Embedded Microstrip 1E1B2A"
-        _EmbeddedMicrostrip2B1A.Structure_Name = "Embedded Microstrip 2B1A"
-        _EmbeddedMicrostrip2B2A.Structure_Name = "Embedded Microstrip 2B2A"
-        _OffsetCoplanarStrips1B1A.Structure_Name = "Offset Coplanar Strips 1B1A"
-        _OffsetCoplanarStrips2B1A.Structure_Name = "Offset Coplanar Strips 2B1A"
-        _OffsetCoplanarStrips1B2A.Structure_Name = "Offset Coplanar Strips 1B2A"
-        _OffsetCoplanarStrips2B2A.Structure_Name = "Offset Coplanar Strips 2B2A"
-        _OffsetCoplanarWaveguide1B1A.Structure_Name = "Offset Coplanar Waveguide 1B1A"
-        _OffsetCoplanarWaveguide2B1A.Structure_Name = "Offset Coplanar Waveguide 2B1A"
-        _OffsetCoplanarWaveguide1B2A.Structure_Name = "Offset Coplanar Waveguide 1B2A"
-        _OffsetCoplanarWaveguide2B2A.Structure_Name = "Offset Coplanar Waveguide 2B2A"
-        _OffsetStripline1B1A.Structure_Name = "Offset Stripline 1B1A"
-        _OffsetStripline1B2A.Structure_Name = "Offset Stripline 1B2A"
-        _OffsetStripline2B1A.Structure_Name = "Offset Stripline 2B1A"
-        _OffsetStripline2B2A.Structure_Name = "Offset Stripline 2B2A"
-        _SurfaceCoplanarStrips1B.Structure_Name = "Surface Coplanar Strips 1B"
-        _SurfaceCoplanarStrips2B.Structure_Name = "Surface Coplanar Strips 2B"
-        _SurfaceCoplanarStripsWithGround1B.Structure_Name = "Surface Coplanar Strips With Lower GND 1B"
-        _SurfaceCoplanarStripsWithGround2B.Structure_Name = "Surface Coplanar Strips With Lower GND 2B"
-        _SurfaceCoplanarWaveguide1B.Structure_Name = "Surface Coplanar Waveguide 1B"
-        _SurfaceCoplanarWaveguide2B.Structure_Name = "Surface Coplanar Waveguide 2B"
-        _SurfaceCoplanarWaveguideWithGround1B.Structure_Name = "Surface Coplanar Waveguide With Lower GND 1B"
-        _SurfaceCoplanarWaveguideWithGround2B.Structure_Name = "Surface Coplanar Waveguide With Lower GND 2B"
-        _SurfaceMicrostrip1B.Structure_Name = "Surface Microstrip 1B"
-        _SurfaceMicrostrip2B.Structure_Name = "Surface Microstrip 2B"
-        _DualCoatedMicrostrip1B.Structure_Name = "Dual Coated Microstrip 1B"
-        _DualCoatedMicrostrip2B.Structure_Name = "Dual Coated Microstrip 2B"
+        _EdgeCoupledEmbeddedMicrostrip2B1A.Structure_Name = kstrEDGECOUPLEDEMBEDDEDMICROSTRIP2B1A
+        _EdgeCoupledEmbeddedMicrostrip2B1A1R.Structure_Name = kstrEDGECOUPLEDEMBEDDEDMICROSTRIP2B1A1R
+        _EdgeCoupledEmbeddedMicrostrip2B2A.Structure_Name = kstrEDGECOUPLEDEMBEDDEDMICROSTRIP2B2A
+        _EdgeCoupledEmbeddedMicrostrip2B2A1R.Structure_Name = kstrEDGECOUPLEDEMBEDDEDMICROSTRIP2B2A1R
+        _EdgeCoupledOffsetStripline1B1A.Structure_Name = kstrEDGECOUPLEDOFFSETSTRIPLINE1B1A
+        _EdgeCoupledOffsetStripline1B1A1R.Structure_Name = kstrEDGECOUPLEDOFFSETSTRIPLINE1B1A1R
+        _EdgeCoupledOffsetStripline1B2A.Structure_Name = kstrEDGECOUPLEDOFFSETSTRIPLINE1B2A
+        _EdgeCoupledOffsetStripline1B2A1R.Structure_Name = kstrEDGECOUPLEDOFFSETSTRIPLINE1B2A1R
+        _EdgeCoupledOffsetStripline2B1A.Structure_Name = kstrEDGECOUPLEDOFFSETSTRIPLINE2B1A
+        _EdgeCoupledOffsetStripline2B1A1R.Structure_Name = kstrEDGECOUPLEDOFFSETSTRIPLINE2B1A1R
+        _EdgeCoupledOffsetStripline2B2A.Structure_Name = kstrEDGECOUPLEDOFFSETSTRIPLINE2B2A
+        _EdgeCoupledOffsetStripline2B2A1R.Structure_Name = kstrEDGECOUPLEDOFFSETSTRIPLINE2B2A1R
+        _EdgeCoupledSurfaceMicrostrip1B.Structure_Name = kstrEDGECOUPLEDSURFACEMICROSTRIP1B
+        _EdgeCoupledSurfaceMicrostrip2B.Structure_Name = kstrEDGECOUPLEDSURFACEMICROSTRIP2B
+        _EdgeCoupledEmbeddedMicrostrip1B2A1R.Structure_Name = kstrEDGECOUPLEDEMBEDDEDMICROSTRIP1B2A1R
+        _EdgeCoupledEmbeddedMicrostrip1E1B1A.Structure_Name = kstrEDGECOUPLEDEMBEDDEDMICROSTRIP1E1B1A
+        _EmbeddedCoplanarStrips1B1A.Structure_Name = kstrEMBEDDEDCOPLANARSTRIPS1B1A
+        _EmbeddedCoplanarStrips2B1A.Structure_Name = kstrEMBEDDEDCOPLANARSTRIPS2B1A
+        _EmbeddedCoplanarStripsWithGround1B1A.Structure_Name = kstrEMBEDDEDCOPLANARSTRIPSWITHLOWERGND1B1A
+        _EmbeddedCoplanarStripsWithGround2B1A.Structure_Name = kstrEMBEDDEDCOPLANARSTRIPSWITHLOWERGND2B1A
+        _EmbeddedCoplanarWaveguide1B1A.Structure_Name = kstrEMBEDDEDCOPLANARWAVEGUIDE1B1A
+        _EmbeddedCoplanarWaveguide2B1A.Structure_Name = kstrEMBEDDEDCOPLANARWAVEGUIDE2B1A
+        _EmbeddedCoplanarWaveguideWithGround1B1A.Structure_Name = kstrEMBEDDEDCOPLANARWAVEGUIDEWITHLOWERGND1B1A
+        _EmbeddedCoplanarWaveguideWithGround2B1A.Structure_Name = kstrEMBEDDEDCOPLANARWAVEGUIDEWITHLOWERGND2B1A
+        _EmbeddedMicrostrip1B1A.Structure_Name = kstrEMBEDDEDMICROSTRIP1B1A
+        _EmbeddedMicrostrip1B2A.Structure_Name = kstrEMBEDDEDMICROSTRIP1B2A
+        _EmbeddedMicrostrip1E1B1A.Structure_Name = kstrEMBEDDEDMICROSTRIP1E1B1A
+        _EmbeddedMicrostrip1E1B2A.Structure_Name = kstrEMBEDDEDMICROSTRIP1E1B2A
+        _EmbeddedMicrostrip2B1A.Structure_Name = kstrEMBEDDEDMICROSTRIP2B1A
+        _EmbeddedMicrostrip2B2A.Structure_Name = kstrEMBEDDEDMICROSTRIP2B2A
+        _OffsetCoplanarStrips1B1A.Structure_Name = kstrOFFSETCOPLANARSTRIPS1B1A
+        _OffsetCoplanarStrips2B1A.Structure_Name = kstrOFFSETCOPLANARSTRIPS2B1A
+        _OffsetCoplanarStrips1B2A.Structure_Name = kstrOFFSETCOPLANARSTRIPS1B2A
+        _OffsetCoplanarStrips2B2A.Structure_Name = kstrOFFSETCOPLANARSTRIPS2B2A
+        _OffsetCoplanarWaveguide1B1A.Structure_Name = kstrOFFSETCOPLANARWAVEGUIDE1B1A
+        _OffsetCoplanarWaveguide2B1A.Structure_Name = kstrOFFSETCOPLANARWAVEGUIDE2B1A
+        _OffsetCoplanarWaveguide1B2A.Structure_Name = kstrOFFSETCOPLANARWAVEGUIDE1B2A
+        _OffsetCoplanarWaveguide2B2A.Structure_Name = kstrOFFSETCOPLANARWAVEGUIDE2B2A
+        _OffsetStripline1B1A.Structure_Name = kstrOFFSETSTRIPLINE1B1A
+        _OffsetStripline1B2A.Structure_Name = kstrOFFSETSTRIPLINE1B2A
+        _OffsetStripline2B1A.Structure_Name = kstrOFFSETSTRIPLINE2B1A
+        _OffsetStripline2B2A.Structure_Name = kstrOFFSETSTRIPLINE2B2A
+        _SurfaceCoplanarStrips1B.Structure_Name = kstrSURFACECOPLANARSTRIPS1B
+        _SurfaceCoplanarStrips2B.Structure_Name = kstrSURFACECOPLANARSTRIPS2B
+        _SurfaceCoplanarStripsWithGround1B.Structure_Name = kstrSURFACECOPLANARSTRIPSWITHLOWERGND1B
+        _SurfaceCoplanarStripsWithGround2B.Structure_Name = kstrSURFACECOPLANARSTRIPSWITHLOWERGND2B
+        _SurfaceCoplanarWaveguide1B.Structure_Name = kstrSURFACECOPLANARWAVEGUIDE1B
+        _SurfaceCoplanarWaveguide2B.Structure_Name = kstrSURFACECOPLANARWAVEGUIDE2B
+        _SurfaceCoplanarWaveguideWithGround1B.Structure_Name = kstrSURFACECOPLANARWAVEGUIDEWITHLOWERGND1B
+        _SurfaceCoplanarWaveguideWithGround2B.Structure_Name = kstrSURFACECOPLANARWAVEGUIDEWITHLOWERGND2B
+        _SurfaceMicrostrip1B.Structure_Name = kstrSURFACEMICROSTRIP1B
+        _SurfaceMicrostrip2B.Structure_Name = kstrSURFACEMICROSTRIP2B
+        _DualCoatedMicrostrip1B.Structure_Name = kstrDUALCOATEDMICROSTRIP1B
+        _DualCoatedMicrostrip2B.Structure_Name = kstrDUALCOATEDMICROSTRIP2B
 
-        _EdgeCoupledDualCoatedMicrostrip1B.Structure_Name = "Edge Coupled Dual Coated Microstrip 1B"
-        _EdgeCoupledDualCoatedMicrostrip2B.Structure_Name = "Edge Coupled Dual Coated Microstrip 2B"
+        _EdgeCoupledDualCoatedMicrostrip1B.Structure_Name = kstrEDGECOUPLEDDUALCOATEDMICROSTRIP1B
+        _EdgeCoupledDualCoatedMicrostrip2B.Structure_Name = kstrEDGECOUPLEDDUALCOATEDMICROSTRIP2B
         ' The Dual Coated entries are written "With Lower Gnd", where the earlier entries use
         ' "GND". The strings differ in letter case, so an exact string comparison treats the two
         ' spellings as different.
-        _DualCoatedCoplanarWaveguideWithLowerGnd1B.Structure_Name = "Dual Coated Coplanar Waveguide With Lower Gnd 1B"
-        _DualCoatedCoplanarWaveguideWithLowerGnd2B.Structure_Name = "Dual Coated Coplanar Waveguide With Lower Gnd 2B"
-        _DiffDualCoatedCoplanarWaveguideWithLowerGnd1B.Structure_Name = "Diff Dual Coated Coplanar Waveguide With Lower Gnd 1B"
-        _DiffDualCoatedCoplanarWaveguideWithLowerGnd2B.Structure_Name = "Diff Dual Coated Coplanar Waveguide With Lower Gnd 2B"
-        _DualCoatedCoplanarStripsWithLowerGnd1B.Structure_Name = "Dual Coated Coplanar Strips With Lower Gnd 1B"
-        _DualCoatedCoplanarStripsWithLowerGnd2B.Structure_Name = "Dual Coated Coplanar Strips With Lower Gnd 2B"
-        _DiffDualCoatedCoplanarStripsWithLowerGnd1B.Structure_Name = "Diff Dual Coated Coplanar Strips With Lower Gnd 1B"
-        _DiffDualCoatedCoplanarStripsWithLowerGnd2B.Structure_Name = "Diff Dual Coated Coplanar Strips With Lower Gnd 2B"
+        _DualCoatedCoplanarWaveguideWithLowerGnd1B.Structure_Name = kstrDUALCOATEDCOPLANARWAVEGUIDEWITHLOWERGND1B
+        _DualCoatedCoplanarWaveguideWithLowerGnd2B.Structure_Name = kstrDUALCOATEDCOPLANARWAVEGUIDEWITHLOWERGND2B
+        _DiffDualCoatedCoplanarWaveguideWithLowerGnd1B.Structure_Name = kstrDIFFDUALCOATEDCOPLANARWAVEGUIDEWITHLOWERGND1B
+        _DiffDualCoatedCoplanarWaveguideWithLowerGnd2B.Structure_Name = kstrDIFFDUALCOATEDCOPLANARWAVEGUIDEWITHLOWERGND2B
+        _DualCoatedCoplanarStripsWithLowerGnd1B.Structure_Name = kstrDUALCOATEDCOPLANARSTRIPSWITHLOWERGND1B
+        _DualCoatedCoplanarStripsWithLowerGnd2B.Structure_Name = kstrDUALCOATEDCOPLANARSTRIPSWITHLOWERGND2B
+        _DiffDualCoatedCoplanarStripsWithLowerGnd1B.Structure_Name = kstrDIFFDUALCOATEDCOPLANARSTRIPSWITHLOWERGND1B
+        _DiffDualCoatedCoplanarStripsWithLowerGnd2B.Structure_Name = kstrDIFFDUALCOATEDCOPLANARSTRIPSWITHLOWERGND2B
 
-        _EdgeCoupledSurfaceMicrostripWithoutGnd1B.Structure_Name = "Edge Coupled Surface Microstrip Without Gnd 1B"
-        _EdgeCoupledSurfaceMicrostripWithoutGnd2B.Structure_Name = "Edge Coupled Surface Microstrip Without Gnd 2B"
-        _EdgeCoupledEmbeddedMicrostripWithoutGnd1B1A.Structure_Name = "Edge Coupled Embedded Microstrip Without Gnd 1B1A"
-        _EdgeCoupledEmbeddedMicrostripWithoutGnd2B1A.Structure_Name = "Edge Coupled Embedded Microstrip Without Gnd 2B1A"
-        _EdgeCoupledEmbeddedMicrostripWithoutGnd1B2A.Structure_Name = "Edge Coupled Embedded Microstrip Without Gnd 1B2A"
-        _BroadsideStripline1E2S.Structure_Name = "Broadside Stripline 1E2S"
-        _BroadsideStripline1E3S.Structure_Name = "Broadside Stripline 1E3S"
-        _BroadsideStriplineWithoutGnd2S.Structure_Name = "Broadside Stripline Without Gnd 2S"
+        _EdgeCoupledSurfaceMicrostripWithoutGnd1B.Structure_Name = kstrEDGECOUPLEDSURFACEMICROSTRIPWITHOUTGND1B
+        _EdgeCoupledSurfaceMicrostripWithoutGnd2B.Structure_Name = kstrEDGECOUPLEDSURFACEMICROSTRIPWITHOUTGND2B
+        _EdgeCoupledEmbeddedMicrostripWithoutGnd1B1A.Structure_Name = kstrEDGECOUPLEDEMBEDDEDMICROSTRIPWITHOUTGND1B1A
+        _EdgeCoupledEmbeddedMicrostripWithoutGnd2B1A.Structure_Name = kstrEDGECOUPLEDEMBEDDEDMICROSTRIPWITHOUTGND2B1A
+        _EdgeCoupledEmbeddedMicrostripWithoutGnd1B2A.Structure_Name = kstrEDGECOUPLEDEMBEDDEDMICROSTRIPWITHOUTGND1B2A
+        _BroadsideStripline1E2S.Structure_Name = kstrBROADSIDESTRIPLINE1E2S
+        _BroadsideStripline1E3S.Structure_Name = kstrBROADSIDESTRIPLINE1E3S
+        _BroadsideStriplineWithoutGnd2S.Structure_Name = kstrBROADSIDESTRIPLINEWITHOUTGND2S
 
-        _EdgeCoupledCoatedMicrostripWithoutGnd1B.Structure_Name = "Edge Coupled Coated Microstrip Without Gnd 1B"
-        _EdgeCoupledCoatedMicrostripWithoutGnd2B.Structure_Name = "Edge Coupled Coated Microstrip Without Gnd 2B"
+        _EdgeCoupledCoatedMicrostripWithoutGnd1B.Structure_Name = kstrEDGECOUPLEDCOATEDMICROSTRIPWITHOUTGND1B
+        _EdgeCoupledCoatedMicrostripWithoutGnd2B.Structure_Name = kstrEDGECOUPLEDCOATEDMICROSTRIPWITHOUTGND2B
 
-        _Microcoax1B1A.Structure_Name = "Microcoax 1B1A"
-        _EdgeCoupledMicrocoax1B1A.Structure_Name = "Edge Coupled Microcoax 1B1A"
+        _Microcoax1B1A.Structure_Name = kstrMICROCOAXA1B1A
+        _EdgeCoupledMicrocoax1B1A.Structure_Name = kstrEDGECOUPLEDMICROCOAXA1B1A
 
-        _EmbeddedCoplanarWithCutoutGround1B2A.Structure_Name = "Embedded Coplanar With Cutout Ground 1B2A"
-        _OffsetCoplanarWithCutoutGround2B1A.Structure_Name = "Offset Coplanar With Cutout Ground 2B1A"
-        _OffsetCoplanarWithCutoutGround1B2A.Structure_Name = "Offset Coplanar With Cutout Ground 1B2A"
-        _OffsetCoplanarWithCutoutGround2B2A.Structure_Name = "Offset Coplanar With Cutout Ground 2B2A"
-        _CoatedCoplanarWithCutoutGround2B.Structure_Name = "Coated Coplanar With Cutout Ground 2B"
-        _CoatedCoplanarWithCutoutGround3B.Structure_Name = "Coated Coplanar With Cutout Ground 3B"
+        _EmbeddedCoplanarWithCutoutGround1B2A.Structure_Name = kstrEMBEDDEDCOPLANARWITHCUTOUTGROUND1B2A
+        _OffsetCoplanarWithCutoutGround2B1A.Structure_Name = kstrOFFSETCOPLANARWITHCUTOUTGROUND2B1A
+        _OffsetCoplanarWithCutoutGround1B2A.Structure_Name = kstrOFFSETCOPLANARWITHCUTOUTGROUND1B2A
+        _OffsetCoplanarWithCutoutGround2B2A.Structure_Name = kstrOFFSETCOPLANARWITHCUTOUTGROUND2B2A
+        _CoatedCoplanarWithCutoutGround2B.Structure_Name = kstrCOATEDCOPLANARWITHCUTOUTGROUND2B
+        _CoatedCoplanarWithCutoutGround3B.Structure_Name = kstrCOATEDCOPLANARWITHCUTOUTGROUND3B
 
-        _DiffEmbeddedCoplanarWithCutoutGround1B2A.Structure_Name = "Diff Embedded Coplanar With Cutout Ground 1B2A"
-        _DiffOffsetCoplanarWithCutoutGround2B1A.Structure_Name = "Diff Offset Coplanar With Cutout Ground 2B1A"
-        _DiffOffsetCoplanarWithCutoutGround1B2A.Structure_Name = "Diff Offset Coplanar With Cutout Ground 1B2A"
-        _DiffOffsetCoplanarWithCutoutGround2B2A.Structure_Name = "Diff Offset Coplanar With Cutout Ground 2B2A"
-        _DiffCoatedCoplanarWithCutoutGround2B.Structure_Name = "Diff Coated Coplanar With Cutout Ground 2B"
-        _DiffCoatedCoplanarWithCutoutGround3B.Structure_Name = "Diff Coated Coplanar With Cutout Ground 3B"
+        _DiffEmbeddedCoplanarWithCutoutGround1B2A.Structure_Name = kstrDIFFEMBEDDEDCOPLANARWITHCUTOUTGROUND1B2A
+        _DiffOffsetCoplanarWithCutoutGround2B1A.Structure_Name = kstrDIFFOFFSETCOPLANARWITHCUTOUTGROUND2B1A
+        _DiffOffsetCoplanarWithCutoutGround1B2A.Structure_Name = kstrDIFFOFFSETCOPLANARWITHCUTOUTGROUND1B2A
+        _DiffOffsetCoplanarWithCutoutGround2B2A.Structure_Name = kstrDIFFOFFSETCOPLANARWITHCUTOUTGROUND2B2A
+        _DiffCoatedCoplanarWithCutoutGround2B.Structure_Name = kstrDIFFCOATEDCOPLANARWITHCUTOUTGROUND2B
+        _DiffCoatedCoplanarWithCutoutGround3B.Structure_Name = kstrDIFFCOATEDCOPLANARWITHCUTOUTGROUND3B
     End Sub
     ''' <summary>
     ''' Main type for each structure. Single-ended coplanar families take SingleEndedCoplanarStrips
@@ -825,299 +825,298 @@ Public Class CStructuresMain
     ''' negative value, does not throw and does not return Nothing; it gets a fresh CStructure from
     ''' Case Else.
     ''' </summary>
-    Public Function GetStructureObjByNumber(ByVal p_strStructureNumber As Integer) As CStructure
+    Public Function GetStructureObjByNumber(ByVal p_intStructureNumber As Integer) As CStructure
         Dim structureret As New CStructure
 
         ' Select Case takes the first matching Case, so a code listed twice would make the later
-        ' entry unreachable. Case order has no other effect; 452 coming before 451 changes
-        ' nothing. This table repeats SetStructureNumbers by hand, so changing a code there
-        ' without changing it here breaks the lookup for that structure.
-        Select Case p_strStructureNumber
-            Case 1132
+        ' entry unreachable. Case order has no other effect. This table repeats SetStructureNumbers
+        ' with the same constants, so a structure left out here cannot be looked up by its code.
+        Select Case p_intStructureNumber
+            Case kintBROADSIDESTRIPLINE2S
                 structureret = _BroadsideStripline2S
-            Case 1133
+            Case kintBROADSIDESTRIPLINE3S
                 structureret = _BroadsideStripline3S
-            Case 851
+            Case kintCOATEDCOPLANARSTRIPS1B
                 structureret = _CoatedCoplanarStrips1B
-            Case 852
+            Case kintCOATEDCOPLANARSTRIPS2B
                 structureret = _CoatedCoplanarStrips2B
-            Case 452
+            Case kintCOATEDCOPLANARSTRIPSWITHLOWERGND2B
                 structureret = _CoatedCoplanarStripsWithGround2B
-            Case 451
+            Case kintCOATEDCOPLANARSTRIPSWITHLOWERGND1B
                 structureret = _CoatedCoplanarStripsWithGround1B
-            Case 651
+            Case kintCOATEDCOPLANARWAVEGUIDE1B
                 structureret = _CoatedCoplanarWaveguide1B
-            Case 652
+            Case kintCOATEDCOPLANARWAVEGUIDE2B
                 structureret = _CoatedCoplanarWaveguide2B
-            Case 251
+            Case kintCOATEDCOPLANARWAVEGUIDEWITHLOWERGND1B
                 structureret = _CoatedCoplanarWaveguideWithGround1B
-            Case 252
+            Case kintCOATEDCOPLANARWAVEGUIDEWITHLOWERGND2B
                 structureret = _CoatedCoplanarWaveguideWithGround2B
-            Case 51
+            Case kintCOATEDMICROSTRIP1B
                 structureret = _CoatedMicrostrip1B
-            Case 52
+            Case kintCOATEDMICROSTRIP2B
                 structureret = _CoatedMicrostrip2B
-            Case 951
+            Case kintDIFFCOATEDCOPLANARSTRIPS1B
                 structureret = _DiffCoatedCoplanarStrips1B
-            Case 952
+            Case kintDIFFCOATEDCOPLANARSTRIPS2B
                 structureret = _DiffCoatedCoplanarStrips2B
-            Case 551
+            Case kintDIFFCOATEDCOPLANARSTRIPSWITHLOWERGND1B
                 structureret = _DiffCoatedCoplanarStripsWithGround1B
-            Case 552
+            Case kintDIFFCOATEDCOPLANARSTRIPSWITHLOWERGND2B
                 structureret = _DiffCoatedCoplanarStripsWithGround2B
-            Case 751
+            Case kintDIFFCOATEDCOPLANARWAVEGUIDE1B
                 structureret = _DiffCoatedCoplanarWaveguide1B
-            Case 752
+            Case kintDIFFCOATEDCOPLANARWAVEGUIDE2B
                 structureret = _DiffCoatedCoplanarWaveguide2B
-            Case 351
+            Case kintDIFFCOATEDCOPLANARWAVEGUIDEWITHLOWERGND1B
                 structureret = _DiffCoatedCoplanarWaveguideWithGround1B
-            Case 352
+            Case kintDIFFCOATEDCOPLANARWAVEGUIDEWITHLOWERGND2B
                 structureret = _DiffCoatedCoplanarWaveguideWithGround2B
-            Case 922
+            Case kintDIFFEMBEDDEDCOPLANARSTRIPS1B1A
                 structureret = _DiffEmbeddedCoplanarStrips1B1A
-            Case 923
+            Case kintDIFFEMBEDDEDCOPLANARSTRIPS2B1A
                 structureret = _DiffEmbeddedCoplanarStrips2B1A
-            Case 522
+            Case kintDIFFEMBEDDEDCOPLANARSTRIPSWITHLOWERGND1B1A
                 structureret = _DiffEmbeddedCoplanarStripsWithGround1B1A
-            Case 523
+            Case kintDIFFEMBEDDEDCOPLANARSTRIPSWITHLOWERGND2B1A
                 structureret = _DiffEmbeddedCoplanarStripsWithGround2B1A
-            Case 722
+            Case kintDIFFEMBEDDEDCOPLANARWAVEGUIDE1B1A
                 structureret = _DiffEmbeddedCoplanarWaveguide1B1A
-            Case 723
+            Case kintDIFFEMBEDDEDCOPLANARWAVEGUIDE2B1A
                 structureret = _DiffEmbeddedCoplanarWaveguide2B1A
-            Case 322
+            Case kintDIFFEMBEDDEDCOPLANARWAVEGUIDEWITHLOWERGND1B1A
                 structureret = _DiffEmbeddedCoplanarWaveguideWithGround1B1A
-            Case 323
+            Case kintDIFFEMBEDDEDCOPLANARWAVEGUIDEWITHLOWERGND2B1A
                 structureret = _DiffEmbeddedCoplanarWaveguideWithGround2B1A
-            Case 532
+            Case kintDIFFOFFSETCOPLANARSTRIPS1B1A
                 structureret = _DiffOffsetCoplanarStrips1B1A
-            Case 533
+            Case kintDIFFOFFSETCOPLANARSTRIPS2B1A
                 structureret = _DiffOffsetCoplanarStrips2B1A
-            Case 534
+            Case kintDIFFOFFSETCOPLANARSTRIPS1B2A
                 structureret = _DiffOffsetCoplanarStrips1B2A
-            Case 535
+            Case kintDIFFOFFSETCOPLANARSTRIPS2B2A
                 structureret = _DiffOffsetCoplanarStrips2B2A
-            Case 332
+            Case kintDIFFOFFSETCOPLANARWAVEGUIDE1B1A
                 structureret = _DiffOffsetCoplanarWaveguide1B1A
-            Case 333
+            Case kintDIFFOFFSETCOPLANARWAVEGUIDE2B1A
                 structureret = _DiffOffsetCoplanarWaveguide2B1A
-            Case 334
+            Case kintDIFFOFFSETCOPLANARWAVEGUIDE1B2A
                 structureret = _DiffOffsetCoplanarWaveguide1B2A
-            Case 335
+            Case kintDIFFOFFSETCOPLANARWAVEGUIDE2B2A
                 structureret = _DiffOffsetCoplanarWaveguide2B2A
-            Case 911
+            Case kintDIFFSURFACECOPLANARSTRIPS1B
                 structureret = _DiffSurfaceCoplanarStrips1B
-            Case 912
+            Case kintDIFFSURFACECOPLANARSTRIPS2B
                 structureret = _DiffSurfaceCoplanarStrips2B
-            Case 511
+            Case kintDIFFSURFACECOPLANARSTRIPSWITHLOWERGND1B
                 structureret = _DiffSurfaceCoplanarStripsWithGround1B
-            Case 512
+            Case kintDIFFSURFACECOPLANARSTRIPSWITHLOWERGND2B
                 structureret = _DiffSurfaceCoplanarStripsWithGround2B
-            Case 711
+            Case kintDIFFSURFACECOPLANARWAVEGUIDE1B
                 structureret = _DiffSurfaceCoplanarWaveguide1B
-            Case 712
+            Case kintDIFFSURFACECOPLANARWAVEGUIDE2B
                 structureret = _DiffSurfaceCoplanarWaveguide2B
-            Case 311
+            Case kintDIFFSURFACECOPLANARWAVEGUIDEWITHLOWERGND1B
                 structureret = _DiffSurfaceCoplanarWaveguideWithGround1B
-            Case 312
+            Case kintDIFFSURFACECOPLANARWAVEGUIDEWITHLOWERGND2B
                 structureret = _DiffSurfaceCoplanarWaveguideWithGround2B
-            Case 151
+            Case kintEDGECOUPLEDCOATEDMICROSTRIP1B
                 structureret = _EdgeCoupledCoatedMicrostrip1B
-            Case 152
+            Case kintEDGECOUPLEDCOATEDMICROSTRIP2B
                 structureret = _EdgeCoupledCoatedMicrostrip2B
-            Case 122
+            Case kintEDGECOUPLEDEMBEDDEDMICROSTRIP1B1A
                 structureret = _EdgeCoupledEmbeddedMicrostrip1B1A
-            Case 128
+            Case kintEDGECOUPLEDEMBEDDEDMICROSTRIP1B1A1R
                 structureret = _EdgeCoupledEmbeddedMicrostrip1B1A1R
 
-            Case 125
+            Case kintEDGECOUPLEDEMBEDDEDMICROSTRIP1B2A
                 structureret = _EdgeCoupledEmbeddedMicrostrip1B2A
-            Case 165
+            Case kintEDGECOUPLEDEMBEDDEDMICROSTRIP1E1B2A
                 structureret = _EdgeCoupledEmbeddedMicrostrip1E1B2A
 
-            Case 123
+            Case kintEDGECOUPLEDEMBEDDEDMICROSTRIP2B1A
                 structureret = _EdgeCoupledEmbeddedMicrostrip2B1A
-            Case 129
+            Case kintEDGECOUPLEDEMBEDDEDMICROSTRIP2B1A1R
                 structureret = _EdgeCoupledEmbeddedMicrostrip2B1A1R
-            Case 124
+            Case kintEDGECOUPLEDEMBEDDEDMICROSTRIP2B2A
                 structureret = _EdgeCoupledEmbeddedMicrostrip2B2A
-            Case 194
+            Case kintEDGECOUPLEDEMBEDDEDMICROSTRIP2B2A1R
                 structureret = _EdgeCoupledEmbeddedMicrostrip2B2A1R
-            Case 132
+            Case kintEDGECOUPLEDOFFSETSTRIPLINE1B1A
                 structureret = _EdgeCoupledOffsetStripline1B1A
-            Case 137
+            Case kintEDGECOUPLEDOFFSETSTRIPLINE1B1A1R
                 structureret = _EdgeCoupledOffsetStripline1B1A1R
-            Case 135
+            Case kintEDGECOUPLEDOFFSETSTRIPLINE1B2A
                 structureret = _EdgeCoupledOffsetStripline1B2A
-            Case 139
+            Case kintEDGECOUPLEDOFFSETSTRIPLINE1B2A1R
                 structureret = _EdgeCoupledOffsetStripline1B2A1R
-            Case 133
+            Case kintEDGECOUPLEDOFFSETSTRIPLINE2B1A
                 structureret = _EdgeCoupledOffsetStripline2B1A
-            Case 138
+            Case kintEDGECOUPLEDOFFSETSTRIPLINE2B1A1R
                 structureret = _EdgeCoupledOffsetStripline2B1A1R
-            Case 134
+            Case kintEDGECOUPLEDOFFSETSTRIPLINE2B2A
                 structureret = _EdgeCoupledOffsetStripline2B2A
-            Case 140
+            Case kintEDGECOUPLEDOFFSETSTRIPLINE2B2A1R
                 structureret = _EdgeCoupledOffsetStripline2B2A1R
-            Case 111
+            Case kintEDGECOUPLEDSURFACEMICROSTRIP1B
                 structureret = _EdgeCoupledSurfaceMicrostrip1B
-            Case 112
+            Case kintEDGECOUPLEDSURFACEMICROSTRIP2B
                 structureret = _EdgeCoupledSurfaceMicrostrip2B
-            Case 127
+            Case kintEDGECOUPLEDEMBEDDEDMICROSTRIP1B2A1R
                 structureret = _EdgeCoupledEmbeddedMicrostrip1B2A1R
-            Case 164
+            Case kintEDGECOUPLEDEMBEDDEDMICROSTRIP1E1B1A
                 structureret = _EdgeCoupledEmbeddedMicrostrip1E1B1A
-            Case 822
+            Case kintEMBEDDEDCOPLANARSTRIPS1B1A
                 structureret = _EmbeddedCoplanarStrips1B1A
-            Case 823
+            Case kintEMBEDDEDCOPLANARSTRIPS2B1A
                 structureret = _EmbeddedCoplanarStrips2B1A
-            Case 422
+            Case kintEMBEDDEDCOPLANARSTRIPSWITHLOWERGND1B1A
                 structureret = _EmbeddedCoplanarStripsWithGround1B1A
-            Case 423
+            Case kintEMBEDDEDCOPLANARSTRIPSWITHLOWERGND2B1A
                 structureret = _EmbeddedCoplanarStripsWithGround2B1A
-            Case 622
+            Case kintEMBEDDEDCOPLANARWAVEGUIDE1B1A
                 structureret = _EmbeddedCoplanarWaveguide1B1A
-            Case 623
+            Case kintEMBEDDEDCOPLANARWAVEGUIDE2B1A
                 structureret = _EmbeddedCoplanarWaveguide2B1A
-            Case 222
+            Case kintEMBEDDEDCOPLANARWAVEGUIDEWITHLOWERGND1B1A
                 structureret = _EmbeddedCoplanarWaveguideWithGround1B1A
-            Case 223
+            Case kintEMBEDDEDCOPLANARWAVEGUIDEWITHLOWERGND2B1A
                 structureret = _EmbeddedCoplanarWaveguideWithGround2B1A
-            Case 22
+            Case kintEMBEDDEDMICROSTRIP1B1A
                 structureret = _EmbeddedMicrostrip1B1A
-            Case 25
+            Case kintEMBEDDEDMICROSTRIP1B2A
                 structureret = _EmbeddedMicrostrip1B2A
-            Case 64
+            Case kintEMBEDDEDMICROSTRIP1E1B1A
                 structureret = _EmbeddedMicrostrip1E1B1A
-            Case 65
+            Case kintEMBEDDEDMICROSTRIP1E1B2A
                 structureret = _EmbeddedMicrostrip1E1B2A
-            Case 23
+            Case kintEMBEDDEDMICROSTRIP2B1A
                 structureret = _EmbeddedMicrostrip2B1A
-            Case 24
+            Case kintEMBEDDEDMICROSTRIP2B2A
                 structureret = _EmbeddedMicrostrip2B2A
-            Case 432
+            Case kintOFFSETCOPLANARSTRIPS1B1A
                 structureret = _OffsetCoplanarStrips1B1A
-            Case 433
+            Case kintOFFSETCOPLANARSTRIPS2B1A
                 structureret = _OffsetCoplanarStrips2B1A
-            Case 434
+            Case kintOFFSETCOPLANARSTRIPS1B2A
                 structureret = _OffsetCoplanarStrips1B2A
-            Case 435
+            Case kintOFFSETCOPLANARSTRIPS2B2A
                 structureret = _OffsetCoplanarStrips2B2A
-            Case 232
+            Case kintOFFSETCOPLANARWAVEGUIDE1B1A
                 structureret = _OffsetCoplanarWaveguide1B1A
-            Case 233
+            Case kintOFFSETCOPLANARWAVEGUIDE2B1A
                 structureret = _OffsetCoplanarWaveguide2B1A
-            Case 234
+            Case kintOFFSETCOPLANARWAVEGUIDE1B2A
                 structureret = _OffsetCoplanarWaveguide1B2A
-            Case 235
+            Case kintOFFSETCOPLANARWAVEGUIDE2B2A
                 structureret = _OffsetCoplanarWaveguide2B2A
-            Case 32
+            Case kintOFFSETSTRIPLINE1B1A
                 structureret = _OffsetStripline1B1A
-            Case 35
+            Case kintOFFSETSTRIPLINE1B2A
                 structureret = _OffsetStripline1B2A
-            Case 33
+            Case kintOFFSETSTRIPLINE2B1A
                 structureret = _OffsetStripline2B1A
-            Case 34
+            Case kintOFFSETSTRIPLINE2B2A
                 structureret = _OffsetStripline2B2A
-            Case 811
+            Case kintSURFACECOPLANARSTRIPS1B
                 structureret = _SurfaceCoplanarStrips1B
-            Case 812
+            Case kintSURFACECOPLANARSTRIPS2B
                 structureret = _SurfaceCoplanarStrips2B
-            Case 411
+            Case kintSURFACECOPLANARSTRIPSWITHLOWERGND1B
                 structureret = _SurfaceCoplanarStripsWithGround1B
-            Case 412
+            Case kintSURFACECOPLANARSTRIPSWITHLOWERGND2B
                 structureret = _SurfaceCoplanarStripsWithGround2B
-            Case 611
+            Case kintSURFACECOPLANARWAVEGUIDE1B
                 structureret = _SurfaceCoplanarWaveguide1B
-            Case 612
+            Case kintSURFACECOPLANARWAVEGUIDE2B
                 structureret = _SurfaceCoplanarWaveguide2B
-            Case 211
+            Case kintSURFACECOPLANARWAVEGUIDEWITHLOWERGND1B
                 structureret = _SurfaceCoplanarWaveguideWithGround1B
-            Case 212
+            Case kintSURFACECOPLANARWAVEGUIDEWITHLOWERGND2B
                 structureret = _SurfaceCoplanarWaveguideWithGround2B
-            Case 11
+            Case kintSURFACEMICROSTRIP1B
                 structureret = _SurfaceMicrostrip1B
-            Case 12
+            Case kintSURFACEMICROSTRIP2B
                 structureret = _SurfaceMicrostrip2B
-            Case 55
+            Case kintDUALCOATEDMICROSTRIP1B
                 structureret = _DualCoatedMicrostrip1B
-            Case 56
+            Case kintDUALCOATEDMICROSTRIP2B
                 structureret = _DualCoatedMicrostrip2B
 
-            Case 155
+            Case kintEDGECOUPLEDDUALCOATEDMICROSTRIP1B
                 structureret = _EdgeCoupledDualCoatedMicrostrip1B
-            Case 156
+            Case kintEDGECOUPLEDDUALCOATEDMICROSTRIP2B
                 structureret = _EdgeCoupledDualCoatedMicrostrip2B
-            Case 255
+            Case kintDUALCOATEDCOPLANARWAVEGUIDEWITHLOWERGND1B
                 structureret = _DualCoatedCoplanarWaveguideWithLowerGnd1B
-            Case 256
+            Case kintDUALCOATEDCOPLANARWAVEGUIDEWITHLOWERGND2B
                 structureret = _DualCoatedCoplanarWaveguideWithLowerGnd2B
-            Case 355
+            Case kintDIFFDUALCOATEDCOPLANARWAVEGUIDEWITHLOWERGND1B
                 structureret = _DiffDualCoatedCoplanarWaveguideWithLowerGnd1B
-            Case 356
+            Case kintDIFFDUALCOATEDCOPLANARWAVEGUIDEWITHLOWERGND2B
                 structureret = _DiffDualCoatedCoplanarWaveguideWithLowerGnd2B
-            Case 455
+            Case kintDUALCOATEDCOPLANARSTRIPSWITHLOWERGND1B
                 structureret = _DualCoatedCoplanarStripsWithLowerGnd1B
-            Case 456
+            Case kintDUALCOATEDCOPLANARSTRIPSWITHLOWERGND2B
                 structureret = _DualCoatedCoplanarStripsWithLowerGnd2B
-            Case 555
+            Case kintDIFFDUALCOATEDCOPLANARSTRIPSWITHLOWERGND1B
                 structureret = _DiffDualCoatedCoplanarStripsWithLowerGnd1B
-            Case 556
+            Case kintDIFFDUALCOATEDCOPLANARSTRIPSWITHLOWERGND2B
                 structureret = _DiffDualCoatedCoplanarStripsWithLowerGnd2B
 
 
-            Case 1111
+            Case kintEDGECOUPLEDSURFACEMICROSTRIPWITHOUTGND1B
                 structureret = _EdgeCoupledSurfaceMicrostripWithoutGnd1B
-            Case 1112
+            Case kintEDGECOUPLEDSURFACEMICROSTRIPWITHOUTGND2B
                 structureret = _EdgeCoupledSurfaceMicrostripWithoutGnd2B
-            Case 1122
+            Case kintEDGECOUPLEDEMBEDDEDMICROSTRIPWITHOUTGND1B1A
                 structureret = _EdgeCoupledEmbeddedMicrostripWithoutGnd1B1A
-            Case 1123
+            Case kintEDGECOUPLEDEMBEDDEDMICROSTRIPWITHOUTGND2B1A
                 structureret = _EdgeCoupledEmbeddedMicrostripWithoutGnd2B1A
-            Case 1125
+            Case kintEDGECOUPLEDEMBEDDEDMICROSTRIPWITHOUTGND1B2A
                 structureret = _EdgeCoupledEmbeddedMicrostripWithoutGnd1B2A
-            Case 1134
+            Case kintBROADSIDESTRIPLINE1E2S
                 structureret = _BroadsideStripline1E2S
-            Case 1135
+            Case kintBROADSIDESTRIPLINE1E3S
                 structureret = _BroadsideStripline1E3S
-            Case 1136
+            Case kintBROADSIDESTRIPLINEWITHOUTGND2S
                 structureret = _BroadsideStriplineWithoutGnd2S
 
-            Case 1151
+            Case kintEDGECOUPLEDCOATEDMICROSTRIPWITHOUTGND1B
                 structureret = _EdgeCoupledCoatedMicrostripWithoutGnd1B
-            Case 1152
+            Case kintEDGECOUPLEDCOATEDMICROSTRIPWITHOUTGND2B
                 structureret = _EdgeCoupledCoatedMicrostripWithoutGnd2B
 
 
-            Case 1512
+            Case kintMICROCOAXA1B1A
                 structureret = _Microcoax1B1A
-            Case 1522
+            Case kintEDGECOUPLEDMICROCOAXA1B1A
                 structureret = _EdgeCoupledMicrocoax1B1A
 
-            Case 8223
+            Case kintEMBEDDEDCOPLANARWITHCUTOUTGROUND1B2A
                 structureret = _EmbeddedCoplanarWithCutoutGround1B2A
-            Case 8233
+            Case kintOFFSETCOPLANARWITHCUTOUTGROUND2B1A
                 structureret = _OffsetCoplanarWithCutoutGround2B1A
-            Case 8234
+            Case kintOFFSETCOPLANARWITHCUTOUTGROUND1B2A
                 structureret = _OffsetCoplanarWithCutoutGround1B2A
-            Case 8235
+            Case kintOFFSETCOPLANARWITHCUTOUTGROUND2B2A
                 structureret = _OffsetCoplanarWithCutoutGround2B2A
-            Case 8252
+            Case kintCOATEDCOPLANARWITHCUTOUTGROUND2B
                 structureret = _CoatedCoplanarWithCutoutGround2B
-            Case 8253
+            Case kintCOATEDCOPLANARWITHCUTOUTGROUND3B
                 structureret = _CoatedCoplanarWithCutoutGround3B
 
-            Case 8323
+            Case kintDIFFEMBEDDEDCOPLANARWITHCUTOUTGROUND1B2A
                 structureret = _DiffEmbeddedCoplanarWithCutoutGround1B2A
-            Case 8333
+            Case kintDIFFOFFSETCOPLANARWITHCUTOUTGROUND2B1A
                 structureret = _DiffOffsetCoplanarWithCutoutGround2B1A
-            Case 8334
+            Case kintDIFFOFFSETCOPLANARWITHCUTOUTGROUND1B2A
                 structureret = _DiffOffsetCoplanarWithCutoutGround1B2A
-            Case 8335
+            Case kintDIFFOFFSETCOPLANARWITHCUTOUTGROUND2B2A
                 structureret = _DiffOffsetCoplanarWithCutoutGround2B2A
-            Case 8352
+            Case kintDIFFCOATEDCOPLANARWITHCUTOUTGROUND2B
                 structureret = _DiffCoatedCoplanarWithCutoutGround2B
-            Case 8353
+            Case kintDIFFCOATEDCOPLANARWITHCUTOUTGROUND3B
                 structureret = _DiffCoatedCoplanarWithCutoutGround3B
 
             ' Fallback for any code not listed above. It returns a new CStructure with none of the
