@@ -26,7 +26,7 @@ Public NotInheritable Class CGenericMethods
 
 
     Public Shared Function GenerateDateTimeNowAsString() As String
-        GenerateDateTimeNowAsString = Format(Now, "yyyyMMddHHmmssff").ToString
+        GenerateDateTimeNowAsString = Format(Now, "yyyyMMddHHmmssff")
     End Function
 
 End Class

@@ -185,79 +185,79 @@ Public Class CImages
         Select Case pintIndex
             Case 0
                 If pblnSmallImage = False Then
-                    strImageFileName = "generic01.png"
+                    strImageFileName = _strGENERIC01_IMAGE_NAME
                 Else
-                    strImageFileName = "generic01_small.png"
+                    strImageFileName = _strGENERIC01_SMALL_IMAGE_NAME
                 End If
 
             Case 1
                 If pblnSmallImage = False Then
-                    strImageFileName = "generic02.png"
+                    strImageFileName = _strGENERIC02_IMAGE_NAME
                 Else
-                    strImageFileName = "generic02_small.png"
+                    strImageFileName = _strGENERIC02_SMALL_IMAGE_NAME
                 End If
 
             Case 2
                 If pblnSmallImage = False Then
-                    strImageFileName = "generic03.png"
+                    strImageFileName = _strGENERIC03_IMAGE_NAME
                 Else
-                    strImageFileName = "generic03_small.png"
+                    strImageFileName = _strGENERIC03_SMALL_IMAGE_NAME
                 End If
 
             Case 3
                 If pblnSmallImage = False Then
-                    strImageFileName = "generic04.png"
+                    strImageFileName = _strGENERIC04_IMAGE_NAME
                 Else
-                    strImageFileName = "generic04_small.png"
+                    strImageFileName = _strGENERIC04_SMALL_IMAGE_NAME
                 End If
 
             Case 4
                 If pblnSmallImage = False Then
-                    strImageFileName = "generic05.png"
+                    strImageFileName = _strGENERIC05_IMAGE_NAME
                 Else
-                    strImageFileName = "generic05_small.png"
+                    strImageFileName = _strGENERIC05_SMALL_IMAGE_NAME
                 End If
 
             Case 5
                 If pblnSmallImage = False Then
-                    strImageFileName = "generic06.png"
+                    strImageFileName = _strGENERIC06_IMAGE_NAME
                 Else
-                    strImageFileName = "generic06_small.png"
+                    strImageFileName = _strGENERIC06_SMALL_IMAGE_NAME
                 End If
 
             Case 6
                 If pblnSmallImage = False Then
-                    strImageFileName = "generic07.png"
+                    strImageFileName = _strGENERIC07_IMAGE_NAME
                 Else
-                    strImageFileName = "generic07_small.png"
+                    strImageFileName = _strGENERIC07_SMALL_IMAGE_NAME
                 End If
 
             Case 7
                 If pblnSmallImage = False Then
-                    strImageFileName = "generic08.png"
+                    strImageFileName = _strGENERIC08_IMAGE_NAME
                 Else
-                    strImageFileName = "generic08_small.png"
+                    strImageFileName = _strGENERIC08_SMALL_IMAGE_NAME
                 End If
 
             Case 8
                 If pblnSmallImage = False Then
-                    strImageFileName = "generic09.png"
+                    strImageFileName = _strGENERIC09_IMAGE_NAME
                 Else
-                    strImageFileName = "generic09_small.png"
+                    strImageFileName = _strGENERIC09_SMALL_IMAGE_NAME
                 End If
 
             Case 9
                 If pblnSmallImage = False Then
-                    strImageFileName = "generic10.png"
+                    strImageFileName = _strGENERIC10_IMAGE_NAME
                 Else
-                    strImageFileName = "generic10_small.png"
+                    strImageFileName = _strGENERIC10_SMALL_IMAGE_NAME
                 End If
 
             Case 10
                 If pblnSmallImage = False Then
-                    strImageFileName = "generic11.png"
+                    strImageFileName = _strGENERIC11_IMAGE_NAME
                 Else
-                    strImageFileName = "generic11_small.png"
+                    strImageFileName = _strGENERIC11_SMALL_IMAGE_NAME
                 End If
 
         End Select
@@ -277,37 +277,37 @@ Public Class CImages
         Dim intIndex As Integer = -1
 
         Select Case pstrImageName
-            Case "generic01.png"
+            Case _strGENERIC01_IMAGE_NAME
                 intIndex = 0
 
-            Case "generic02.png"
+            Case _strGENERIC02_IMAGE_NAME
                 intIndex = 1
 
-            Case "generic03.png"
+            Case _strGENERIC03_IMAGE_NAME
                 intIndex = 2
 
-            Case "generic04.png"
+            Case _strGENERIC04_IMAGE_NAME
                 intIndex = 3
 
-            Case "generic05.png"
+            Case _strGENERIC05_IMAGE_NAME
                 intIndex = 4
 
-            Case "generic06.png"
+            Case _strGENERIC06_IMAGE_NAME
                 intIndex = 5
 
-            Case "generic07.png"
+            Case _strGENERIC07_IMAGE_NAME
                 intIndex = 6
 
-            Case "generic08.png"
+            Case _strGENERIC08_IMAGE_NAME
                 intIndex = 7
 
-            Case "generic09.png"
+            Case _strGENERIC09_IMAGE_NAME
                 intIndex = 8
 
-            Case "generic10.png"
+            Case _strGENERIC10_IMAGE_NAME
                 intIndex = 9
 
-            Case "generic11.png"
+            Case _strGENERIC11_IMAGE_NAME
                 intIndex = 10
 
         End Select
@@ -325,157 +325,157 @@ Public Class CImages
     Public Function GetImage_From_ImageName(pstrImageName As String, pblnSmallImage As Boolean) As System.Drawing.Bitmap
         Dim bmpImage As System.Drawing.Bitmap = Nothing
 
-        ' Names must match exactly as written here, including the leading underscore on the
+        ' Names must match the image name constants, including the leading underscore on the
         ' standard materials and the ".png" extension.
         Select Case pstrImageName
-            Case "_si_material.png"
+            Case _strSI_MATERIAL_IMAGE_NAME
                 If pblnSmallImage = False Then
                     bmpImage = Me.Def_SI_Material
                 Else
                     bmpImage = Me.Def_SI_Material_small
                 End If
 
-            Case "_si_material_diff.png"
+            Case _strSI_MATERIAL_DIFF_IMAGE_NAME
                 If pblnSmallImage = False Then
                     bmpImage = Me.Def_SI_Material_Diff
                 Else
                     bmpImage = Me.Def_SI_Material_Diff_small
                 End If
 
-            Case "_aluminium.png"
+            Case _strALUMINIUM_IMAGE_NAME
                 If pblnSmallImage = False Then
                     bmpImage = Me.Def_Aluminium
                 Else
                     bmpImage = Me.Def_Aluminium_small
                 End If
 
-            Case "_bronze.png"
+            Case _strBRONZE_IMAGE_NAME
                 If pblnSmallImage = False Then
                     bmpImage = Me.Def_Bronze
                 Else
                     bmpImage = Me.Def_Bronze_small
                 End If
 
-            Case "_copper.png"
+            Case _strCOPPER_IMAGE_NAME
                 If pblnSmallImage = False Then
                     bmpImage = Me.Def_Copper
                 Else
                     bmpImage = Me.Def_Copper_small
                 End If
 
-            Case "_gold.png"
+            Case _strGOLD_IMAGE_NAME
                 If pblnSmallImage = False Then
                     bmpImage = Me.Def_Gold
                 Else
                     bmpImage = Me.Def_Gold_small
                 End If
 
-            Case "_lead.png"
+            Case _strLEAD_IMAGE_NAME
                 If pblnSmallImage = False Then
                     bmpImage = Me.Def_Lead
                 Else
                     bmpImage = Me.Def_Lead_small
                 End If
 
-            Case "_nickel.png"
+            Case _strNICKEL_IMAGE_NAME
                 If pblnSmallImage = False Then
                     bmpImage = Me.Def_Nickel
                 Else
                     bmpImage = Me.Def_Nickel_small
                 End If
 
-            Case "_silver.png"
+            Case _strSILVER_IMAGE_NAME
                 If pblnSmallImage = False Then
                     bmpImage = Me.Def_Silver
                 Else
                     bmpImage = Me.Def_Silver_small
                 End If
 
-            Case "_tin.png"
+            Case _strTIN_IMAGE_NAME
                 If pblnSmallImage = False Then
                     bmpImage = Me.Def_Tin
                 Else
                     bmpImage = Me.Def_Tin_small
                 End If
 
-            Case "_titanium.png"
+            Case _strTITANIUM_IMAGE_NAME
                 If pblnSmallImage = False Then
                     bmpImage = Me.Def_Titanium
                 Else
                     bmpImage = Me.Def_Titanium_small
                 End If
 
-            Case "generic01.png"
+            Case _strGENERIC01_IMAGE_NAME
                 If pblnSmallImage = False Then
                     bmpImage = Me.Generic01
                 Else
                     bmpImage = Me.Generic01_small
                 End If
 
-            Case "generic02.png"
+            Case _strGENERIC02_IMAGE_NAME
                 If pblnSmallImage = False Then
                     bmpImage = Me.Generic02
                 Else
                     bmpImage = Me.Generic02_small
                 End If
 
-            Case "generic03.png"
+            Case _strGENERIC03_IMAGE_NAME
                 If pblnSmallImage = False Then
                     bmpImage = Me.Generic03
                 Else
                     bmpImage = Me.Generic03_small
                 End If
 
-            Case "generic04.png"
+            Case _strGENERIC04_IMAGE_NAME
                 If pblnSmallImage = False Then
                     bmpImage = Me.Generic04
                 Else
                     bmpImage = Me.Generic04_small
                 End If
 
-            Case "generic05.png"
+            Case _strGENERIC05_IMAGE_NAME
                 If pblnSmallImage = False Then
                     bmpImage = Me.Generic05
                 Else
                     bmpImage = Me.Generic05_small
                 End If
 
-            Case "generic06.png"
+            Case _strGENERIC06_IMAGE_NAME
                 If pblnSmallImage = False Then
                     bmpImage = Me.Generic06
                 Else
                     bmpImage = Me.Generic06_small
                 End If
 
-            Case "generic07.png"
+            Case _strGENERIC07_IMAGE_NAME
                 If pblnSmallImage = False Then
                     bmpImage = Me.Generic07
                 Else
                     bmpImage = Me.Generic07_small
                 End If
 
-            Case "generic08.png"
+            Case _strGENERIC08_IMAGE_NAME
                 If pblnSmallImage = False Then
                     bmpImage = Me.Generic08
                 Else
                     bmpImage = Me.Generic08_small
                 End If
 
-            Case "generic09.png"
+            Case _strGENERIC09_IMAGE_NAME
                 If pblnSmallImage = False Then
                     bmpImage = Me.Generic09
                 Else
                     bmpImage = Me.Generic09_small
                 End If
 
-            Case "generic10.png"
+            Case _strGENERIC10_IMAGE_NAME
                 If pblnSmallImage = False Then
                     bmpImage = Me.Generic10
                 Else
                     bmpImage = Me.Generic10_small
                 End If
 
-            Case "generic11.png"
+            Case _strGENERIC11_IMAGE_NAME
                 If pblnSmallImage = False Then
                     bmpImage = Me.Generic11
                 Else

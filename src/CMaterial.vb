@@ -227,13 +227,12 @@ Public Class CMaterial
 
   'Public overriden ToString for displaying a CMaterial object as a string
   Public Overrides Function ToString() As String
-    Dim sz As String
     ' "E-00" shows the exponent sign only when negative, while "E+00" always shows it. 1.72E-8
     ' prints as 1.72E-08 and 5.814E+7 as 5.814E+07.
-    sz = "UID = " & _strUID & ", " & _
+    Return "UID = " & _strUID & ", " & _
          "Material : " & _strMaterialName & ", " & _
-         "Resistivity : " & _dblResistivity & " (" & Format(_dblResistivity, "0.00#E-00") & "), " & _
-         "Conductivity : " & _dblConductivity & " (" & Format(_dblConductivity, "0.00#E+00") & ")" & _
+         "Resistivity : " & _dblResistivity & " (" & Format(_dblResistivity, _strRESISTIVITYFORMAT) & "), " & _
+         "Conductivity : " & _dblConductivity & " (" & Format(_dblConductivity, _strCONDUCTIVITYFORMAT) & ")" & _
          "W1 = " & _dblW1 & _
          "W2 = " & _dblW2 & _
          "T1 = " & _dblT1 & _
@@ -246,6 +245,5 @@ Public Class CMaterial
          "Structure Name = " & _strStructureName & _
          "structure type = " & _eStructureType.ToString & _
          "si App = " & _eSiApplication.ToString
-    Return sz
   End Function
 End Class

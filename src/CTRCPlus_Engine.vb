@@ -104,8 +104,7 @@ Public Class CTRCPlus_Engine
             ' appears only once. The timestamp suffix keeps earlier backups. Only
             ' FileNotFoundException is caught here.
             Try
-                Dim dateTimeStr As String = CGenericMethods.GenerateDateTimeNowAsString
-                My.Computer.FileSystem.RenameFile(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & _strTRCLegacyAppDataFolder & _strDEFAULTPCONFIGFILE_LEGACY, "trcconfig.cfg_bak_" & dateTimeStr)
+                My.Computer.FileSystem.RenameFile(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & _strTRCLegacyAppDataFolder & _strDEFAULTPCONFIGFILE_LEGACY, "trcconfig.cfg_bak_" & CGenericMethods.GenerateDateTimeNowAsString)
             Catch ex As IO.FileNotFoundException
                 MsgBox(ex.Message)
             End Try
@@ -137,48 +136,46 @@ Public Class CTRCPlus_Engine
     ''' 20. The defaults 7, 6, 1.2 and 6000 describe a 6 inch trace.
     ''' </summary>
     Private Sub Initialise_Default_Materials()
-        Dim dblReferenceTemperature As Double = 20
-        Dim dblOperatingTemperature As Double = 20
-        Dim dblDefaultResistivity_Aluminium As Double = 2.65E-08
-        Dim dblDefaultResistivity_Copper As Double = 1.68E-08
-        Dim dblDefaultResistivity_ElectroDepositedCopper As Double = 2.2E-08
-        Dim dblDefaultResistivity_Gold As Double = 2.44E-08
-        Dim dblDefaultResistivity_Lead As Double = 2.2E-07
-        Dim dblDefaultResistivity_Nickel As Double = 6.99E-08
-        Dim dblDefaultResistivity_Silver As Double = 1.59E-08
-        Dim dblDefaultResistivity_Tin As Double = 1.09E-07
-        Dim dblDefaultTemperatureCoefficient_Aluminium As Double = 0.00429
-        Dim dblDefaultTemperatureCoefficient_Copper As Double = 0.00386
-        Dim dblDefaultTemperatureCoefficient_ElectroDepositedCopper As Double = 0.00386
-        Dim dblDefaultTemperatureCoefficient_Gold As Double = 0.0034
-        Dim dblDefaultTemperatureCoefficient_Lead As Double = 0.0039
-        Dim dblDefaultTemperatureCoefficient_Nickel As Double = 0.005866
-        Dim dblDefaultTemperatureCoefficient_Silver As Double = 0.003819
-        Dim dblDefaultTemperatureCoefficient_Tin As Double = 0.0045
-        Dim dblDefaultW1 As Double = 7
-        Dim dblDefaultW2 As Double = 6
-        Dim dblDefaultT1 As Double = 1.2
-        Dim dblDefaultLength As Double = 6000
+        Dim dblReferenceTemperature As Double = DEFAULT_REFERENCETEMPERATURE
+        Dim dblOperatingTemperature As Double = DEFAULT_OPERATINGTEMPERATURE
+        Dim dblDefaultResistivity_Aluminium As Double = DEFAULT_RESISTIVITY_ALUMINIUM
+        Dim dblDefaultResistivity_Copper As Double = DEFAULT_RESISTIVITY_COPPER
+        Dim dblDefaultResistivity_ElectroDepositedCopper As Double = DEFAULT_RESISTIVITY_ELECTRODEPOSITED_COPPER
+        Dim dblDefaultResistivity_Gold As Double = DEFAULT_RESISTIVITY_GOLD
+        Dim dblDefaultResistivity_Lead As Double = DEFAULT_RESISTIVITY_LEAD
+        Dim dblDefaultResistivity_Nickel As Double = DEFAULT_RESISTIVITY_NICKEL
+        Dim dblDefaultResistivity_Silver As Double = DEFAULT_RESISTIVITY_SILVER
+        Dim dblDefaultResistivity_Tin As Double = DEFAULT_RESISTIVITY_TIN
+        Dim dblDefaultTemperatureCoefficient_Aluminium As Double = DEFAULT_TCOEFFICIENT_ALUMINIUM
+        Dim dblDefaultTemperatureCoefficient_Copper As Double = DEFAULT_TCOEFFICIENT_COPPER
+        Dim dblDefaultTemperatureCoefficient_ElectroDepositedCopper As Double = DEFAULT_TCOEFFICIENT_ELECTRODEPOSITED_COPPER
+        Dim dblDefaultTemperatureCoefficient_Gold As Double = DEFAULT_TCOEFFICIENT_GOLD
+        Dim dblDefaultTemperatureCoefficient_Lead As Double = DEFAULT_TCOEFFICIENT_LEAD
+        Dim dblDefaultTemperatureCoefficient_Nickel As Double = DEFAULT_TCOEFFICIENT_NICKEL
+        Dim dblDefaultTemperatureCoefficient_Silver As Double = DEFAULT_TCOEFFICIENT_SILVER
+        Dim dblDefaultTemperatureCoefficient_Tin As Double = DEFAULT_TCOEFFICIENT_TIN
+        Dim dblDefaultW1 As Double = DEFAULT_W1
+        Dim dblDefaultW2 As Double = DEFAULT_W2
+        Dim dblDefaultT1 As Double = DEFAULT_T1
+        Dim dblDefaultLength As Double = DEFAULT_LL
 
         Dim materialIDarray As New ArrayList()
-        Dim materialID As String = ""
         Dim iCounter As Integer = 0
         ' Generates nine IDs, indices 0 to 8. The first material takes a fixed UID, and the others
         ' use slots 1 to 8.
         Do While iCounter <= 8
-            materialID = CGenericMethods.GenerateUniqueID()
-            materialIDarray.Add(materialID)
+            materialIDarray.Add(CGenericMethods.GenerateUniqueID())
             iCounter += 1
         Loop
 
 
         ' This entry takes copper's resistivity and coefficient under the localised import name.
-        Dim Material_Si As New CMaterial("M0000000000000000",
+        Dim Material_Si As New CMaterial(_strSIAPP_UID,
                                          _locStringResource.GetString("_STR_MATERIAL_SI_IMPORT"),
                                          dblDefaultResistivity_Copper,
                                          dblReferenceTemperature, dblOperatingTemperature,
                                          dblDefaultTemperatureCoefficient_Copper,
-                                         _MaterialImages.Def_SI_Material, "_si_material.png", dblDefaultW1, dblDefaultW2, dblDefaultT1, dblDefaultLength)
+                                         _MaterialImages.Def_SI_Material, _strSI_MATERIAL_IMAGE_NAME, dblDefaultW1, dblDefaultW2, dblDefaultT1, dblDefaultLength)
 
         Dim Material_Aluminium As New CMaterial(CStr(materialIDarray.Item(1)),
                                                 _locStringResource.GetString("_STR_MATERIAL_ALUMINIUM"),
@@ -186,7 +183,7 @@ Public Class CTRCPlus_Engine
                                                 dblReferenceTemperature,
                                                 dblOperatingTemperature,
                                                 dblDefaultTemperatureCoefficient_Aluminium,
-                                                _MaterialImages.Def_Aluminium, "_aluminium.png", dblDefaultW1, dblDefaultW2, dblDefaultT1, dblDefaultLength)
+                                                _MaterialImages.Def_Aluminium, _strALUMINIUM_IMAGE_NAME, dblDefaultW1, dblDefaultW2, dblDefaultT1, dblDefaultLength)
 
         Dim Material_Copper As New CMaterial(CStr(materialIDarray.Item(2)),
                                              _locStringResource.GetString("_STR_MATERIAL_COPPER"),
@@ -194,7 +191,7 @@ Public Class CTRCPlus_Engine
                                              dblReferenceTemperature,
                                              dblOperatingTemperature,
                                              dblDefaultTemperatureCoefficient_Copper,
-                                             _MaterialImages.Def_Copper, "_copper.png", dblDefaultW1, dblDefaultW2, dblDefaultT1, dblDefaultLength)
+                                             _MaterialImages.Def_Copper, _strCOPPER_IMAGE_NAME, dblDefaultW1, dblDefaultW2, dblDefaultT1, dblDefaultLength)
 
         Dim Material_ElectroDepositedCopper As New CMaterial(CStr(materialIDarray.Item(3)),
                                                              _locStringResource.GetString("_STR_MATERIAL_ELECTRO_DEPOSITED_COPPER"),
@@ -202,7 +199,7 @@ Public Class CTRCPlus_Engine
                                                              dblReferenceTemperature,
                                                              dblOperatingTemperature,
                                                              dblDefaultTemperatureCoefficient_ElectroDepositedCopper,
-                                                             _MaterialImages.Def_Copper, "_copper.png", dblDefaultW1, dblDefaultW2, dblDefaultT1, dblDefaultLength)
+                                                             _MaterialImages.Def_Copper, _strCOPPER_IMAGE_NAME, dblDefaultW1, dblDefaultW2, dblDefaultT1, dblDefaultLength)
 
         Dim Material_Gold As New CMaterial(CStr(materialIDarray.Item(4)),
                                            _locStringResource.GetString("_STR_MATERIAL_GOLD"),
@@ -210,7 +207,7 @@ Public Class CTRCPlus_Engine
                                            dblReferenceTemperature,
                                            dblOperatingTemperature,
                                            dblDefaultTemperatureCoefficient_Gold,
-                                           _MaterialImages.Def_Gold, "_gold.png", dblDefaultW1, dblDefaultW2, dblDefaultT1, dblDefaultLength)
+                                           _MaterialImages.Def_Gold, _strGOLD_IMAGE_NAME, dblDefaultW1, dblDefaultW2, dblDefaultT1, dblDefaultLength)
 
         Dim Material_Lead As New CMaterial(CStr(materialIDarray.Item(5)),
                                            _locStringResource.GetString("_STR_MATERIAL_LEAD"),
@@ -218,7 +215,7 @@ Public Class CTRCPlus_Engine
                                            dblReferenceTemperature,
                                            dblOperatingTemperature,
                                            dblDefaultTemperatureCoefficient_Lead,
-                                           MaterialImages.Def_Lead, "_lead.png", dblDefaultW1, dblDefaultW2, dblDefaultT1, dblDefaultLength)
+                                           MaterialImages.Def_Lead, _strLEAD_IMAGE_NAME, dblDefaultW1, dblDefaultW2, dblDefaultT1, dblDefaultLength)
 
         Dim Material_Nickel As New CMaterial(CStr(materialIDarray.Item(6)),
                                              _locStringResource.GetString("_STR_MATERIAL_NICKEL"),
@@ -226,7 +223,7 @@ Public Class CTRCPlus_Engine
                                              dblReferenceTemperature,
                                              dblOperatingTemperature,
                                              dblDefaultTemperatureCoefficient_Nickel,
-                                             _MaterialImages.Def_Nickel, "_nickel.png", dblDefaultW1, dblDefaultW2, dblDefaultT1, dblDefaultLength)
+                                             _MaterialImages.Def_Nickel, _strNICKEL_IMAGE_NAME, dblDefaultW1, dblDefaultW2, dblDefaultT1, dblDefaultLength)
 
         Dim Material_Silver As New CMaterial(CStr(materialIDarray.Item(7)),
                                              _locStringResource.GetString("_STR_MATERIAL_SILVER"),
@@ -234,7 +231,7 @@ Public Class CTRCPlus_Engine
                                              dblReferenceTemperature,
                                              dblOperatingTemperature,
                                              dblDefaultTemperatureCoefficient_Silver,
-                                             _MaterialImages.Def_Silver, "_silver.png", dblDefaultW1, dblDefaultW2, dblDefaultT1, dblDefaultLength)
+                                             _MaterialImages.Def_Silver, _strSILVER_IMAGE_NAME, dblDefaultW1, dblDefaultW2, dblDefaultT1, dblDefaultLength)
 
         Dim Material_Tin As New CMaterial(CStr(materialIDarray.Item(8)),
                                           _locStringResource.GetString("_STR_MATERIAL_TIN"),
@@ -242,7 +239,7 @@ Public Class CTRCPlus_Engine
                                           dblReferenceTemperature,
                                           dblOperatingTemperature,
                                           dblDefaultTemperatureCoefficient_Tin,
-                                          _MaterialImages.Def_Tin, "_tin.png", dblDefaultW1, dblDefaultW2, dblDefaultT1, dblDefaultLength)
+                                          _MaterialImages.Def_Tin, _strTIN_IMAGE_NAME, dblDefaultW1, dblDefaultW2, dblDefaultT1, dblDefaultLength)
 
         ' Materials are added in this order, so their indices follow it.
         _MaterialCollection.Add(Material_Si)
@@ -269,13 +266,13 @@ Public Class CTRCPlus_Engine
         'First of all convert units to Inches.
         Select Case OriginalUnits
             Case eUNITS.Thou_Mils
-                sngConvert = 1000
+                sngConvert = _sngMULTIPLIER_THOU_MILS
             Case eUNITS.Inch
-                sngConvert = 1
+                sngConvert = _sngMULTIPLIER_INCH
             Case eUNITS.Micron
-                sngConvert = 25400
+                sngConvert = _sngMULTIPLIER_MICRON
             Case eUNITS.Millimetre
-                sngConvert = 25.4
+                sngConvert = _sngMULTIPLIER_MILLIMETER
         End Select
 
         For iMaterial = 0 To _MaterialCollection.Count - 1
@@ -288,13 +285,13 @@ Public Class CTRCPlus_Engine
         '...then convert to target units.
         Select Case TargetUnits
             Case eUNITS.Thou_Mils
-                sngConvert = 1000
+                sngConvert = _sngMULTIPLIER_THOU_MILS
             Case eUNITS.Inch
-                sngConvert = 1
+                sngConvert = _sngMULTIPLIER_INCH
             Case eUNITS.Micron
-                sngConvert = 25400
+                sngConvert = _sngMULTIPLIER_MICRON
             Case eUNITS.Millimetre
-                sngConvert = 25.4
+                sngConvert = _sngMULTIPLIER_MILLIMETER
         End Select
 
         For iMaterial = 0 To _MaterialCollection.Count - 1
@@ -329,7 +326,7 @@ Public Class CTRCPlus_Engine
             Dim dblConversionValue As Double = 0
             Dim dblCrossSectionalArea As Double = 0
             Dim dblTemperatureCoefficient As Double = 0
-            Dim dblResistivity As Double = 0
+            Dim dblLength As Double = 0
             Dim dblOperatingTemperature As Double = 0
             Dim dblReferenceTemperature As Double = 0
             Dim dblResistance As Double = 0
@@ -347,7 +344,7 @@ Public Class CTRCPlus_Engine
                     dblConversionValue = MaterialCollection.Item(pintMaterialIndex).Resistivity * (1000)
             End Select
 
-            dblResistivity = MaterialCollection.Item(pintMaterialIndex).Length
+            dblLength = MaterialCollection.Item(pintMaterialIndex).Length
 
             ' Trapezoidal cross-section: the mean of the two widths W1 and W2 times the thickness
             ' T1. The defaults give 6.5 * 1.2 = 7.8.
@@ -360,9 +357,8 @@ Public Class CTRCPlus_Engine
             dblOperatingTemperature = MaterialCollection.Item(pintMaterialIndex).OperatingTemperature
 
             ' In mils with the copper defaults: 1.68E-08 * 1000 * 39.37 = 6.614E-04, times length
-            ' 6000, divided by area 0.5 * (7 + 6) * 1.2 = 7.8, gives about 0.5088 ohm. The
-            ' variable named dblResistivity holds the length.
-            dblResistance = (dblConversionValue * dblResistivity) / dblCrossSectionalArea
+            ' 6000, divided by area 0.5 * (7 + 6) * 1.2 = 7.8, gives about 0.5088 ohm.
+            dblResistance = (dblConversionValue * dblLength) / dblCrossSectionalArea
             ' Linear temperature correction 1 + alpha * (Top - Tref). At 20/20 the factor is
             ' exactly 1. At 70 with copper's 0.00386 it is 1.193.
             dblResistance *= 1 + (dblTemperatureCoefficient * (dblOperatingTemperature - dblReferenceTemperature))
@@ -429,9 +425,8 @@ Public Class CTRCPlus_Engine
         Dim dblResistivity As Double = MaterialCollection.Item(pintMaterialIndex).Resistivity
         Dim dblReferenceTemperature As Double = MaterialCollection.Item(pintMaterialIndex).ReferenceTemperature
         Dim dblTemperatureCoefficient As Double = MaterialCollection.Item(pintMaterialIndex).TemperatureCoefficient
-        Dim dblNewTemperature As Double = pdblNewTemperature
 
-        Return dblResistivity * ((dblTemperatureCoefficient * (dblNewTemperature - dblReferenceTemperature)) + 1)
+        Return dblResistivity * ((dblTemperatureCoefficient * (pdblNewTemperature - dblReferenceTemperature)) + 1)
     End Function
 
     ''' <summary>
@@ -470,83 +465,83 @@ Public Class CTRCPlus_Engine
     ''' </summary>
     Public Sub WriteConfigContent(ByVal a_xmlwriter As XmlTextWriter)
         With a_xmlwriter
-            .WriteStartElement("TRC_MATERIAL_PROPERTIES")
+            .WriteStartElement(_strCONFIG_HEADER_MATERIAL_PROPERTIES)
 
-            .WriteStartElement("LANGUAGE")
+            .WriteStartElement(_strCONFIG_HEADER_LANGUAGE)
             .WriteValue(_language.ToString())
             .WriteFullEndElement()
 
-            .WriteStartElement("UNITS")
+            .WriteStartElement(_strCONFIG_HEADER_UNITS)
             .WriteValue(_eUnits.ToString())
             .WriteFullEndElement()
 
-            .WriteStartElement("RESISTANCE_ACCURACY")
+            .WriteStartElement(_strCONFIG_HEADER_RESISTANCE_ACCURACY)
             .WriteValue(_eNumberAccuracy.ToString())
             .WriteFullEndElement()
 
-            .WriteStartElement("BGCOLOR")
+            .WriteStartElement(_strCONFIG_HEADER_BGCOLOR)
             ' Stored as a signed ARGB integer, for example opaque white is -1. It is read back
             ' with CInt.
             .WriteValue(_MaterialImages.BgColor.ToArgb.ToString)
             .WriteFullEndElement()
 
-            .WriteStartElement("PARAM_ENTRY")
+            .WriteStartElement(_strCONFIG_HEADER_PARAM_ENTRY)
             .WriteValue(_eParameterEntry.ToString())
             .WriteFullEndElement()
 
-            .WriteStartElement("CURRENT")
+            .WriteStartElement(_strCONFIG_HEADER_CURRENT)
             .WriteValue(_sngCurrent.ToString(Globalization.CultureInfo.InvariantCulture))
             .WriteFullEndElement()
 
-            .WriteStartElement("MATERIALS_SECTION")
+            .WriteStartElement(_strCONFIG_MATERIALS_SECTION)
 
             For Each iMaterial As CMaterial In MaterialCollection
-                .WriteStartElement("MATERIAL")
+                .WriteStartElement(_strCONFIG_MATERIAL)
 
-                .WriteStartElement("UID")
+                .WriteStartElement(_strCONFIG_MATERIAL_UID)
                 .WriteValue(iMaterial.UID.ToString())
                 .WriteFullEndElement()
 
-                .WriteStartElement("NAME")
+                .WriteStartElement(_strCONFIG_MATERIAL_NAME)
                 .WriteValue(iMaterial.MaterialName.ToString())
                 .WriteFullEndElement()
 
-                .WriteStartElement("RESISTIVITY")
+                .WriteStartElement(_strCONFIG_MATERIAL_RESISTIVITY)
                 ' Written as Decimal so the value is in plain notation that ReadContentAsDecimal
                 ' accepts, for example 1.68E-08 becomes 0.0000000168. CDec throws
                 ' OverflowException for values outside the Decimal range.
                 .WriteValue(CDec(iMaterial.Resistivity))
                 .WriteFullEndElement()
 
-                .WriteStartElement("W1")
+                .WriteStartElement(_strCONFIG_W1)
                 .WriteValue(iMaterial.W1)
                 .WriteFullEndElement()
 
-                .WriteStartElement("W2")
+                .WriteStartElement(_strCONFIG_W2)
                 .WriteValue(iMaterial.W2)
                 .WriteFullEndElement()
 
-                .WriteStartElement("T1")
+                .WriteStartElement(_strCONFIG_T1)
                 .WriteValue(iMaterial.T1)
                 .WriteFullEndElement()
 
-                .WriteStartElement("LENGTH")
+                .WriteStartElement(_strCONFIG_LENGTH)
                 .WriteValue(iMaterial.Length)
                 .WriteFullEndElement()
 
-                .WriteStartElement("REFERENCE_TEMPERATURE")
+                .WriteStartElement(_strCONFIG_REF_TEMPERATURE)
                 .WriteValue(iMaterial.ReferenceTemperature)
                 .WriteFullEndElement()
 
-                .WriteStartElement("OPERATING_TEMPERATURE")
+                .WriteStartElement(_strCONFIG_OP_TEMPERATURE)
                 .WriteValue(iMaterial.OperatingTemperature)
                 .WriteFullEndElement()
 
-                .WriteStartElement("TEMPERATURE_COEFFICIENT")
+                .WriteStartElement(_strCONFIG_TEMPERATURE_COEFFICIENT)
                 .WriteValue(iMaterial.TemperatureCoefficient)
                 .WriteFullEndElement()
 
-                .WriteStartElement("IMAGE_NAME")
+                .WriteStartElement(_strCONFIG_MATERIAL_IMAGE_NAME)
                 .WriteValue(iMaterial.MaterialImageFileName.ToString())
                 .WriteFullEndElement()
 
@@ -590,8 +585,7 @@ Public Class CTRCPlus_Engine
                     If IO.File.Exists(strAppDataPath & "trcplussconfig.cfg_bak") Then
                         IO.File.Delete(strAppDataPath & "trcplussconfig.cfg_bak")
                     End If
-                    Dim dateTimeStr As String = CGenericMethods.GenerateDateTimeNowAsString
-                    My.Computer.FileSystem.RenameFile(strAppDataPath & "trcplussconfig.cfg", "trcplussconfig.cfg_bak" & dateTimeStr)
+                    My.Computer.FileSystem.RenameFile(strAppDataPath & _strDEFAULTPCONFIGFILE, "trcplussconfig.cfg_bak" & CGenericMethods.GenerateDateTimeNowAsString)
 
                     ' Rebuilt as for a missing file: only the defaults, in mils.
                     _MaterialCollection.Clear()
@@ -606,7 +600,7 @@ Public Class CTRCPlus_Engine
 
     Private Sub ImportLegacyTRCConfigFile()
         Dim strAppDataPath As String = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & _strTRCLegacyAppDataFolder
-        Dim strConfigFileFullPath As String = strAppDataPath & "trcconfig.cfg"
+        Dim strConfigFileFullPath As String = strAppDataPath & _strDEFAULTPCONFIGFILE_LEGACY
 
         Dim thisXMLReader As New XmlTextReader(strConfigFileFullPath)
         Try
@@ -617,11 +611,11 @@ Public Class CTRCPlus_Engine
                     ' it are ignored.
                     If thisXMLReader.NodeType <> XmlNodeType.EndElement Then
                         Select Case .Name
-                            Case "MATERIALS_SECTION"
+                            Case _strCONFIG_MATERIALS_SECTION
                                 ImportMaterials_Section(thisXMLReader)
                         End Select
                     Else
-                        If .Name = "TRC_MATERIAL_PROPERTIES" Then
+                        If .Name = _strCONFIG_HEADER_MATERIAL_PROPERTIES Then
                             Exit Do
                         End If
                     End If
@@ -635,7 +629,7 @@ Public Class CTRCPlus_Engine
                 If IO.File.Exists(strAppDataPath & "trcconfig.cfg_bak") Then
                     IO.File.Delete(strAppDataPath & "trcconfig.cfg_bak")
                 End If
-                My.Computer.FileSystem.RenameFile(strAppDataPath & "trcconfig.cfg", "trcconfig.cfg_bak")
+                My.Computer.FileSystem.RenameFile(strAppDataPath & _strDEFAULTPCONFIGFILE_LEGACY, "trcconfig.cfg_bak")
             End If
         End Try
     End Sub
@@ -661,35 +655,35 @@ Public Class CTRCPlus_Engine
             Do While .Read
                 If xmlReader.NodeType <> XmlNodeType.EndElement Then
                     Select Case .Name
-                        Case "MATERIAL"
-                        Case "NAME"
+                        Case _strCONFIG_MATERIAL
+                        Case _strCONFIG_MATERIAL_NAME
                             xmlReader.Read()
                             strMaterialName = .ReadContentAsString
 
-                        Case "RESISTIVITY"
+                        Case _strCONFIG_MATERIAL_RESISTIVITY
                             xmlReader.Read()
                             dblResistivity = .ReadContentAsDecimal
 
-                        Case "W1"
+                        Case _strCONFIG_W1
                             xmlReader.Read()
                             dblW1 = .ReadContentAsDecimal
 
-                        Case "W2"
+                        Case _strCONFIG_W2
                             xmlReader.Read()
                             dblW2 = .ReadContentAsDecimal
 
-                        Case "T1"
+                        Case _strCONFIG_T1
                             xmlReader.Read()
                             dblT1 = .ReadContentAsDecimal
 
-                        Case "LENGTH"
+                        Case _strCONFIG_LENGTH
                             xmlReader.Read()
                             dblLength = .ReadContentAsDecimal
 
                         ' IMAGE_NAME completes a material. Each field must come before it in the
                         ' file, and fields are not reset between materials, so a missing field
                         ' carries over from the previous one.
-                        Case "IMAGE_NAME"
+                        Case _strCONFIG_MATERIAL_IMAGE_NAME
                             xmlReader.Read()
                             strImageFileName = .ReadContentAsString
                             ' A new UID is generated for every imported material, so an import
@@ -700,8 +694,8 @@ Public Class CTRCPlus_Engine
                             ' the file. With reference and operating both at 20, the coefficient
                             ' has no effect on resistance until the operating temperature is
                             ' changed.
-                            dblReferenceTemperature = 20
-                            dblOperatingTemperature = 20
+                            dblReferenceTemperature = DEFAULT_REFERENCETEMPERATURE
+                            dblOperatingTemperature = DEFAULT_OPERATINGTEMPERATURE
                             dblTemperatureCoefficient = 0.00123
                             Dim bmpThisMaterialsImage = MaterialImages.GetImage_From_ImageName(strImageFileName, False)
                             UpdateOrAddSingleMaterial(strUID, strMaterialName, dblResistivity, dblReferenceTemperature,
@@ -710,7 +704,7 @@ Public Class CTRCPlus_Engine
                                                               dblW1, dblW2, dblT1, dblLength)
                     End Select
                 Else
-                    If .NodeType = XmlNodeType.EndElement And .Name = "MATERIALS_SECTION" Then Exit Do
+                    If .NodeType = XmlNodeType.EndElement And .Name = _strCONFIG_MATERIALS_SECTION Then Exit Do
                 End If
             Loop
         End With
@@ -727,7 +721,7 @@ Public Class CTRCPlus_Engine
                 If xmlReader.NodeType <> XmlNodeType.EndElement Then
                     Select Case .Name
 
-                        Case "LANGUAGE"
+                        Case _strCONFIG_HEADER_LANGUAGE
                             xmlReader.Read()
                             Select Case .Value
                                 Case eLANGUAGE.ENGLISH.ToString
@@ -744,7 +738,7 @@ Public Class CTRCPlus_Engine
                                     _language = eLANGUAGE.KOREAN
                             End Select
 
-                        Case "UNITS"
+                        Case _strCONFIG_HEADER_UNITS
                             xmlReader.Read()
                             Dim eOldUnits As eUNITS = _eUnits
                             Select Case .Value
@@ -765,7 +759,7 @@ Public Class CTRCPlus_Engine
                             ' freshly read dimensions would be scaled a second time.
                             ConvertUnits(eOldUnits, _eUnits)
 
-                        Case "RESISTANCE_ACCURACY"
+                        Case _strCONFIG_HEADER_RESISTANCE_ACCURACY
                             xmlReader.Read()
                             Select Case .Value
                                 Case eACCURACY.ONE_DEC_PLACES.ToString
@@ -786,13 +780,13 @@ Public Class CTRCPlus_Engine
                                     _eNumberAccuracy = eACCURACY.EIGHT_DEC_PLACES
                             End Select
 
-                        Case "BGCOLOR"
+                        Case _strCONFIG_HEADER_BGCOLOR
                             xmlReader.Read()
                             ' Expects the integer written by WriteConfigContent. Non-numeric text
                             ' makes CInt throw.
                             _MaterialImages.BgColor = Color.FromArgb(CInt(.Value))
 
-                        Case "PARAM_ENTRY"
+                        Case _strCONFIG_HEADER_PARAM_ENTRY
                             xmlReader.Read()
                             Select Case .Value.ToUpper
                                 Case ePARAM_ENTRY.GLOBAL_ALL_MATERIALS.ToString
@@ -801,15 +795,15 @@ Public Class CTRCPlus_Engine
                                     _eParameterEntry = ePARAM_ENTRY.INDIVIDUAL_CURRENT_MATERIAL
                             End Select
 
-                        Case "CURRENT"
+                        Case _strCONFIG_HEADER_CURRENT
                             xmlReader.Read()
                             Current = .ReadContentAsDecimal
 
-                        Case "MATERIALS_SECTION"
+                        Case _strCONFIG_MATERIALS_SECTION
                             ReadMaterials_Section(xmlReader)
                     End Select
                 Else
-                    If .Name = "TRC_MATERIAL_PROPERTIES" Then
+                    If .Name = _strCONFIG_HEADER_MATERIAL_PROPERTIES Then
                         Exit Do
                     End If
                 End If
@@ -838,11 +832,11 @@ Public Class CTRCPlus_Engine
             Do While .Read
                 If xmlReader.NodeType <> XmlNodeType.EndElement Then
                     Select Case .Name
-                        Case "MATERIAL"
-                        Case "UID"
+                        Case _strCONFIG_MATERIAL
+                        Case _strCONFIG_MATERIAL_UID
                             xmlReader.Read()
                             strUID = .ReadContentAsString
-                        Case "NAME"
+                        Case _strCONFIG_MATERIAL_NAME
                             xmlReader.Read()
                             strMaterialName = .ReadContentAsString
                             ' Two fixed names are replaced by the localised import name so that
@@ -850,33 +844,33 @@ Public Class CTRCPlus_Engine
                             If strMaterialName = "-- From Si9000 --" OrElse strMaterialName = "-- From Si8000 --" Then
                                 strMaterialName = _locStringResource.GetString("_STR_MATERIAL_SI_IMPORT")
                             End If
-                        Case "RESISTIVITY"
+                        Case _strCONFIG_MATERIAL_RESISTIVITY
                             xmlReader.Read()
                             dblResistivity = .ReadContentAsDecimal
-                        Case "W1"
+                        Case _strCONFIG_W1
                             xmlReader.Read()
                             dblW1 = .ReadContentAsDecimal
-                        Case "W2"
+                        Case _strCONFIG_W2
                             xmlReader.Read()
                             dblW2 = .ReadContentAsDecimal
-                        Case "T1"
+                        Case _strCONFIG_T1
                             xmlReader.Read()
                             dblT1 = .ReadContentAsDecimal
-                        Case "LENGTH"
+                        Case _strCONFIG_LENGTH
                             xmlReader.Read()
                             dblLength = .ReadContentAsDecimal
-                        Case "REFERENCE_TEMPERATURE"
+                        Case _strCONFIG_REF_TEMPERATURE
                             xmlReader.Read()
                             dblReferenceTemperature = .ReadContentAsDecimal
-                        Case "OPERATING_TEMPERATURE"
+                        Case _strCONFIG_OP_TEMPERATURE
                             xmlReader.Read()
                             dblOperatingTemperature = .ReadContentAsDecimal
-                        Case "TEMPERATURE_COEFFICIENT"
+                        Case _strCONFIG_TEMPERATURE_COEFFICIENT
                             xmlReader.Read()
                             dblTemperatureCoefficient = .ReadContentAsDecimal
                         ' IMAGE_NAME completes a material, as in ImportMaterials_Section. Fields
                         ' not present for this material keep the previous material's values.
-                        Case "IMAGE_NAME"
+                        Case _strCONFIG_MATERIAL_IMAGE_NAME
                             xmlReader.Read()
                             strImageFileName = .ReadContentAsString
                             Dim bmpThisMaterialsImage = MaterialImages.GetImage_From_ImageName(strImageFileName, False)
@@ -888,7 +882,7 @@ Public Class CTRCPlus_Engine
                                                               dblW1, dblW2, dblT1, dblLength)
                     End Select
                 Else
-                    If .NodeType = XmlNodeType.EndElement And .Name = "MATERIALS_SECTION" Then Exit Do
+                    If .NodeType = XmlNodeType.EndElement And .Name = _strCONFIG_MATERIALS_SECTION Then Exit Do
                 End If
             Loop
         End With
@@ -899,11 +893,9 @@ Public Class CTRCPlus_Engine
     ''' unchanged. The loop exits immediately after RemoveAt because the indices shift.
     ''' </summary>
     Public Sub DeleteExistingMaterial(ByVal pstrUID As String)
-        Dim iFoundIndex As Integer
         For iCounter As Integer = 0 To MaterialCollection.Count - 1
             If MaterialCollection.Item(iCounter).UID = pstrUID Then
-                iFoundIndex = iCounter
-                MaterialCollection.RemoveAt(iFoundIndex)
+                MaterialCollection.RemoveAt(iCounter)
                 Exit For
             End If
         Next
@@ -922,9 +914,8 @@ Public Class CTRCPlus_Engine
         ' Update an existing material.
         ' Or adds a new material.
         ''''''
-        Dim bFoundMaterial As Boolean = True
-        ' bFoundMaterial starts True and is cleared on a match. True after the loop means no
-        ' material had this UID and a new one is added.
+        Dim bMaterialNotFound As Boolean = True
+        ' Still True after the loop, no material had this UID and a new one is added.
         For Each iMaterial As CMaterial In MaterialCollection
             If iMaterial.UID = pstrUID Then
                 ' No need to create a new material entry and add, but just update records
@@ -945,12 +936,12 @@ Public Class CTRCPlus_Engine
                 iMaterial.W2 = pdblW2
                 iMaterial.T1 = pdblT1
                 iMaterial.Length = pdblLength
-                bFoundMaterial = False
+                bMaterialNotFound = False
                 Exit For
             End If
         Next
 
-        If bFoundMaterial Then
+        If bMaterialNotFound Then
             ' Create a new material.
             Dim newMaterialImported As New CMaterial(pstrUID, pstrMaterialName, pdblResistivity, pdblReferenceTemperature,
                                  pdblOperatingTemperature, pdblTemperatureCoefficient,
@@ -971,17 +962,17 @@ Public Class CTRCPlus_Engine
 
         Select Case _eNumberAccuracy
             Case eACCURACY.THREE_DEC_PLACES
-                strNumberFormat = "###0.000"
+                strNumberFormat = _strACCURACY_3_DEC_PLACES
             Case eACCURACY.FOUR_DEC_PLACES
-                strNumberFormat = "###0.0000"
+                strNumberFormat = _strACCURACY_4_DEC_PLACES
             Case eACCURACY.FIVE_DEC_PLACES
-                strNumberFormat = "###0.00000"
+                strNumberFormat = _strACCURACY_5_DEC_PLACES
             Case eACCURACY.SIX_DEC_PLACES
-                strNumberFormat = "###0.000000"
+                strNumberFormat = _strACCURACY_6_DEC_PLACES
             Case eACCURACY.SEVEN_DEC_PLACES
-                strNumberFormat = "###0.0000000"
+                strNumberFormat = _strACCURACY_7_DEC_PLACES
             Case eACCURACY.EIGHT_DEC_PLACES
-                strNumberFormat = "###0.00000000"
+                strNumberFormat = _strACCURACY_8_DEC_PLACES
         End Select
         Return strNumberFormat
     End Function
