@@ -10,11 +10,10 @@ Partial Public Class frmMain
 
 #Region "V2.3.2"
     Private Sub ProcessSi8000CommandLineArguments_V2()
-        Dim intNumParams As Integer = My.Application.CommandLineArgs.Count
 
 
         Dim strTempStructureNumber As String = ""
-        Dim enTempUnits As eUNITS = eUNITS.Thou_Mils
+        Dim enNewUnits As eUNITS = eUNITS.Thou_Mils
         Dim strW1 As String = ""
         Dim strW2 As String = ""
         Dim strT1 As String = ""
@@ -39,13 +38,13 @@ Partial Public Class frmMain
                 ' An unrecognised units value leaves the default of mils.
                 Select Case strvar(1)
                     Case "MILS"
-                        enTempUnits = eUNITS.Thou_Mils
+                        enNewUnits = eUNITS.Thou_Mils
                     Case "INCHES"
-                        enTempUnits = eUNITS.Inch
+                        enNewUnits = eUNITS.Inch
                     Case "MICRONS"
-                        enTempUnits = eUNITS.Micron
+                        enNewUnits = eUNITS.Micron
                     Case "MILLIMETRES"
-                        enTempUnits = eUNITS.Millimetre
+                        enNewUnits = eUNITS.Millimetre
                     Case Else
 
                 End Select
@@ -70,7 +69,7 @@ Partial Public Class frmMain
         ' supplied as numbers. Their defaults are empty strings, which CInt and CDbl reject.
         Dim intStructureNumber As Integer = CInt(strTempStructureNumber)
         Dim theStructure As CStructure = _structuresList.GetStructureObjByNumber(intStructureNumber)
-        Dim strFilePath As String
+        Dim strFileName As String
 
         ' Only entry 0 carries the structure data and the impedance; the other materials keep
         ' theirs.
@@ -82,27 +81,27 @@ Partial Public Class frmMain
         ' Only eSTRUCTURE_MAINTYPE.Differential itself selects the differential image; every other
         ' main type, coplanar variants included, takes the else branch.
         If theStructure.Structure_MainType = eSTRUCTURE_MAINTYPE.Differential Then
-            strFilePath = "_si_material_diff.png"
-            Dim BM As Bitmap = _TRCPlusEngine.MaterialImages.GetImage_From_ImageName(strFilePath, False)
+            strFileName = _strSI_MATERIAL_DIFF_IMAGE_NAME
+            Dim BM As Bitmap = _TRCPlusEngine.MaterialImages.GetImage_From_ImageName(strFileName, False)
             _TRCPlusEngine.MaterialCollection(0).MaterialImage = BM
-            _TRCPlusEngine.MaterialCollection(0).MaterialImageFileName = strFilePath
+            _TRCPlusEngine.MaterialCollection(0).MaterialImageFileName = strFileName
             CreateClickableLabelRegions_Differential()
         Else
-            strFilePath = "_si_material.png"
-            Dim BM As Bitmap = _TRCPlusEngine.MaterialImages.GetImage_From_ImageName(strFilePath, False)
+            strFileName = _strSI_MATERIAL_IMAGE_NAME
+            Dim BM As Bitmap = _TRCPlusEngine.MaterialImages.GetImage_From_ImageName(strFileName, False)
             _TRCPlusEngine.MaterialCollection(0).MaterialImage = BM
-            _TRCPlusEngine.MaterialCollection(0).MaterialImageFileName = strFilePath
+            _TRCPlusEngine.MaterialCollection(0).MaterialImageFileName = strFileName
             CreateClickableLabelRegions_SingleEnded()
         End If
 
         'Here we need a form to ask for Material Resistivity 
 
-        Dim enTempUnits2 As eUNITS = _TRCPlusEngine.Units
+        Dim enOrigUnits As eUNITS = _TRCPlusEngine.Units
         ' The previous units are saved first because ConvertUnits needs them as its source once
         ' Units is overwritten. W1, W2, T1 and the length are written after the conversion, so
         ' they are taken as already being in the new units.
-        _TRCPlusEngine.Units = enTempUnits
-        _TRCPlusEngine.ConvertUnits(enTempUnits2, _TRCPlusEngine.Units)
+        _TRCPlusEngine.Units = enNewUnits
+        _TRCPlusEngine.ConvertUnits(enOrigUnits, _TRCPlusEngine.Units)
 
         ' ShowDialog blocks until the dialog is dismissed. The text box is read after that and
         ' must hold a number for CDbl.
@@ -144,7 +143,7 @@ Partial Public Class frmMain
         ' values just set before the unit buttons store the text boxes back.
         PopulateMaterialsComboBox(0)
 
-        SetUnitsRadioButtons(enTempUnits)
+        SetUnitsRadioButtons(enNewUnits)
 
 
     End Sub
@@ -161,7 +160,7 @@ Partial Public Class frmMain
 
         Dim intStructureNumber As Integer = CInt(pstrStructureNumber)
         Dim theStructure As CStructure = _structuresList.GetStructureObjByNumber(intStructureNumber)
-        Dim strFilePath As String
+        Dim strFileName As String
 
         _TRCPlusEngine.MaterialCollection(0).StructureNumber = theStructure.Structure_Number
         _TRCPlusEngine.MaterialCollection(0).StructureName = theStructure.Structure_Name
@@ -169,22 +168,22 @@ Partial Public Class frmMain
         _TRCPlusEngine.MaterialCollection(0).FromSiApplication = peSiApp
 
         If theStructure.Structure_MainType = eSTRUCTURE_MAINTYPE.Differential Then
-            strFilePath = "_si_material_diff.png"
-            Dim BM As Bitmap = _TRCPlusEngine.MaterialImages.GetImage_From_ImageName(strFilePath, False)
+            strFileName = _strSI_MATERIAL_DIFF_IMAGE_NAME
+            Dim BM As Bitmap = _TRCPlusEngine.MaterialImages.GetImage_From_ImageName(strFileName, False)
             _TRCPlusEngine.MaterialCollection(0).MaterialImage = BM
-            _TRCPlusEngine.MaterialCollection(0).MaterialImageFileName = strFilePath
+            _TRCPlusEngine.MaterialCollection(0).MaterialImageFileName = strFileName
             CreateClickableLabelRegions_Differential()
         Else
-            strFilePath = "_si_material.png"
-            Dim BM As Bitmap = _TRCPlusEngine.MaterialImages.GetImage_From_ImageName(strFilePath, False)
+            strFileName = _strSI_MATERIAL_IMAGE_NAME
+            Dim BM As Bitmap = _TRCPlusEngine.MaterialImages.GetImage_From_ImageName(strFileName, False)
             _TRCPlusEngine.MaterialCollection(0).MaterialImage = BM
-            _TRCPlusEngine.MaterialCollection(0).MaterialImageFileName = strFilePath
+            _TRCPlusEngine.MaterialCollection(0).MaterialImageFileName = strFileName
             CreateClickableLabelRegions_SingleEnded()
         End If
 
-        Dim enTempUnits As eUNITS = _TRCPlusEngine.Units
+        Dim enOrigUnits As eUNITS = _TRCPlusEngine.Units
         _TRCPlusEngine.Units = penUnits
-        _TRCPlusEngine.ConvertUnits(enTempUnits, _TRCPlusEngine.Units)
+        _TRCPlusEngine.ConvertUnits(enOrigUnits, _TRCPlusEngine.Units)
 
         _TRCPlusEngine.MaterialCollection(0).Resistivity = CDbl(pstrResistivity)
 
@@ -423,15 +422,14 @@ Partial Public Class frmMain
                 'RESISTIVITY
                 _TRCPlusEngine.MaterialCollection(intC).Conductivity = 1 / _TRCPlusEngine.MaterialCollection(intC).Resistivity
                 ' Conductivity was just set to 1 / Resistivity, e.g. 1.72E-8 Ωm gives 5.814E+07
-                ' S/m. A zero resistivity yields Infinity rather than an exception. Rho holds that
-                ' conductivity and RhoO holds the reference temperature.
-                Dim Rho As Double = _TRCPlusEngine.MaterialCollection(intC).Conductivity
+                ' S/m. A zero resistivity yields Infinity rather than an exception.
+                Dim dblConductivity As Double = _TRCPlusEngine.MaterialCollection(intC).Conductivity
                 Dim T As Double = _TRCPlusEngine.MaterialCollection(intC).OperatingTemperature
-                Dim RhoO As Double = _TRCPlusEngine.MaterialCollection(intC).ReferenceTemperature
+                Dim dblRefTemperature As Double = _TRCPlusEngine.MaterialCollection(intC).ReferenceTemperature
                 Dim alpha As Double = _TRCPlusEngine.MaterialCollection(intC).TemperatureCoefficient
-                txtResistivityVal.Text = Format(_TRCPlusEngine.MaterialCollection(intC).Resistivity, "0.00#E-00") & " Ωm"
-                txtConductivityVal.Text = Format(Rho, "0.00#E+00") & " S/m"
-                txtRefTempVal.Text = CStr(RhoO)
+                txtResistivityVal.Text = Format(_TRCPlusEngine.MaterialCollection(intC).Resistivity, _strRESISTIVITYFORMAT) & " Ωm"
+                txtConductivityVal.Text = Format(dblConductivity, _strCONDUCTIVITYFORMAT) & " S/m"
+                txtRefTempVal.Text = CStr(dblRefTemperature)
                 txtOperatingTempVal.Text = CStr(T)
                 txtCoefficientVal.Text = CStr(alpha)
                 'DIMENSIONS
@@ -440,13 +438,13 @@ Partial Public Class frmMain
                 ' millimetres.
                 Select Case _TRCPlusEngine.Units
                     Case eUNITS.Thou_Mils
-                        strFormatString = "###0.0000"
+                        strFormatString = _strACCURACY_4_DEC_PLACES
                     Case eUNITS.Inch
-                        strFormatString = "###0.000000"
+                        strFormatString = _strACCURACY_6_DEC_PLACES
                     Case eUNITS.Micron
-                        strFormatString = "###0.00"
+                        strFormatString = _strACCURACY_2_DEC_PLACES
                     Case eUNITS.Millimetre
-                        strFormatString = "###0.00000"
+                        strFormatString = _strACCURACY_5_DEC_PLACES
                     Case Else
 
                 End Select
@@ -629,7 +627,7 @@ Partial Public Class frmMain
             ' Voltage drop is based on the single-trace resistance kept from the last
             ' CalculateResistance.
             Dim dblVD As Double = CDbl(_TRCPlusEngine.CalculateVoltageDrop(_dblCurrentResistanceResult_SingleTrace))
-            Dim strFormatString As String = "###0.000000"
+            Dim strFormatString As String = _strACCURACY_6_DEC_PLACES
             txtVoltageDrop.Text = Format(dblVD, strFormatString)
         Else
             MsgBox(_locStringResource.GetString("_STR_PARAMETER_INVALID"), MsgBoxStyle.Information)

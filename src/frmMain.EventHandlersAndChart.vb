@@ -639,9 +639,8 @@ Partial Public Class frmMain
     ' The dialog result is not checked. On Cancel, Color keeps the value set above, so the
     ' background stays as it was.
     localColorDialog.ShowDialog()
-    Dim FavouriteColour As Color = localColorDialog.Color
 
-    _TRCPlusEngine.MaterialImages.BgColor = FavouriteColour
+    _TRCPlusEngine.MaterialImages.BgColor = localColorDialog.Color
     PictureBox1.BackColor = _TRCPlusEngine.MaterialImages.BgColor
 
   End Sub
@@ -901,7 +900,7 @@ Partial Public Class frmMain
     _chartGraphicsSurface.SetNiceScaleX(pdblXAxisScaleRangeMin_GraphUnits, pdblXAxisScaleRangeMax_GraphUnits)
 
     ' Y Range (Linear scale)
-    Dim testZ = _TRCPlusEngine.MaterialCollection(0).CalculatedImpedance_ZoZDiff
+    Dim pdblZ As Double = _TRCPlusEngine.MaterialCollection(0).CalculatedImpedance_ZoZDiff
     Dim pdblYAxis_TestMaxValue As Double = _dblCurrentResistanceResult_SingleTrace
 
     ' While the -9999 marker is present the impedance is ignored, and Y runs from zero to the
@@ -911,18 +910,16 @@ Partial Public Class frmMain
         pdblYAxis_TestMaxValue = _dblCurrentResistanceResult_SingleTrace * 2
       End If
 
-      Dim ZoTest = 0 + pdblYAxis_TestMaxValue
       ' The Y minimum sits one tenth of the resistance below the impedance, and the maximum sits
       ' one full resistance above it. Example: impedance 50 and single-trace resistance 2 give
       ' 49.8 to 52 before the multiplier. A differential structure doubles the resistance to 4,
       ' which gives 49.6 to 54.
-      Dim lol = testZ - (ZoTest * 0.1)
 
       ' Experiment to alter the Y minimum for TDR mode only
-      _chartGraphicsSurface.YAxis_RangeMin_GraphUnits = lol
+      _chartGraphicsSurface.YAxis_RangeMin_GraphUnits = pdblZ - (pdblYAxis_TestMaxValue * 0.1)
 
       pdblYAxisScaleRangeMin_GraphUnits = _chartGraphicsSurface.YAxis_RangeMin_GraphUnits
-      pdblYAxisScaleRangeMax_GraphUnits = testZ + pdblYAxis_TestMaxValue
+      pdblYAxisScaleRangeMax_GraphUnits = pdblZ + pdblYAxis_TestMaxValue
 
     Else
       ' Experiment to alter the Y minimum for TDR mode only
@@ -972,7 +969,7 @@ Partial Public Class frmMain
     Dim pdblYAxisScaleRangeMin_GraphUnits As Double
     Dim pdblYAxisScaleRangeMax_GraphUnits As Double
 
-    Dim testZ = _TRCPlusEngine.MaterialCollection(0).CalculatedImpedance_ZoZDiff
+    Dim pdblZ As Double = _TRCPlusEngine.MaterialCollection(0).CalculatedImpedance_ZoZDiff
     Dim pdblYAxis_TestMaxValue As Double = _dblCurrentResistanceResult_SingleTrace
 
     ' For differential, multiply Y Max by 2.0 to get correct range value
@@ -981,10 +978,8 @@ Partial Public Class frmMain
         pdblYAxis_TestMaxValue = _dblCurrentResistanceResult_SingleTrace * 2
       End If
 
-      Dim ZoTest = 0 + pdblYAxis_TestMaxValue
-
-      pdblYAxisScaleRangeMin_GraphUnits = testZ - (ZoTest * 0.1)
-      pdblYAxisScaleRangeMax_GraphUnits = testZ + pdblYAxis_TestMaxValue
+      pdblYAxisScaleRangeMin_GraphUnits = pdblZ - (pdblYAxis_TestMaxValue * 0.1)
+      pdblYAxisScaleRangeMax_GraphUnits = pdblZ + pdblYAxis_TestMaxValue
 
     Else
       pdblYAxisScaleRangeMin_GraphUnits = 0

@@ -238,13 +238,13 @@ Partial Public Class frmMain
     End Sub
 
     Private Shared Sub DisplaySplashScreen()
-        Dim pageFramesForm As New frmSplashScreen
-        pageFramesForm.StartPosition = FormStartPosition.CenterScreen
-        pageFramesForm.ShowInTaskbar = False
+        Dim splashForm As New frmSplashScreen
+        splashForm.StartPosition = FormStartPosition.CenterScreen
+        splashForm.ShowInTaskbar = False
         ' ShowDialog blocks the constructor until the splash form is closed. The short sleep then
         ' delays the main form a little further.
-        pageFramesForm.ShowDialog()
-        pageFramesForm.Dispose()
+        splashForm.ShowDialog()
+        splashForm.Dispose()
         System.Threading.Thread.Sleep(250)
     End Sub
 
@@ -284,7 +284,6 @@ Partial Public Class frmMain
     Private Function DetectCommandLineArgumentVersion() As Integer
 
         Dim intVersion As Integer = 1
-        Dim NumberOfArguments As Integer = My.Application.CommandLineArgs.Count
 
         'Just checks to see how many arguments are passed - if it is seven, then it is the older version (version 1).
         'Version 2 is detected if the number of arguments is MORE than 7.
@@ -441,7 +440,6 @@ Partial Public Class frmMain
 
     Private Sub ProcessSi8000CommandLineArguments_V1()
 
-        Dim intArgNumber As Integer = My.Application.CommandLineArgs.Count
         Dim NewUnits As mConstants.eUNITS = mConstants.eUNITS.Thou_Mils
 
         Dim strW1 As String = ""
@@ -578,8 +576,6 @@ Partial Public Class frmMain
 
     Private Sub ProcessSi9000CommandLineArguments_V2()
 
-        Dim argQuantity As Integer = My.Application.CommandLineArgs.Count
-
         Dim strStructureNumber As String = ""
         Dim newUnits As mConstants.eUNITS = mConstants.eUNITS.Thou_Mils
         Dim strW1 As String = ""
@@ -664,13 +660,13 @@ Partial Public Class frmMain
         ' other main type uses the single-ended pair. The image and its regions must be switched
         ' together, or clicks will land on the wrong parameter.
         If objStructure.Structure_MainType = mConstants.eSTRUCTURE_MAINTYPE.Differential Then
-            Dim filename As String = "_si_material_diff.png"
+            Dim filename As String = _strSI_MATERIAL_DIFF_IMAGE_NAME
             Dim newImage As Bitmap = _TRCPlusEngine.MaterialImages.GetImage_From_ImageName(filename, False)
             _TRCPlusEngine.MaterialCollection(0).MaterialImage = newImage
             _TRCPlusEngine.MaterialCollection(0).MaterialImageFileName = filename
             Me.CreateClickableLabelRegions_Differential()
         Else
-            Dim filename As String = "_si_material.png"
+            Dim filename As String = _strSI_MATERIAL_IMAGE_NAME
             Dim newImage As Bitmap = _TRCPlusEngine.MaterialImages.GetImage_From_ImageName(filename, False)
             _TRCPlusEngine.MaterialCollection(0).MaterialImage = newImage
             _TRCPlusEngine.MaterialCollection(0).MaterialImageFileName = filename
