@@ -113,19 +113,18 @@ Public Class CChartDataPoint
         ' The dot is a 2x2 rectangle centred on the page coordinate. For example, page point
         ' (100, 50) gives the rectangle (99, 49, 2, 2).
         Me._rectDataPointBoundingRect = New Drawing.RectangleF( _
-             Me._pntCoordinate_PageUnit.X - CType((Me._szeDataPointSize.Width / 2).ToString, Double), _
+             Me._pntCoordinate_PageUnit.X - (Me._szeDataPointSize.Width / 2), _
              Me._pntCoordinate_PageUnit.Y - (Me._szeDataPointSize.Height / 2), _
              Me._szeDataPointSize.Width, _
              Me._szeDataPointSize.Height)
         Me._pthDataPointRegionPath.Dispose()
         If Me._rgnDataPointRegion IsNot Nothing Then Me._rgnDataPointRegion.Dispose()
         Me._pthDataPointRegionPath = New System.Drawing.Drawing2D.GraphicsPath
-        ' The halo is a 6-unit circle centred on the page coordinate. The 3 and 6 here must
-        ' stay in step with _sngDataPointRegionDiameter, which this code does not read.
+        ' The halo is a 6-unit circle centred on the page coordinate.
         Me._pthDataPointRegionPath.AddEllipse(New RectangleF( _
-            Me._pntCoordinate_PageUnit.X - 3, _
-            Me._pntCoordinate_PageUnit.Y - 3, _
-            6, 6))
+            Me._pntCoordinate_PageUnit.X - _sngDataPointRegionDiameter / 2, _
+            Me._pntCoordinate_PageUnit.Y - _sngDataPointRegionDiameter / 2, _
+            _sngDataPointRegionDiameter, _sngDataPointRegionDiameter))
         Me._rgnDataPointRegion = New Region(Me._pthDataPointRegionPath)
     End Sub
 

@@ -456,7 +456,7 @@ Public NotInheritable Class CChartGraphicsSurface
             End If
 
             If _blnShowTrackingDataPoint Then
-                DrawTrackingingDataPoint(e.Graphics)
+                DrawTrackingDataPoint(e.Graphics)
             End If
 
             DrawMousePositionTicks(e.Graphics)
@@ -836,7 +836,7 @@ Public NotInheritable Class CChartGraphicsSurface
 
     End Sub
 
-    Private Sub DrawTrackingingDataPoint(ByRef gfx As Graphics)
+    Private Sub DrawTrackingDataPoint(ByRef gfx As Graphics)
 
         'Do a GFX.BeginContainer
         Dim grfcntGraph As GraphicsContainer = gfx.BeginContainer
@@ -1228,10 +1228,10 @@ Public NotInheritable Class CChartGraphicsSurface
         'Update Mouse Position Information
 
         'Determine Mouse Page Coords (With Y Inverted To Match Cartesian Coords)
-        Dim _pntMouseWorldCoordsInvertedY As PointF = Me.MousePoint_ScaledInvertedYAxis(e)
+        Dim _pntMousePageCoordsInvertedY As PointF = Me.MousePoint_ScaledInvertedYAxis(e)
 
         'Determine Mouse World Coords ([X,Y] Coords Local To Control, Y Inverted)
-        Dim _pntMouseWorldCoordsNonInvertedY As PointF = Me.MousePoint_NonScaledInvertedYAxis(e)
+        Dim _pntMouseWorldCoordsInvertedY As PointF = Me.MousePoint_NonScaledInvertedYAxis(e)
 
         'Determine Mouse Page Coords (With No Inversion Of Y Axis)
         Dim _pntMousePageCoordsNormal As PointF = _
@@ -1251,14 +1251,14 @@ Public NotInheritable Class CChartGraphicsSurface
                 ' so they are screen millimetres; Relative_NonZoomed divides them by zoom to get
                 ' page units. The delta is start minus current, so dragging right lowers pan X and
                 ' the content follows the hand.
-                Me.PanCanvas(New PointF(GetMouseDeltaX(_pntMouseWorldCoordsInvertedY.X), _
-                                        GetMouseDeltaY(_pntMouseWorldCoordsInvertedY.Y)), _
+                Me.PanCanvas(New PointF(GetMouseDeltaX(_pntMousePageCoordsInvertedY.X), _
+                                        GetMouseDeltaY(_pntMousePageCoordsInvertedY.Y)), _
                                         ePanMode.Relative_NonZoomed)
 
                 ' Resetting the start to the current point makes each move apply only the step
                 ' since the last move. Without it, every move would reapply the whole drag so far.
-                _pntMouseStart.X = _pntMouseWorldCoordsInvertedY.X
-                _pntMouseStart.Y = _pntMouseWorldCoordsInvertedY.Y
+                _pntMouseStart.X = _pntMousePageCoordsInvertedY.X
+                _pntMouseStart.Y = _pntMousePageCoordsInvertedY.Y
 
             End If
 
@@ -1269,7 +1269,7 @@ Public NotInheritable Class CChartGraphicsSurface
             New PointF(e.X, e.Y)
 
         Me._pntMouseWorldCoords = _
-            _pntMouseWorldCoordsNonInvertedY
+            _pntMouseWorldCoordsInvertedY
 
         Me._pntMousePageCoords = _
             _pntMousePageCoordsNormal
@@ -1358,9 +1358,7 @@ Public NotInheritable Class CChartGraphicsSurface
     Protected Overrides Sub OnMouseDown(ByVal e As System.Windows.Forms.MouseEventArgs)
 
         'Determine Mouse Page Coords (With Y Inverted To Match Cartesian Coords)
-        Dim _pntMouseWorldCoordsInvertedY As PointF = Me.MousePoint_ScaledInvertedYAxis(e)
-
-        _pntMouseStart = _pntMouseWorldCoordsInvertedY
+        _pntMouseStart = Me.MousePoint_ScaledInvertedYAxis(e)
 
         If e.Button = Windows.Forms.MouseButtons.Left Then
 
@@ -1404,9 +1402,8 @@ Public NotInheritable Class CChartGraphicsSurface
         Dim pnts() As PointF = New PointF() {New PointF(mousePageX, mousePageY)}
 
         mat.TransformPoints(pnts)
-        Dim mouse_NonScaled_NonInverted_PageCoords As PointF = pnts(0)
 
-        Return mouse_NonScaled_NonInverted_PageCoords
+        Return pnts(0)
 
     End Function
 
@@ -1459,9 +1456,8 @@ Public NotInheritable Class CChartGraphicsSurface
         Dim mousePageY As Single = e.Y * pointPGU.Y
         Dim pnts() As PointF = New PointF() {New PointF(mousePageX, mousePageY)}
         mat.TransformPoints(pnts)
-        Dim mouseZoomCoord As PointF = pnts(0)
 
-        Return mouseZoomCoord
+        Return pnts(0)
 
     End Function
 
@@ -1670,10 +1666,6 @@ Public NotInheritable Class CChartGraphicsSurface
         Dim dpo As CChartDataPoint = _dataPointsList_Series1.Find(Function(obj) obj.Coordinate_GraphUnit = ptOrigin)
 
         If dpo Is Nothing Then
-            Dim vsngArrowPageX As Double = Me.ConvertGraphUnitToPageUnit_X(ptOrigin.X)
-            Dim vsngArrowPageY As Double = Me.ConvertGraphUnitToPageUnit_Y(ptOrigin.Y)
-            Dim vpntPageCoord As New PointF(vsngArrowPageX, vsngArrowPageY)
-
             AddDataPoint_Series1(ptOrigin, False)
         End If
 
@@ -2265,10 +2257,10 @@ Public NotInheritable Class CChartGraphicsSurface
         Dim vDoubleDifference As Double = _
         (psngXValue_GraphUnits - _dblXAxis_RangeMin_GraphUnits)
 
-        Dim vDoubleNewGrapbUnitsAbsolute = _
+        Dim vDoubleNewGraphUnitsAbsolute = _
         vDoubleDifference / _sngTickSpacingX_GraphUnits
 
-        Return (Me.GetTickSpacing_X_Axis_PageUnits * vDoubleNewGrapbUnitsAbsolute)
+        Return (Me.GetTickSpacing_X_Axis_PageUnits * vDoubleNewGraphUnitsAbsolute)
 
     End Function
 
@@ -2277,10 +2269,10 @@ Public NotInheritable Class CChartGraphicsSurface
         Dim vDoubleDifference As Double = _
         (psngYValue_GraphUnits - _dblYAxis_RangeMin_GraphUnits)
 
-        Dim vDoubleNewGrapbUnitsAbsolute = _
+        Dim vDoubleNewGraphUnitsAbsolute = _
         vDoubleDifference / _sngTickSpacingY_GraphUnits
 
-        Return (Me.GetTickSpacing_Y_Axis_PageUnits * vDoubleNewGrapbUnitsAbsolute)
+        Return (Me.GetTickSpacing_Y_Axis_PageUnits * vDoubleNewGraphUnitsAbsolute)
 
     End Function
 
@@ -2306,13 +2298,13 @@ Public NotInheritable Class CChartGraphicsSurface
 
     End Function
 
-    Private Function ConvertPageUnitsToWorldUnits(pppntPage As PointF) As PointF
+    Private Function ConvertPageUnitsToWorldUnits(ppntPage As PointF) As PointF
 
         Dim PageUnitRatio As PointF = GetPageUnitScalingFactor()
 
         'Translate By Left And Bottom Borders (And Control For Pan Factor), Convert To World Units And Apply Zoom
-        Dim vsngX As Single = ((pppntPage.X + _sngBorder_Left_mm - _pntPanAmount.X) / PageUnitRatio.X)
-        Dim vsngY As Single = ((pppntPage.Y + _sngBorder_Bottom_mm - _pntPanAmount.Y) / PageUnitRatio.Y)
+        Dim vsngX As Single = ((ppntPage.X + _sngBorder_Left_mm - _pntPanAmount.X) / PageUnitRatio.X)
+        Dim vsngY As Single = ((ppntPage.Y + _sngBorder_Bottom_mm - _pntPanAmount.Y) / PageUnitRatio.Y)
 
         vsngX *= _dblZoom
         vsngY *= _dblZoom
