@@ -2,7 +2,7 @@ Public Class frmAbout
 
     Private _strApplicationTitle As String
     Private _strApplicationVersion As String
-    Private _strExectutablePath As String
+    Private _strExecutablePath As String
     Private _strDOTNET_Version As String
 
     Public Sub New()
@@ -16,21 +16,21 @@ Public Class frmAbout
         '
         ' Get version info
         '
-        Dim lStr2 As String = ""
+        Dim strMinorVersion As String = ""
         '
         ' Hack to get 2-digit minor revisions.
         '
         If My.Application.Info.Version.Minor < 10 Then
-            lStr2 = "0" & My.Application.Info.Version.Minor
+            strMinorVersion = "0" & My.Application.Info.Version.Minor
         Else
             ' Minor numbers of 10 and up already have two digits, so no padding is needed here.
-            lStr2 = My.Application.Info.Version.Minor
+            strMinorVersion = My.Application.Info.Version.Minor
         End If
-        _strApplicationVersion = My.Application.Info.Version.Major & "." & lStr2 & "." & My.Application.Info.Version.Build & "." & My.Application.Info.Version.Revision
+        _strApplicationVersion = My.Application.Info.Version.Major & "." & strMinorVersion & "." & My.Application.Info.Version.Build & "." & My.Application.Info.Version.Revision
         '
         'Get executable path
         '
-        _strExectutablePath = CStringFunctions.GetFileName_And_Ext_Only(Application.ExecutablePath.ToString())
+        _strExecutablePath = CStringFunctions.GetFileName_And_Ext_Only(Application.ExecutablePath)
         '
         ' Get .Net framework CLR version
         '
@@ -41,7 +41,7 @@ Public Class frmAbout
         ' once per form instance.
         lblProductName.Text &= ": " & _strApplicationTitle
         lbProductVersion.Text &= ": " & _strApplicationVersion
-        lblExecutablePath.Text &= ": " & _strExectutablePath
+        lblExecutablePath.Text &= ": " & _strExecutablePath
         lblCopyright.Text = My.Application.Info.Copyright & " "
         lblDotNetFramework.Text &= ": " & _strDOTNET_Version
 

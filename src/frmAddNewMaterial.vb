@@ -12,7 +12,7 @@ Public Class frmAddNewMaterial
     Private _strUID As String = ""
     Private _strMaterialName As String = ""             ' Text Box »»»»»»»»»»»»»»»» Material Name
     Private _dblResistivity As Double                   ' Text Box »»»»»»»»»»»»»»»» Electrical Resistivity @ 20°C
-    Private _dlbConductivity As Double                  ' Text Box »»»»»»»»»»»»»»»» Electrical Conductivity @ 20°C
+    Private _dblConductivity As Double                  ' Text Box »»»»»»»»»»»»»»»» Electrical Conductivity @ 20°C
     Private _dblReferenceTemperature As Double         ' Text Box »»»»»»»»»»»»»»»» Reference Temperature @ 20°C
     Private _dblOperatingTemperature As Double         ' Text Box »»»»»»»»»»»»»»»» Operating Temperature @ 20°C
     Private _dblTemperatureCoefficient As Double        ' Text Box »»»»»»»»»»»»»»»» Temperature Coefficient
@@ -62,10 +62,10 @@ Public Class frmAddNewMaterial
 
     Public Property Conductivity As Double
         Get
-            Return _dlbConductivity
+            Return _dblConductivity
         End Get
         Set(ByVal Value As Double)
-            _dlbConductivity = Value
+            _dblConductivity = Value
         End Set
     End Property
 
@@ -126,8 +126,8 @@ Public Class frmAddNewMaterial
         ' other until a key is released in one of the two boxes.
         Me.txtMaterialResistivity.Text = CStr(1.23E-08)
         Me.txtMaterialConductivity.Text = CStr(83330000)
-        Me.txtRefTemp.Text = CStr(20)
-        Me.txtOperatingTemp.Text = CStr(20)
+        Me.txtRefTemp.Text = CStr(DEFAULT_REFERENCETEMPERATURE)
+        Me.txtOperatingTemp.Text = CStr(DEFAULT_OPERATINGTEMPERATURE)
         Me.txtTempCoefficient.Text = CStr(0.0036)
 
         '' Initialize variables »»»»»»»»»»»»»»»»»»»»»»»»
@@ -141,9 +141,7 @@ Public Class frmAddNewMaterial
 
     Private Sub DisplayImage()
         '' Get the image from the class »»»
-        Dim bmpFromImageClass As Bitmap = Me._materialImages.GetImage_From_ImageName(Me._strImageFileName, True)
-        '' Draw the image on the picture box »»»»»»»»»»»
-        Me.PictureBox_MaterialImages.Image = bmpFromImageClass
+        Me.PictureBox_MaterialImages.Image = Me._materialImages.GetImage_From_ImageName(Me._strImageFileName, True)
     End Sub
 
 #Region " Input Value Validation Methods "
@@ -358,7 +356,7 @@ Public Class frmAddNewMaterial
         ' CDbl cannot fail here only because ValidateAllFieldValues ran first and passed IsNumeric
         ' for each of these boxes.
         Me._dblResistivity = CDbl(Me.txtMaterialResistivity.Text)
-        Me._dlbConductivity = CDbl(Me.txtMaterialConductivity.Text)
+        Me._dblConductivity = CDbl(Me.txtMaterialConductivity.Text)
         Me._dblReferenceTemperature = CDbl(Me.txtRefTemp.Text)
         Me._dblOperatingTemperature = CDbl(Me.txtOperatingTemp.Text)
         Me._dblTemperatureCoefficient = CDbl(Me.txtTempCoefficient.Text)
@@ -381,12 +379,11 @@ Public Class frmAddNewMaterial
     End Sub
 
     Private Sub btnLeftArrow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLeftArrow.Click
-        If imageIndex > 0 Then
+        If imageIndex > _imageIndexMIN Then
             imageIndex -= 1
-        ElseIf imageIndex = 0 Then
-            ' Indices wrap from 0 to 10, so the picker cycles through 11 images. The upper bound
-            ' 10 must match the one in btnRightArrow_Click.
-            imageIndex = 10
+        ElseIf imageIndex = _imageIndexMIN Then
+            ' Indices wrap from 0 to 10, so the picker cycles through 11 images.
+            imageIndex = _imageIndexMAX
         End If
         ' ImageFileName changes right away here, not in CommitValues, so it reflects the last
         ' image shown even when the dialog is cancelled.
@@ -397,10 +394,10 @@ Public Class frmAddNewMaterial
     Private Sub btnRightArrow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRightArrow.Click
         ' At 10 the index wraps back to 0, the other end of the same 0 to 10 range used by
         ' btnLeftArrow_Click.
-        If imageIndex < 10 Then
+        If imageIndex < _imageIndexMAX Then
             imageIndex += 1
-        ElseIf imageIndex = 10 Then
-            imageIndex = 0
+        ElseIf imageIndex = _imageIndexMAX Then
+            imageIndex = _imageIndexMIN
         End If
         Me._strImageFileName = _materialImages.GetGenericImageFileName_From_Index(imageIndex, False)
         DisplayImage()
@@ -451,27 +448,23 @@ Public Class frmAddNewMaterial
 
     Private Sub CalculateConductivityFromResistivity()
         Dim dblConductivity As Double
-        Dim strConductivity As String
         ' This runs on every key release, including arrow keys. Partial text such as "1.2E" is not
         ' numeric, so the other box keeps its last value until the entry parses.
-        If IsNumeric(Me.txtMaterialResistivity.Text.ToString) Then
+        If IsNumeric(Me.txtMaterialResistivity.Text) Then
             ' Conductivity is 1 / resistivity. For example, 1.23E-08 gives 81300813, shown as
             ' 8.13E+07 because the fourth mantissa digit is 0 and "#" drops it.
             dblConductivity = CDbl(((1 / CDbl(Me.txtMaterialResistivity.Text)).ToString))
-            strConductivity = Format(dblConductivity, "0.00#E+00")
-            Me.txtMaterialConductivity.Text = strConductivity
+            Me.txtMaterialConductivity.Text = Format(dblConductivity, _strCONDUCTIVITYFORMAT)
         End If
     End Sub
 
     Private Sub CalculateResistivityFromConductivity()
         Dim dblResistivity As Double
-        Dim strResistivity As String
-        If IsNumeric(Me.txtMaterialConductivity.Text.ToString) Then
+        If IsNumeric(Me.txtMaterialConductivity.Text) Then
             dblResistivity = CDbl(((1 / CDbl(Me.txtMaterialConductivity.Text)).ToString))
             ' "E-00" shows a sign only for negative exponents. For example, conductivity 5.8E+07
             ' gives 1.724E-08, while a result of 1.5E+03 would be shown as 1.5E03.
-            strResistivity = Format(dblResistivity, "0.00#E-00")
-            Me.txtMaterialResistivity.Text = strResistivity
+            Me.txtMaterialResistivity.Text = Format(dblResistivity, _strRESISTIVITYFORMAT)
         End If
     End Sub
 

@@ -106,7 +106,7 @@ Public Class frmCoefficientCalculator
     End Function
     Private Function ValidateAllFieldValues() As Boolean
         ' True means every field passed. Any failing validator sets it False.
-        Dim boolError As Boolean = True
+        Dim blnAllValid As Boolean = True
 
         'Reset Error message
         _strFinalValidationErrorMessage = _locStringResource.GetString("_STR_INVALID_DATA_MESSAGE1") & ControlChars.NewLine & _
@@ -114,33 +114,33 @@ Public Class frmCoefficientCalculator
 
 
         If ValidateT1Field() = False Then
-            boolError = False
+            blnAllValid = False
 
             _strFinalValidationErrorMessage += "- " & _locStringResource.GetString("_STR_T1") & ControlChars.NewLine
         End If
 
         'Check P1
         If ValidateP1Field() = False Then
-            boolError = False
+            blnAllValid = False
 
             _strFinalValidationErrorMessage += "- " & _locStringResource.GetString("_STR_P1") & ControlChars.NewLine
         End If
 
         'Check T2
         If ValidateT2Field() = False Then
-            boolError = False
+            blnAllValid = False
 
             _strFinalValidationErrorMessage += "- " & _locStringResource.GetString("_STR_T2") & ControlChars.NewLine
         End If
 
         'Check P2
         If ValidateP2Field() = False Then
-            boolError = False
+            blnAllValid = False
 
             _strFinalValidationErrorMessage += "- " & _locStringResource.GetString("_STR_P2") & ControlChars.NewLine
         End If
 
-        Return boolError
+        Return blnAllValid
 
 
     End Function
@@ -269,7 +269,7 @@ TrapKeyExitProcedure:
     Private Function TrapKey_Temperature(ByVal a_CharCode As String) As Boolean
         'This function accept a positive/Negative number and a decimal point.
 
-        Dim TrapKey As Boolean = False
+        Dim blnTrapKey As Boolean = False
 
         ' Unlike TrapKey, this has no exponent letters or plus sign. Only digits, separators,
         ' minus and editing keys are accepted.
@@ -283,23 +283,23 @@ TrapKeyExitProcedure:
            (a_CharCode = 24) Or _
            (a_CharCode = Asc("-")) Then
 
-            TrapKey = False
+            blnTrapKey = False
             GoTo TrapKeyExitProcedure
 
         ElseIf a_CharCode = System.Windows.Forms.Keys.Return Then
             'VALID CASES FOR THE USER PRESSING THE RETURN KEY
 
-            TrapKey = False
+            blnTrapKey = False
             GoTo TrapKeyExitProcedure
 
         Else
-            TrapKey = True
+            blnTrapKey = True
             GoTo TrapKeyExitProcedure
 
         End If
 
 TrapKeyExitProcedure:
-        Return TrapKey
+        Return blnTrapKey
     End Function
 
 #End Region

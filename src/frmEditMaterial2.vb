@@ -11,7 +11,7 @@ Public Class frmEditMaterial2
 #Region "Member Variables"
     Private _strMaterialName As String = ""
     Private _dblResistivity As Double
-    Private _dlbConductivity As Double
+    Private _dblConductivity As Double
     Private _dblReferenceTemperature As Double
     Private _dblOperatingTemperature As Double
     Private _dblTemperatureCoefficient As Double
@@ -75,10 +75,10 @@ Public Class frmEditMaterial2
 
     Public Property Conductivity() As Double
         Get
-            Return _dlbConductivity
+            Return _dblConductivity
         End Get
         Set(ByVal Value As Double)
-            _dlbConductivity = Value
+            _dblConductivity = Value
         End Set
     End Property
 
@@ -106,8 +106,8 @@ Public Class frmEditMaterial2
     ''' The field values are kept so the properties return them unchanged if the dialog is
     ''' cancelled.
     ''' </summary>
-    Public Sub New(ByVal pstrMaterialName As String, ByVal pdblResistivity As Double, ByVal pdlbConductivity As Double, ByVal pdblReferenceTemperature As Double,
-                  ByVal pdblOperatingTemperature As Double, ByVal pdbleTemperatureCoefficient As Double, ByVal pstrImageFileName As String,
+    Public Sub New(ByVal pstrMaterialName As String, ByVal pdblResistivity As Double, ByVal pdblConductivity As Double, ByVal pdblReferenceTemperature As Double,
+                  ByVal pdblOperatingTemperature As Double, ByVal pdblTemperatureCoefficient As Double, ByVal pstrImageFileName As String,
                   ByVal pMaterialImages As CImages)
         MyBase.New()
 
@@ -117,10 +117,10 @@ Public Class frmEditMaterial2
         'Transfer value from caller to internal values
         _strMaterialName = pstrMaterialName
         _dblResistivity = pdblResistivity
-        _dlbConductivity = pdlbConductivity
+        _dblConductivity = pdblConductivity
         _dblReferenceTemperature = pdblReferenceTemperature
         _dblOperatingTemperature = pdblOperatingTemperature
-        _dblTemperatureCoefficient = pdbleTemperatureCoefficient
+        _dblTemperatureCoefficient = pdblTemperatureCoefficient
         _strImageFileName = pstrImageFileName
         _materialImages = pMaterialImages
         ' The index always starts at 0 whatever image name was passed in. The first arrow click
@@ -139,10 +139,10 @@ Public Class frmEditMaterial2
         txtMaterialName.Text = _strMaterialName
         ' "E-00" writes the exponent sign only when it is negative, so 1.72E-08 shows as
         ' "1.72E-08", and a value of 5.8E7 would show as "5.80E07".
-        txtMaterialResistivity.Text = Format(_dblResistivity, "0.00#E-00")
+        txtMaterialResistivity.Text = Format(_dblResistivity, _strRESISTIVITYFORMAT)
         ' "E+00" always writes the sign, so 5.8E7 shows as "5.80E+07". Up to three decimals are
         ' kept by "0.00#".
-        txtMaterialConductivity.Text = Format(_dlbConductivity, "0.00#E+00")
+        txtMaterialConductivity.Text = Format(_dblConductivity, _strCONDUCTIVITYFORMAT)
 
         'Load values into GUI fields
         txtRefTemp.Text = CStr(_dblReferenceTemperature)
@@ -380,7 +380,7 @@ Public Class frmEditMaterial2
         'Assign values to Internal variables
         _strMaterialName = txtMaterialName.Text
         _dblResistivity = CDbl(txtMaterialResistivity.Text)
-        _dlbConductivity = CDbl(txtMaterialConductivity.Text)
+        _dblConductivity = CDbl(txtMaterialConductivity.Text)
         _dblReferenceTemperature = CDbl(txtRefTemp.Text)
         _dblOperatingTemperature = CDbl(txtOperatingTemp.Text)
         _dblTemperatureCoefficient = CDbl(txtTempCoefficient.Text)
@@ -408,10 +408,10 @@ Public Class frmEditMaterial2
     ''' There are indices 0 to 10 (eleven images); stepping left from 0 wraps to 10.
     ''' </summary>
     Private Sub btnLeftArrow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLeftArrow.Click
-        If imageIndex > 0 Then
+        If imageIndex > _imageIndexMIN Then
             imageIndex -= 1
-        ElseIf imageIndex = 0 Then
-            imageIndex = 10
+        ElseIf imageIndex = _imageIndexMIN Then
+            imageIndex = _imageIndexMAX
         End If
 
         ' The returned image name changes here, even if the dialog is later cancelled.
@@ -423,10 +423,10 @@ Public Class frmEditMaterial2
     ''' Stepping right from 10 wraps to 0.
     ''' </summary>
     Private Sub btnRightArrow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRightArrow.Click
-        If imageIndex < 10 Then
+        If imageIndex < _imageIndexMAX Then
             imageIndex += 1
-        ElseIf imageIndex = 10 Then
-            imageIndex = 0
+        ElseIf imageIndex = _imageIndexMAX Then
+            imageIndex = _imageIndexMIN
         End If
 
         _strImageFileName = _materialImages.GetGenericImageFileName_From_Index(imageIndex, False)
@@ -473,11 +473,11 @@ Public Class frmEditMaterial2
     Private Sub CalculateConductivityFromResistivity()
         Dim dblConductivity As Double
 
-        If IsNumeric(txtMaterialResistivity.Text.ToString) Then
+        If IsNumeric(txtMaterialResistivity.Text) Then
             ' Example: resistivity 1.72E-08 gives 1 / 1.72E-08 = 58139534.9..., shown as
             ' "5.814E+07". A resistivity of zero divides to infinity.
             dblConductivity = CDbl((1 / CDbl(txtMaterialResistivity.Text)).ToString)
-            txtMaterialConductivity.Text = Format(dblConductivity, "0.00#E+00")
+            txtMaterialConductivity.Text = Format(dblConductivity, _strCONDUCTIVITYFORMAT)
         End If
     End Sub
 
@@ -487,9 +487,9 @@ Public Class frmEditMaterial2
     Private Sub CalculateResistivityFromConductivity()
         Dim dblResistivity As Double
 
-        If IsNumeric(txtMaterialConductivity.Text.ToString) Then
+        If IsNumeric(txtMaterialConductivity.Text) Then
             dblResistivity = CDbl((1 / CDbl(txtMaterialConductivity.Text)).ToString)
-            txtMaterialResistivity.Text = Format(dblResistivity, "0.00#E-00")
+            txtMaterialResistivity.Text = Format(dblResistivity, _strRESISTIVITYFORMAT)
         End If
     End Sub
 

@@ -75,7 +75,7 @@ Public Class frmGridMaterials
         Init_Load_DataGridView()
 
         ' Column 1 is the name column. Column 0 is hidden.
-        DataGridView_Materials.Rows(_intSelectedMaterialIndex).Cells(1).Selected = True
+        DataGridView_Materials.Rows(_intSelectedMaterialIndex).Cells(_idxName).Selected = True
 
     End Sub
 
@@ -86,7 +86,7 @@ Public Class frmGridMaterials
     ''' </summary>
     Private Sub frmGridMaterials_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Init_Load_DataGridView()
-        DataGridView_Materials.Rows(_intSelectedMaterialIndex).Cells(1).Selected = True
+        DataGridView_Materials.Rows(_intSelectedMaterialIndex).Cells(_idxName).Selected = True
     End Sub
 
 
@@ -102,20 +102,20 @@ Public Class frmGridMaterials
         ' Fixes string comparison and sorting in the table to the invariant culture, whatever the
         ' user's regional settings are.
         _dataTable.Locale = CultureInfo.InvariantCulture
-        _dataTable.Columns.Add("UID", GetType(String))                      '0
-        _dataTable.Columns.Add("MaterialName", GetType(String))
-        _dataTable.Columns.Add("Resistivity", GetType(Double))
-        _dataTable.Columns.Add("Conductivity", GetType(Double))
-        _dataTable.Columns.Add("ReferenceTemperature", GetType(Double))     '4
-        _dataTable.Columns.Add("OperatingTemperature", GetType(Double))
-        _dataTable.Columns.Add("TemperatureCoefficient", GetType(Double))
+        _dataTable.Columns.Add(_strHEADER_UID, GetType(String))                      '0
+        _dataTable.Columns.Add(_strHEADER_MATERIALNAME, GetType(String))
+        _dataTable.Columns.Add(_strHEADER_RESISTIVITY, GetType(Double))
+        _dataTable.Columns.Add(_strHEADER_CONDUCTIVITY, GetType(Double))
+        _dataTable.Columns.Add(_strHEADER_REFERENCETEMPERATURE, GetType(Double))     '4
+        _dataTable.Columns.Add(_strHEADER_OPERATINGTEMPERATURE, GetType(Double))
+        _dataTable.Columns.Add(_strHEADER_TEMPERATURECOEFFICIENT, GetType(Double))
 
-        _dataTable.Columns.Add("LL", GetType(Double))                     '7
+        _dataTable.Columns.Add(_strHEADER_LL, GetType(Double))                     '7
 
-        _dataTable.Columns.Add("T1", GetType(Double))                     '8
-        _dataTable.Columns.Add("W1", GetType(Double))
-        _dataTable.Columns.Add("W2", GetType(Double))
-        _dataTable.Columns.Add("Image File Name", GetType(String))       'Last
+        _dataTable.Columns.Add(_strHEADER_T1, GetType(Double))                     '8
+        _dataTable.Columns.Add(_strHEADER_W1, GetType(Double))
+        _dataTable.Columns.Add(_strHEADER_W2, GetType(Double))
+        _dataTable.Columns.Add(_strHEADER_IMAGE_FILENAME, GetType(String))       'Last
 
         ' One row per material, in collection order. At load, a row index equals a collection
         ' index, which the constructor's selected index relies on.
@@ -205,70 +205,70 @@ Public Class frmGridMaterials
 
         '-- UID
         '---------------------------------------------------------------------------------------------------------
-        DataGridView_Materials.Columns(0).HeaderText = _locStringResource.GetString("_STR_MATERIAL_UID")
+        DataGridView_Materials.Columns(_idxUID).HeaderText = _locStringResource.GetString("_STR_MATERIAL_UID")
 
-        DataGridView_Materials.Columns(0).DefaultCellStyle = ndvcsNumber
+        DataGridView_Materials.Columns(_idxUID).DefaultCellStyle = ndvcsNumber
 
         ' Hidden but needed. Every action finds its material by the UID in cell 0.
-        DataGridView_Materials.Columns(0).Visible = False
+        DataGridView_Materials.Columns(_idxUID).Visible = False
         '---------------------------------------------------------------------------------------------------------
 
         '-- Name
         '---------------------------------------------------------------------------------------------------------
-        DataGridView_Materials.Columns(1).HeaderText = _locStringResource.GetString("_STR_MATERIAL_NAME")
+        DataGridView_Materials.Columns(_idxName).HeaderText = _locStringResource.GetString("_STR_MATERIAL_NAME")
 
-        DataGridView_Materials.Columns(1).DefaultCellStyle = ndvcsName
+        DataGridView_Materials.Columns(_idxName).DefaultCellStyle = ndvcsName
         ' With Fill sizing, this keeps names readable when the window is narrow.
-        DataGridView_Materials.Columns(1).MinimumWidth = 150
+        DataGridView_Materials.Columns(_idxName).MinimumWidth = 150
         '---------------------------------------------------------------------------------------------------------
 
         '-- Resistivity
         '---------------------------------------------------------------------------------------------------------
-        DataGridView_Materials.Columns(2).HeaderText = _locStringResource.GetString("_STR_RESISTIVITY")
+        DataGridView_Materials.Columns(_idxResistivity).HeaderText = _locStringResource.GetString("_STR_RESISTIVITY")
 
-        DataGridView_Materials.Columns(2).DefaultCellStyle = ndvcsResistivity
+        DataGridView_Materials.Columns(_idxResistivity).DefaultCellStyle = ndvcsResistivity
         '---------------------------------------------------------------------------------------------------------
 
         '-- Conductivity
         '---------------------------------------------------------------------------------------------------------
-        DataGridView_Materials.Columns(3).HeaderText = _locStringResource.GetString("_STR_CONDUCTIVITY")
+        DataGridView_Materials.Columns(_idxConductivity).HeaderText = _locStringResource.GetString("_STR_CONDUCTIVITY")
 
-        DataGridView_Materials.Columns(3).DefaultCellStyle = ndvcsConductivity
+        DataGridView_Materials.Columns(_idxConductivity).DefaultCellStyle = ndvcsConductivity
         '---------------------------------------------------------------------------------------------------------
 
         '-- Reference Temperature
         '---------------------------------------------------------------------------------------------------------
-        DataGridView_Materials.Columns(4).HeaderText = _locStringResource.GetString("_STR_REFERENCE_TEMP") + " " + "" + ChrW(176) + "C"
+        DataGridView_Materials.Columns(_idxRefTemp).HeaderText = _locStringResource.GetString("_STR_REFERENCE_TEMP") + " " + ChrW(176) + "C"
 
-        DataGridView_Materials.Columns(4).DefaultCellStyle = ndvcsTemperature
+        DataGridView_Materials.Columns(_idxRefTemp).DefaultCellStyle = ndvcsTemperature
         '---------------------------------------------------------------------------------------------------------
 
         '-- Operating Temperature
         '---------------------------------------------------------------------------------------------------------
-        DataGridView_Materials.Columns(5).HeaderText = _locStringResource.GetString("_STR_OPERATING_TEMP") + " " + "" + ChrW(176) + "C"
+        DataGridView_Materials.Columns(_idxOpTemp).HeaderText = _locStringResource.GetString("_STR_OPERATING_TEMP") + " " + ChrW(176) + "C"
 
-        DataGridView_Materials.Columns(5).DefaultCellStyle = ndvcsTemperature
+        DataGridView_Materials.Columns(_idxOpTemp).DefaultCellStyle = ndvcsTemperature
         '---------------------------------------------------------------------------------------------------------
 
         '-- Temperature Coefficient
         '---------------------------------------------------------------------------------------------------------
-        DataGridView_Materials.Columns(6).HeaderText = _locStringResource.GetString("_STR_TEMP_COEFFICIENT") + " " + "(TCR) /" + "" + ChrW(176) + "C"
+        DataGridView_Materials.Columns(_idxTempCoeff).HeaderText = _locStringResource.GetString("_STR_TEMP_COEFFICIENT") + " " + "(TCR) /" + ChrW(176) + "C"
 
-        DataGridView_Materials.Columns(6).DefaultCellStyle = ndvcsTCR
+        DataGridView_Materials.Columns(_idxTempCoeff).DefaultCellStyle = ndvcsTCR
         '---------------------------------------------------------------------------------------------------------
 
         '-- Material Length
         '---------------------------------------------------------------------------------------------------------
-        DataGridView_Materials.Columns(7).DefaultCellStyle = ndvcsNumber
+        DataGridView_Materials.Columns(_idxLength).DefaultCellStyle = ndvcsNumber
 
-        DataGridView_Materials.Columns(7).Visible = False
+        DataGridView_Materials.Columns(_idxLength).Visible = False
         '---------------------------------------------------------------------------------------------------------
 
         '-- PRC T1 Thickness
         '---------------------------------------------------------------------------------------------------------
-        DataGridView_Materials.Columns(8).DefaultCellStyle = ndvcsNumber
+        DataGridView_Materials.Columns(_idxT1).DefaultCellStyle = ndvcsNumber
 
-        DataGridView_Materials.Columns(8).Visible = False
+        DataGridView_Materials.Columns(_idxT1).Visible = False
         '---------------------------------------------------------------------------------------------------------
 
         '-- PRC W1 Width
@@ -312,32 +312,26 @@ Public Class frmGridMaterials
 
         For Each row As DataRow In _dataTable.Rows
 
-            strUID = CType(row("UID"), String)
-            strMaterialName = CType(row("MaterialName"), String)
-            dblResistivity = CType(row("Resistivity"), Double)
-            dblRefTemp = CType(row("ReferenceTemperature"), Double)
-            dblOpTemp = CType(row("OperatingTemperature"), Double)
-            dblTempCoeff = CType(row("TemperatureCoefficient"), Double)
-            strMaterialImageFileName = CType(row("Image File Name"), String)
+            strUID = CType(row(_strHEADER_UID), String)
+            strMaterialName = CType(row(_strHEADER_MATERIALNAME), String)
+            dblResistivity = CType(row(_strHEADER_RESISTIVITY), Double)
+            dblRefTemp = CType(row(_strHEADER_REFERENCETEMPERATURE), Double)
+            dblOpTemp = CType(row(_strHEADER_OPERATINGTEMPERATURE), Double)
+            dblTempCoeff = CType(row(_strHEADER_TEMPERATURECOEFFICIENT), Double)
+            strMaterialImageFileName = CType(row(_strHEADER_IMAGE_FILENAME), String)
 
             ' The bitmap is looked up from the stored file name on every write-back. It is not
             ' kept in the table.
             Dim imgMaterialChoice As System.Drawing.Bitmap = _trcPlusEngineRef.MaterialImages.GetImage_From_ImageName(strMaterialImageFileName, False)
 
-            dblW1 = CType(row("W1"), Double)
-            dblW2 = CType(row("W2"), Double)
-            dblT1 = CType(row("T1"), Double)
-            dblLL = CType(row("LL"), Double)
+            dblW1 = CType(row(_strHEADER_W1), Double)
+            dblW2 = CType(row(_strHEADER_W2), Double)
+            dblT1 = CType(row(_strHEADER_T1), Double)
+            dblLL = CType(row(_strHEADER_LL), Double)
 
             _trcPlusEngineRef.UpdateOrAddSingleMaterial(strUID, strMaterialName, dblResistivity,
                     dblRefTemp, dblOpTemp, dblTempCoeff, imgMaterialChoice, strMaterialImageFileName,
                     dblW1, dblW2, dblT1, dblLL)
-
-                '-- Verification
-                '----------------------------------------------------------------
-                Dim strMaterial As String = strUID + vbTab + "|" + strMaterialName + vbTab + "|" + CStr(dblResistivity) + vbTab + "|" +
-                            CStr(dblRefTemp) + vbTab + "|" + CStr(dblOpTemp) + vbTab + "|" +
-                            CStr(dblTempCoeff) + vbTab + "|" + strMaterialImageFileName + vbNewLine
         Next
 
     End Sub
@@ -388,7 +382,7 @@ Public Class frmGridMaterials
 
                     '-- retrieve UID
                     '--------------------------------------------------------------------------------
-                    strUID = CStr(DataGridView_Materials.Rows(intSelectedRowIdx).Cells(0).Value)
+                    strUID = CStr(DataGridView_Materials.Rows(intSelectedRowIdx).Cells(_idxUID).Value)
                 End If
 
             Else 'handling the else part by clearing all selections
@@ -410,7 +404,7 @@ Public Class frmGridMaterials
 
                     '-- retrieve UID
                     '--------------------------------------------------------------------------------
-                    strUID = CStr(DataGridView_Materials.Rows(intSelectedRowIdx).Cells(0).Value)
+                    strUID = CStr(DataGridView_Materials.Rows(intSelectedRowIdx).Cells(_idxUID).Value)
 
                 End If
             Else
@@ -484,7 +478,7 @@ Public Class frmGridMaterials
         ' Appended rows come last in the grid, so this selects the new material. It also runs when
         ' the dialog is cancelled, and then it selects the last row.
         Dim intSelectedRowIdx As Integer = DataGridView_Materials.RowCount - 1
-        DataGridView_Materials.Rows(intSelectedRowIdx).Cells(1).Selected = True
+        DataGridView_Materials.Rows(intSelectedRowIdx).Cells(_idxName).Selected = True
 
     End Sub
 
@@ -511,18 +505,18 @@ Public Class frmGridMaterials
 
         If intSelectedRow > -1 Then
 
-            strUID = CStr(DataGridView_Materials.Rows(intSelectedRow).Cells(0).Value)
+            strUID = CStr(DataGridView_Materials.Rows(intSelectedRow).Cells(_idxUID).Value)
 
             ' The protected reference material is recognised only by this UID.
-            If strUID = "M0000000000000000" Then
+            If strUID = _strSIAPP_UID Then
 
-                '-- can not delete the superior sheat material.
+                '-- can not delete the protected Si material.
                 MsgBox(_locStringResource.GetString("_STR_CANNOT_DELETE_SI9000_MATERIAL"), MsgBoxStyle.Information, "")
 
             ElseIf MsgBox(_locStringResource.GetString("_STR_DELETE_MESSAGE"), MsgBoxStyle.YesNo, "") <> MsgBoxResult.No Then
 
                 '-- get the UID of the element
-                strUID = CStr(DataGridView_Materials.Rows(intSelectedRow).Cells(0).Value)
+                strUID = CStr(DataGridView_Materials.Rows(intSelectedRow).Cells(_idxUID).Value)
                 '-- delete the selected material from the grid
                 CType(DataGridView_Materials.Rows(intSelectedRow).DataBoundItem, DataRowView).Delete()
                 '-- delete selected material from the collection
@@ -557,20 +551,20 @@ Public Class frmGridMaterials
                 Dim strNewUID As String
                 strNewUID = CGenericMethods.GenerateUniqueID()
 
-                Dim strUID As String = CStr(DataGridView_Materials.Rows(intSelectedRow).Cells(0).Value)
-                Dim strMaterialName As String = CStr(DataGridView_Materials.Rows(intSelectedRow).Cells(1).Value)
-                Dim dblResistivity As Double = CDbl(DataGridView_Materials.Rows(intSelectedRow).Cells(2).Value)
-                Dim dblConductivity As Double = CDbl(DataGridView_Materials.Rows(intSelectedRow).Cells(3).Value)
-                Dim dblRefTemp As Double = CDbl(DataGridView_Materials.Rows(intSelectedRow).Cells(4).Value)
-                Dim dblOpTemp As Double = CDbl(DataGridView_Materials.Rows(intSelectedRow).Cells(5).Value)
-                Dim dblTempCoeff As Double = CDbl(DataGridView_Materials.Rows(intSelectedRow).Cells(6).Value)
+                Dim strUID As String = CStr(DataGridView_Materials.Rows(intSelectedRow).Cells(_idxUID).Value)
+                Dim strMaterialName As String = CStr(DataGridView_Materials.Rows(intSelectedRow).Cells(_idxName).Value)
+                Dim dblResistivity As Double = CDbl(DataGridView_Materials.Rows(intSelectedRow).Cells(_idxResistivity).Value)
+                Dim dblConductivity As Double = CDbl(DataGridView_Materials.Rows(intSelectedRow).Cells(_idxConductivity).Value)
+                Dim dblRefTemp As Double = CDbl(DataGridView_Materials.Rows(intSelectedRow).Cells(_idxRefTemp).Value)
+                Dim dblOpTemp As Double = CDbl(DataGridView_Materials.Rows(intSelectedRow).Cells(_idxOpTemp).Value)
+                Dim dblTempCoeff As Double = CDbl(DataGridView_Materials.Rows(intSelectedRow).Cells(_idxTempCoeff).Value)
 
                 Dim strImageFileName As String = CStr(DataGridView_Materials.Rows(intSelectedRow).Cells(_idxImageFileName).Value)
 
                 ' The copy has a new UID, so, unlike the source, it can be edited and deleted.
-                If strUID = "M0000000000000000" Then
+                If strUID = _strSIAPP_UID Then
 
-                    '-- The superior sheat material has been selected.  Use the generic "Unknown" name when generating this new copy. 
+                    '-- The protected Si material has been selected.  Use the generic "Unknown" name when generating this new copy. 
                     strMaterialName = _locStringResource.GetString("_STR_MATERIAL_UNKNOWN")
 
                 End If
@@ -584,7 +578,7 @@ Public Class frmGridMaterials
 
                 Init_Load_DataGridView()
                 Dim intSelectedRowIdx As Integer = DataGridView_Materials.RowCount - 1
-                DataGridView_Materials.Rows(intSelectedRowIdx).Cells(1).Selected = True
+                DataGridView_Materials.Rows(intSelectedRowIdx).Cells(_idxName).Selected = True
             End If
         End If
     End Sub
@@ -606,21 +600,21 @@ Public Class frmGridMaterials
 
             If intSelectedRow > -1 Then
 
-                Dim strUID As String = CStr(DataGridView_Materials.Rows(intSelectedRow).Cells(0).Value)
+                Dim strUID As String = CStr(DataGridView_Materials.Rows(intSelectedRow).Cells(_idxUID).Value)
 
-                If strUID = "M0000000000000000" Then
+                If strUID = _strSIAPP_UID Then
 
-                    '-- The superior sheat material can not be edited - it would give a false non-compliance result.
+                    '-- The protected Si material can not be edited - it would give a false non-compliance result.
                     MsgBox("This material can not be edited.")
 
                 Else
 
-                    Dim strMaterialName As String = CStr(DataGridView_Materials.Rows(intSelectedRow).Cells(1).Value)
-                    Dim dblResistivity As Double = CDbl(DataGridView_Materials.Rows(intSelectedRow).Cells(2).Value)
-                    Dim dblConductivity As Double = CDbl(DataGridView_Materials.Rows(intSelectedRow).Cells(3).Value)
-                    Dim dblRefTemp As Double = CDbl(DataGridView_Materials.Rows(intSelectedRow).Cells(4).Value)
-                    Dim dblOpTemp As Double = CDbl(DataGridView_Materials.Rows(intSelectedRow).Cells(5).Value)
-                    Dim dblTempCoeff As Double = CDbl(DataGridView_Materials.Rows(intSelectedRow).Cells(6).Value)
+                    Dim strMaterialName As String = CStr(DataGridView_Materials.Rows(intSelectedRow).Cells(_idxName).Value)
+                    Dim dblResistivity As Double = CDbl(DataGridView_Materials.Rows(intSelectedRow).Cells(_idxResistivity).Value)
+                    Dim dblConductivity As Double = CDbl(DataGridView_Materials.Rows(intSelectedRow).Cells(_idxConductivity).Value)
+                    Dim dblRefTemp As Double = CDbl(DataGridView_Materials.Rows(intSelectedRow).Cells(_idxRefTemp).Value)
+                    Dim dblOpTemp As Double = CDbl(DataGridView_Materials.Rows(intSelectedRow).Cells(_idxOpTemp).Value)
+                    Dim dblTempCoeff As Double = CDbl(DataGridView_Materials.Rows(intSelectedRow).Cells(_idxTempCoeff).Value)
 
                     Dim strImageFileName As String = CStr(DataGridView_Materials.Rows(intSelectedRow).Cells(_idxImageFileName).Value)
 
@@ -652,12 +646,12 @@ Public Class frmGridMaterials
                         Else
 
                             '-- Update the datatable
-                            DataGridView_Materials.Rows(intSelectedRow).Cells(1).Value = frm.MaterialName
-                            DataGridView_Materials.Rows(intSelectedRow).Cells(2).Value = frm.Resistivity
-                            DataGridView_Materials.Rows(intSelectedRow).Cells(3).Value = frm.Conductivity
-                            DataGridView_Materials.Rows(intSelectedRow).Cells(4).Value = frm.ReferenceTemperature
-                            DataGridView_Materials.Rows(intSelectedRow).Cells(5).Value = frm.OperatingTemperature
-                            DataGridView_Materials.Rows(intSelectedRow).Cells(6).Value = frm.TemperatureCoefficient
+                            DataGridView_Materials.Rows(intSelectedRow).Cells(_idxName).Value = frm.MaterialName
+                            DataGridView_Materials.Rows(intSelectedRow).Cells(_idxResistivity).Value = frm.Resistivity
+                            DataGridView_Materials.Rows(intSelectedRow).Cells(_idxConductivity).Value = frm.Conductivity
+                            DataGridView_Materials.Rows(intSelectedRow).Cells(_idxRefTemp).Value = frm.ReferenceTemperature
+                            DataGridView_Materials.Rows(intSelectedRow).Cells(_idxOpTemp).Value = frm.OperatingTemperature
+                            DataGridView_Materials.Rows(intSelectedRow).Cells(_idxTempCoeff).Value = frm.TemperatureCoefficient
                             DataGridView_Materials.Rows(intSelectedRow).Cells(_idxImageFileName).Value = frm.ImageFileName
 
                         End If
@@ -670,7 +664,7 @@ Public Class frmGridMaterials
                     ' An added row is last in the grid.
                     If frm.chkAddAsNewMaterial.Checked = True Then
                         Dim intSelectedRowIdx As Integer = DataGridView_Materials.RowCount - 1
-                        DataGridView_Materials.Rows(intSelectedRowIdx).Cells(1).Selected = True
+                        DataGridView_Materials.Rows(intSelectedRowIdx).Cells(_idxName).Selected = True
                     End If
 
                     ' Must come after the table is updated above, so the engine receives the
@@ -711,11 +705,11 @@ Public Class frmGridMaterials
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs)
-        DataGridView_Materials.Sort(DataGridView_Materials.Columns(0), System.ComponentModel.ListSortDirection.Ascending)
+        DataGridView_Materials.Sort(DataGridView_Materials.Columns(_idxUID), System.ComponentModel.ListSortDirection.Ascending)
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs)
-        DataGridView_Materials.Sort(DataGridView_Materials.Columns(0), System.ComponentModel.ListSortDirection.Ascending)
+        DataGridView_Materials.Sort(DataGridView_Materials.Columns(_idxUID), System.ComponentModel.ListSortDirection.Ascending)
     End Sub
 
     Private Sub DataGridView_Materials_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView_Materials.CellEndEdit
