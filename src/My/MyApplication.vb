@@ -93,17 +93,17 @@ Namespace My
         ' Processes the argumenst for Si9000 app, setting app accordingly
         ' Window is assumed open by this stage
         Private Sub ProcessSi9000CommandLineArguments_v1(ByVal e As Microsoft.VisualBasic.ApplicationServices.StartupNextInstanceEventArgs)
-            Dim bSplashScshow_required As Boolean
+            Dim bSplashScreenRequired As Boolean
             Dim iNumArgs As Int32 = e.CommandLine.Count
 
             Dim eUnitRequired As eUNITS = eUNITS.Thou_Mils
-            Dim sActualTrace1_ReqdWidth As String = ""
-            Dim sActualTrace2_ReqdWidth As String = ""
-            Dim sActualTrace1_ReqdHeight As String = ""
-            Dim sActualTrace1_ReqdSpacing As String = ""
-            Dim sImpedancePairsIndex As String = ""
-            ' v1 arguments are positional: 0 splash flag, 1 units, 2 W1, 3 W2, 4 T1, 5 spacing, 6
-            ' pairs index. Changing the sender's order changes which field gets which value.
+            Dim sW1 As String = ""
+            Dim sW2 As String = ""
+            Dim sT1 As String = ""
+            Dim sLength As String = ""
+            Dim sResistivity As String = ""
+            ' v1 arguments are positional: 0 splash flag, 1 units, 2 W1, 3 W2, 4 T1, 5 length, 6
+            ' resistivity. Changing the sender's order changes which field gets which value.
             For i As Int32 = 0 To (iNumArgs - 1)
                 ' Parse the command line argument
                 Dim sArg As String = e.CommandLine(i)
@@ -117,9 +117,9 @@ Namespace My
                         ' flag at its Boolean default of False.
                         Select Case sArg
                             Case "NOSPLASH"
-                                bSplashScshow_required = False
+                                bSplashScreenRequired = False
                             Case "SPLASH"
-                                bSplashScshow_required = True
+                                bSplashScreenRequired = True
                         End Select
                     Case 1 ' units required
                         ' Units are matched in upper case, so "microns" works too. An unrecognised
@@ -135,36 +135,36 @@ Namespace My
                                 eUnitRequired = eUNITS.Millimetre
                         End Select
                     Case 2 ' W1
-                        sActualTrace1_ReqdWidth = sArg
+                        sW1 = sArg
                     Case 3 ' W2
-                        sActualTrace2_ReqdWidth = sArg
+                        sW2 = sArg
                     Case 4 ' T1
-                        sActualTrace1_ReqdHeight = sArg
-                    Case 5 ' ZO/ZEven
-                        sActualTrace1_ReqdSpacing = sArg
+                        sT1 = sArg
+                    Case 5 ' Length
+                        sLength = sArg
                     Case 6
                         ' Only the seven-argument Si9000 form reaches this index. The six-argument
-                        ' Si8000 form has no pairs index.
-                        sImpedancePairsIndex = sArg
+                        ' Si8000 form has no resistivity.
+                        sResistivity = sArg
                     Case Else
                         MsgBox("Unknown argument in data.")
                 End Select
             Next i
 
             ' hardcode the remaining params for now
-            Dim tMEDIUM As String = "0"
-            ' Si9000 gets no resistivity dialog in v1. This fixed value goes in the seventh
-            ' position of the call below.
-            Dim sResistivity As String = "-9999" ' Information not available until global Si8000/Si9000 communiocations class mods in V6
+            Dim sStructureNumber As String = "0"
+            ' v1 sends no impedance; -9999 marks it as not available, in the seventh position of
+            ' the call below.
+            Dim sZo_ZDiff As String = "-9999" ' Information not available until global Si8000/Si9000 communiocations class mods in V6
             ' now it is only available in TDR Feature Extraction (FD and BGA) windows, where information not available right now.
             Call frmMain.FinishProcessCommandLineArguments_AlreadyRunning( _
-                bSplashScshow_required _
-                , tMEDIUM _
+                bSplashScreenRequired _
+                , sStructureNumber _
                 , eUnitRequired, _
-                sActualTrace1_ReqdWidth, sActualTrace2_ReqdWidth, sActualTrace1_ReqdHeight, _
-                sResistivity, _
-                sActualTrace1_ReqdSpacing, _
-                sImpedancePairsIndex _
+                sW1, sW2, sT1, _
+                sZo_ZDiff, _
+                sLength, _
+                sResistivity _
                 , eSI_APPLICATION.Si9000 _
                 )
 
@@ -173,14 +173,14 @@ Namespace My
 
         ' Processes the argumenst for Si8000 app, setting app accordingly
         Private Sub ProcessSi8000CommandLineArguments_v1(ByVal e As Microsoft.VisualBasic.ApplicationServices.StartupNextInstanceEventArgs)
-            Dim bSplashScshow_required As Boolean
+            Dim bSplashScreenRequired As Boolean
             Dim iNumArgs As Int32 = e.CommandLine.Count
 
             Dim eUnitRequired As eUNITS = eUNITS.Thou_Mils
-            Dim sActualTrace1_ReqdWidth As String = ""
-            Dim sActualTrace2_ReqdWidth As String = ""
-            Dim sActualTrace1_ReqdHeight As String = ""
-            Dim sActualTrace1_ReqdSpacing As String = ""
+            Dim sW1 As String = ""
+            Dim sW2 As String = ""
+            Dim sT1 As String = ""
+            Dim sLength As String = ""
             For i As Int32 = 0 To (iNumArgs - 1)
                 ' Parse the command line argument
                 Dim sArg As String = e.CommandLine(i)
@@ -194,9 +194,9 @@ Namespace My
                     Case 0 ' Is the splash screen flag set?
                         Select Case sArg
                             Case "NOSPLASH"
-                                bSplashScshow_required = False
+                                bSplashScreenRequired = False
                             Case "SPLASH"
-                                bSplashScshow_required = True
+                                bSplashScreenRequired = True
                         End Select
                     Case 1 ' units required
                         ' Units are matched in upper case. An unrecognised unit keeps the
@@ -212,20 +212,20 @@ Namespace My
                                 eUnitRequired = eUNITS.Millimetre
                         End Select
                     Case 2 ' W1
-                        sActualTrace1_ReqdWidth = sArg
+                        sW1 = sArg
                     Case 3 ' W2
-                        sActualTrace2_ReqdWidth = sArg
+                        sW2 = sArg
                     Case 4 ' T1
-                        sActualTrace1_ReqdHeight = sArg
-                    Case 5 ' Zdiff
-                        sActualTrace1_ReqdSpacing = sArg
+                        sT1 = sArg
+                    Case 5 ' Length
+                        sLength = sArg
                     Case Else
                         MsgBox("Unknown argument in data.")
                 End Select
             Next i
 
             ' hardcode the remaining params for now
-            Dim tMEDIUM As String = "0"
+            Dim sStructureNumber As String = "0"
 
             ' Get the resistivity
             Dim sResistivity As String = "-9999" ' Information not available until global Si8000/Si9000 communiocations class mods in V6
@@ -245,14 +245,14 @@ Namespace My
             End With
 
             ' The seventh position gets the literal "-9999" and the entered resistivity goes in
-            ' the ninth, where the Si9000 v1 call passes the pairs index.
+            ' the ninth, where the Si9000 v1 call passes the resistivity argument.
             Call frmMain.FinishProcessCommandLineArguments_AlreadyRunning( _
-                bSplashScshow_required _
-                , tMEDIUM _
+                bSplashScreenRequired _
+                , sStructureNumber _
                 , eUnitRequired, _
-                sActualTrace1_ReqdWidth, sActualTrace2_ReqdWidth, sActualTrace1_ReqdHeight, _
+                sW1, sW2, sT1, _
                 "-9999", _
-                sActualTrace1_ReqdSpacing, _
+                sLength, _
                 sResistivity _
                 , eSI_APPLICATION.Si8000 _
                 )
@@ -299,15 +299,15 @@ Namespace My
         ' This is the v2 version using |PARAM_NAME=value| pairs
         ' Window is assumed open by this stage
         Private Sub ProcessSi9000CommandLineArguments_v2(ByVal e As Microsoft.VisualBasic.ApplicationServices.StartupNextInstanceEventArgs)
-            Dim bSplashScshow_required As Boolean = False
+            Dim bSplashScreenRequired As Boolean = False
             Dim sStructureNumber As String = ""
 
             Dim eUnitRequired As eUNITS = eUNITS.Thou_Mils
-            Dim sActualTrace1_ReqdWidth As String = ""
-            Dim sActualTrace2_ReqdWidth As String = ""
-            Dim sActualTrace1_ReqdHeight As String = ""
-            Dim sActualTrace1_ReqdSpacing As String = ""
-            Dim sImpedancePairsIndex As String = ""
+            Dim sW1 As String = ""
+            Dim sW2 As String = ""
+            Dim sT1 As String = ""
+            Dim sZo_ZDiff As String = ""
+            Dim sLength As String = ""
             Dim sResistivity As String = ""
 
             Dim sSeparators As String = "="
@@ -329,9 +329,9 @@ Namespace My
                         ' TRUE and FALSE are accepted in any case. Other values keep the False
                         ' default.
                         If sParts(1).ToUpper = "TRUE" Then
-                            bSplashScshow_required = True
+                            bSplashScreenRequired = True
                         ElseIf sParts(1).ToUpper = "FALSE" Then
-                            bSplashScshow_required = False
+                            bSplashScreenRequired = False
                         End If
                     Case "STRUCTURENUMBER"
                         sStructureNumber = sParts(1)
@@ -345,16 +345,16 @@ Namespace My
                             Case "MILLIMETRES" : eUnitRequired = eUNITS.Millimetre
                         End Select
                     Case "W1" ' W1
-                        sActualTrace1_ReqdWidth = sParts(1)
+                        sW1 = sParts(1)
                     Case "W2" ' W2
-                        sActualTrace2_ReqdWidth = sParts(1)
+                        sW2 = sParts(1)
                     Case "T1" ' T1
-                        sActualTrace1_ReqdHeight = sParts(1)
+                        sT1 = sParts(1)
                     ' ZO and ZDIFF fill the same field. If both are given, the later one wins.
                     Case "ZO", "ZDIFF" ' ZO/ZEven
-                        sActualTrace1_ReqdSpacing = sParts(1)
+                        sZo_ZDiff = sParts(1)
                     Case "FD_LENGTHOFLINE"
-                        sImpedancePairsIndex = sParts(1)
+                        sLength = sParts(1)
                     Case "FD_TRACERESISTIVITY" ' Resistivity
                         sResistivity = sParts(1)
                     Case Else
@@ -362,15 +362,15 @@ Namespace My
                 End Select
             Next
 
-            ' v2 passes the structure number where v1 passes the medium "0". The spacing,
-            ' length-of-line value and resistivity go in positions seven to nine.
+            ' v2 passes the structure number where v1 passes "0". The impedance, length of line
+            ' and resistivity go in positions seven to nine.
             Call frmMain.FinishProcessCommandLineArguments_AlreadyRunning( _
-                bSplashScshow_required _
+                bSplashScreenRequired _
                 , sStructureNumber _
                 , eUnitRequired, _
-                sActualTrace1_ReqdWidth, sActualTrace2_ReqdWidth, sActualTrace1_ReqdHeight, _
-                sActualTrace1_ReqdSpacing, _
-                sImpedancePairsIndex, _
+                sW1, sW2, sT1, _
+                sZo_ZDiff, _
+                sLength, _
                 sResistivity _
                 , eSI_APPLICATION.Si9000 _
                 )
@@ -378,19 +378,18 @@ Namespace My
 
         ' Processes the argumenst for Si8000 app, setting app accordingly
         Private Sub ProcessSi8000CommandLineArguments_V2(ByVal e As Microsoft.VisualBasic.ApplicationServices.StartupNextInstanceEventArgs)
-            Dim bSplashScshow_required As Boolean = False
+            Dim bSplashScreenRequired As Boolean = False
             Dim sStructureNumber As String = ""
 
             Dim eUnitRequired As eUNITS = eUNITS.Thou_Mils
-            Dim sActualTrace1_ReqdWidth As String = ""
-            Dim sActualTrace2_ReqdWidth As String = ""
-            Dim sActualTrace1_ReqdHeight As String = ""
-            Dim sActualTrace1_ReqdSpacing As String = ""
-            Dim sImpedancePairsIndex As String = ""
+            Dim sW1 As String = ""
+            Dim sW2 As String = ""
+            Dim sT1 As String = ""
+            Dim sZo_ZDiff As String = ""
+            Dim sLength As String = ""
 
             Dim sSeparators As String = "="
             Dim sParts() As String
-            Dim count As Int32 = e.CommandLine.Count
             For Each arg As String In e.CommandLine
                 ' Parse the command line argument
                 sParts = Split(arg, sSeparators)
@@ -403,9 +402,9 @@ Namespace My
                         ' TRUE and FALSE are accepted in any case. Other values keep the False
                         ' default.
                         If sParts(1).ToUpper = "TRUE" Then
-                            bSplashScshow_required = True
+                            bSplashScreenRequired = True
                         ElseIf sParts(1).ToUpper = "FALSE" Then
-                            bSplashScshow_required = False
+                            bSplashScreenRequired = False
                         End If
                     Case "STRUCTURENUMBER"
                         sStructureNumber = sParts(1)
@@ -419,16 +418,16 @@ Namespace My
                             Case "MILLIMETRES" : eUnitRequired = eUNITS.Millimetre
                         End Select
                     Case "W1" ' W1
-                        sActualTrace1_ReqdWidth = sParts(1)
+                        sW1 = sParts(1)
                     Case "W2" ' W2
-                        sActualTrace2_ReqdWidth = sParts(1)
+                        sW2 = sParts(1)
                     Case "T1" ' T1
-                        sActualTrace1_ReqdHeight = sParts(1)
+                        sT1 = sParts(1)
                     ' ZO and ZDIFF fill the same field. If both are given, the later one wins.
                     Case "ZO", "ZDIFF" ' Zdiff
-                        sActualTrace1_ReqdSpacing = sParts(1)
+                        sZo_ZDiff = sParts(1)
                     Case "FD_LENGTHOFLINE"
-                        sImpedancePairsIndex = sParts(1)
+                        sLength = sParts(1)
                     Case Else
                         MsgBox("Unknown argument in data.")
                 End Select
@@ -451,12 +450,12 @@ Namespace My
             ' The resistivity entered in the dialog goes in the ninth position, matching the
             ' Si9000 v2 call.
             Call frmMain.FinishProcessCommandLineArguments_AlreadyRunning( _
-                bSplashScshow_required _
+                bSplashScreenRequired _
                 , sStructureNumber _
                 , eUnitRequired, _
-                sActualTrace1_ReqdWidth, sActualTrace2_ReqdWidth, sActualTrace1_ReqdHeight, _
-                sActualTrace1_ReqdSpacing, _
-                sImpedancePairsIndex, _
+                sW1, sW2, sT1, _
+                sZo_ZDiff, _
+                sLength, _
                 sResistivity _
                 , eSI_APPLICATION.Si8000 _
                 )
