@@ -499,11 +499,11 @@ Public Class CTRCPlus_Engine
                 .WriteStartElement(_strCONFIG_MATERIAL)
 
                 .WriteStartElement(_strCONFIG_MATERIAL_UID)
-                .WriteValue(iMaterial.UID.ToString())
+                .WriteValue(iMaterial.UID)
                 .WriteFullEndElement()
 
                 .WriteStartElement(_strCONFIG_MATERIAL_NAME)
-                .WriteValue(iMaterial.MaterialName.ToString())
+                .WriteValue(iMaterial.MaterialName)
                 .WriteFullEndElement()
 
                 .WriteStartElement(_strCONFIG_MATERIAL_RESISTIVITY)
@@ -542,7 +542,7 @@ Public Class CTRCPlus_Engine
                 .WriteFullEndElement()
 
                 .WriteStartElement(_strCONFIG_MATERIAL_IMAGE_NAME)
-                .WriteValue(iMaterial.MaterialImageFileName.ToString())
+                .WriteValue(iMaterial.MaterialImageFileName)
                 .WriteFullEndElement()
 
                 .WriteFullEndElement()

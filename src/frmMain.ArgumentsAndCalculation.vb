@@ -129,7 +129,7 @@ Partial Public Class frmMain
                 _TRCPlusEngine.MaterialCollection(intc).Length = CDbl(strLL)
             ElseIf _TRCPlusEngine.ParameterEntry = ePARAM_ENTRY.INDIVIDUAL_CURRENT_MATERIAL Then
                 'only change the selected current one (find the right entry)
-                If ComboBox_Materials_Resistivity.Items(0).ToString = _TRCPlusEngine.MaterialCollection(intc).MaterialName.ToString Then
+                If ComboBox_Materials_Resistivity.Items(0).ToString = _TRCPlusEngine.MaterialCollection(intc).MaterialName Then
                     _TRCPlusEngine.MaterialCollection(intc).W1 = CDbl(strW1)
                     _TRCPlusEngine.MaterialCollection(intc).W2 = CDbl(strW2)
                     _TRCPlusEngine.MaterialCollection(intc).T1 = CDbl(strT1)
@@ -200,7 +200,7 @@ Partial Public Class frmMain
                 _TRCPlusEngine.MaterialCollection(intc).Length = CDbl(pstrLL)
             ElseIf _TRCPlusEngine.ParameterEntry = ePARAM_ENTRY.INDIVIDUAL_CURRENT_MATERIAL Then
                 'only change the selected current one (find the right entry)
-                If ComboBox_Materials_Resistivity.Items(0).ToString = _TRCPlusEngine.MaterialCollection(intc).MaterialName.ToString Then
+                If ComboBox_Materials_Resistivity.Items(0).ToString = _TRCPlusEngine.MaterialCollection(intc).MaterialName Then
                     _TRCPlusEngine.MaterialCollection(intc).W1 = CDbl(pstrW1)
                     _TRCPlusEngine.MaterialCollection(intc).W2 = CDbl(pstrW2)
                     _TRCPlusEngine.MaterialCollection(intc).T1 = CDbl(pstrT1)
@@ -343,7 +343,7 @@ Partial Public Class frmMain
     Private Sub PopulateMaterialsComboBox(ByVal pintIndexHighlight As Integer)
         ComboBox_Materials_Resistivity.Items.Clear()
         For intC As Integer = 0 To _TRCPlusEngine.MaterialCollection.Count - 1
-            ComboBox_Materials_Resistivity.Items.Add(_TRCPlusEngine.MaterialCollection(intC).MaterialName.ToString)
+            ComboBox_Materials_Resistivity.Items.Add(_TRCPlusEngine.MaterialCollection(intC).MaterialName)
         Next
         ComboBox_Materials_Resistivity.SelectedIndex = pintIndexHighlight
     End Sub
@@ -405,7 +405,7 @@ Partial Public Class frmMain
 
         _blnFillingParameterTextBoxes = True
         For intC As Integer = 0 To _TRCPlusEngine.MaterialCollection.Count - 1
-            If strSelMaterial = _TRCPlusEngine.MaterialCollection(intC).MaterialName.ToString Then
+            If strSelMaterial = _TRCPlusEngine.MaterialCollection(intC).MaterialName Then
                 'Display Material Parameters in textboxes
                 'CALCULATED IMPEDANCE
                 If _TRCPlusEngine.MaterialCollection(intC).CalculatedImpedance_ZoZDiff = -9999 Then
@@ -493,13 +493,13 @@ Partial Public Class frmMain
                     G.DrawString(_TRCPlusEngine.MaterialCollection(intC).StructureType.ToString, F2, New SolidBrush(Color.Black), ff2X, ff2Y)
 
                     Dim F3 As New Font("Arial", 11, FontStyle.Regular)
-                    Dim SiF3 As SizeF = G.MeasureString(_TRCPlusEngine.MaterialCollection(intC).StructureName.ToString, F3)
+                    Dim SiF3 As SizeF = G.MeasureString(_TRCPlusEngine.MaterialCollection(intC).StructureName, F3)
                     Dim ff3X As Single = PictureBox1.Width - SiF3.Width
                     ' The structure name sits directly below the structure type, at 265 plus the
                     ' measured text height.
                     Dim ff3Y As Single = ff2Y + SiF3.Height
                     G.FillRectangle(New SolidBrush(_TRCPlusEngine.MaterialImages.BgColor), ff3X, ff3Y, SiF3.Width, SiF3.Height)
-                    G.DrawString(_TRCPlusEngine.MaterialCollection(intC).StructureName.ToString, F3, New SolidBrush(Color.Black), ff3X, ff3Y)
+                    G.DrawString(_TRCPlusEngine.MaterialCollection(intC).StructureName, F3, New SolidBrush(Color.Black), ff3X, ff3Y)
                     F1.Dispose()
                     F2.Dispose()
                     F3.Dispose()
@@ -550,7 +550,7 @@ Partial Public Class frmMain
         Dim strSelMaterial As String = ComboBox_Materials_Resistivity.SelectedItem.ToString
 
         For intC As Integer = 0 To _TRCPlusEngine.MaterialCollection.Count - 1
-            If strSelMaterial = _TRCPlusEngine.MaterialCollection(intC).MaterialName.ToString Then
+            If strSelMaterial = _TRCPlusEngine.MaterialCollection(intC).MaterialName Then
                 _TRCPlusEngine.MaterialCollection(intC).OperatingTemperature = CDbl(txtOperatingTempVal.Text)
             End If
             If _TRCPlusEngine.ParameterEntry = ePARAM_ENTRY.GLOBAL_ALL_MATERIALS Then
@@ -561,7 +561,7 @@ Partial Public Class frmMain
                 _TRCPlusEngine.MaterialCollection(intC).Length = CDbl(txtLength.Text)
             ElseIf _TRCPlusEngine.ParameterEntry = ePARAM_ENTRY.INDIVIDUAL_CURRENT_MATERIAL Then
                 'only change the selected current one (find the right entry)
-                If strSelMaterial = _TRCPlusEngine.MaterialCollection(intC).MaterialName.ToString Then
+                If strSelMaterial = _TRCPlusEngine.MaterialCollection(intC).MaterialName Then
                     _TRCPlusEngine.MaterialCollection(intC).W1 = CDbl(txtW1.Text)
                     _TRCPlusEngine.MaterialCollection(intC).W2 = CDbl(txtW2.Text)
                     _TRCPlusEngine.MaterialCollection(intC).T1 = CDbl(txtT1.Text)

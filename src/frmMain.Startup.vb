@@ -422,7 +422,7 @@ Partial Public Class frmMain
 
             ElseIf _TRCPlusEngine.ParameterEntry = mConstants.ePARAM_ENTRY.INDIVIDUAL_CURRENT_MATERIAL Then
                 'The selected material index is zero in this case...
-                If ComboBox_Materials_Resistivity.Items(0).ToString = _TRCPlusEngine.MaterialCollection(i).MaterialName.ToString Then
+                If ComboBox_Materials_Resistivity.Items(0).ToString = _TRCPlusEngine.MaterialCollection(i).MaterialName Then
                     _TRCPlusEngine.MaterialCollection(i).W1 = CDbl(strW1)
                     _TRCPlusEngine.MaterialCollection(i).W2 = CDbl(strW2)
                     _TRCPlusEngine.MaterialCollection(i).T1 = CDbl(strT1)
@@ -525,7 +525,7 @@ Partial Public Class frmMain
 
             ElseIf _TRCPlusEngine.ParameterEntry = mConstants.ePARAM_ENTRY.INDIVIDUAL_CURRENT_MATERIAL Then
                 'The selected material index is zero in this case...
-                If ComboBox_Materials_Resistivity.Items(0).ToString = _TRCPlusEngine.MaterialCollection(i).MaterialName.ToString Then
+                If ComboBox_Materials_Resistivity.Items(0).ToString = _TRCPlusEngine.MaterialCollection(i).MaterialName Then
                     _TRCPlusEngine.MaterialCollection(i).W1 = CDbl(strW1)
                     _TRCPlusEngine.MaterialCollection(i).W2 = CDbl(strW2)
                     _TRCPlusEngine.MaterialCollection(i).T1 = CDbl(strT1)
@@ -696,7 +696,7 @@ Partial Public Class frmMain
 
             ElseIf _TRCPlusEngine.ParameterEntry = mConstants.ePARAM_ENTRY.INDIVIDUAL_CURRENT_MATERIAL Then
                 'The selected material index is zero in this case...
-                If ComboBox_Materials_Resistivity.Items(0).ToString = _TRCPlusEngine.MaterialCollection(i).MaterialName.ToString Then
+                If ComboBox_Materials_Resistivity.Items(0).ToString = _TRCPlusEngine.MaterialCollection(i).MaterialName Then
                     _TRCPlusEngine.MaterialCollection(i).W1 = CDbl(strW1)
                     _TRCPlusEngine.MaterialCollection(i).W2 = CDbl(strW2)
                     _TRCPlusEngine.MaterialCollection(i).T1 = CDbl(strT1)

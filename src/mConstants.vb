@@ -8,7 +8,7 @@ Public Module mConstants
     ''' after it.
     ''' </summary>
     Public Enum eUNITS
-        Thou_Mils = 0 'These don't match up with the menu item ID numbers in the frmMainMenu.νI Menu Structure
+        Thou_Mils = 0 'These don't match up with the menu item ID numbers in the frmMain menu structure
         Inch
         Micron
         Millimetre
