@@ -582,7 +582,7 @@ Partial Public Class frmMain
         Dim strW2 As String = ""
         Dim strT1 As String = ""
         Dim strZo As String = ""
-        Dim strDifferentialLength_L As String = ""
+        Dim strLengthOfLine_L As String = ""
         Dim strTraceResistivity_Rho As String = ""
 
         For Each argument As String In My.Application.CommandLineArgs
@@ -632,7 +632,7 @@ Partial Public Class frmMain
                     strZo = argSplit(1)
 
                 Case Is = "FD_LENGTHOFLINE"
-                    strDifferentialLength_L = argSplit(1)
+                    strLengthOfLine_L = argSplit(1)
 
                 Case Is = "FD_TRACERESISTIVITY"
                     strTraceResistivity_Rho = argSplit(1)
@@ -692,7 +692,7 @@ Partial Public Class frmMain
                 _TRCPlusEngine.MaterialCollection(i).W1 = CDbl(strW1)
                 _TRCPlusEngine.MaterialCollection(i).W2 = CDbl(strW2)
                 _TRCPlusEngine.MaterialCollection(i).T1 = CDbl(strT1)
-                _TRCPlusEngine.MaterialCollection(i).Length = CDbl(strDifferentialLength_L)
+                _TRCPlusEngine.MaterialCollection(i).Length = CDbl(strLengthOfLine_L)
 
             ElseIf _TRCPlusEngine.ParameterEntry = mConstants.ePARAM_ENTRY.INDIVIDUAL_CURRENT_MATERIAL Then
                 'The selected material index is zero in this case...
@@ -700,7 +700,7 @@ Partial Public Class frmMain
                     _TRCPlusEngine.MaterialCollection(i).W1 = CDbl(strW1)
                     _TRCPlusEngine.MaterialCollection(i).W2 = CDbl(strW2)
                     _TRCPlusEngine.MaterialCollection(i).T1 = CDbl(strT1)
-                    _TRCPlusEngine.MaterialCollection(i).Length = CDbl(strDifferentialLength_L)
+                    _TRCPlusEngine.MaterialCollection(i).Length = CDbl(strLengthOfLine_L)
                     Exit For
                 End If
             End If
